@@ -234,9 +234,6 @@ Problem:
 Failed:
         Return False
     End Function
-    Private Function SqlText(ByVal value As Object) As String
-        Return Replace(Convert.ToString(value), "'", "''")
-    End Function
     Public Function DeleteFamilyMember(ByVal ID As Short) As Boolean
         On Error GoTo Failed
         ExecuteCommand("DELETE FROM [Donors_Family_Members] WHERE (MemberID = " & ID & ")")

@@ -3,10 +3,6 @@ Partial Public Module modDatabase
 
 #Region "Account"
 
-    Private Function SqlText(ByVal value As Object) As String
-        Return Convert.ToString(value).Replace("'", "''")
-    End Function
-
     Public Function InsertAccount(ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("INSERT INTO [Accounts] (AccountName, [Description], AccType, AccountNumber, RoutingNumber, BankName, BankAddress1, BankAddress2, BankCSZ, [Note], Active) VALUES ('" & SqlText(ParameterValues(0)) & "','" & SqlText(ParameterValues(1)) & "'," & ParameterValues(2) & ",'" & SqlText(ParameterValues(3)) & "','" & SqlText(ParameterValues(4)) & "','" & SqlText(ParameterValues(5)) & "','" & SqlText(ParameterValues(6)) & "','" & SqlText(ParameterValues(7)) & "','" & SqlText(ParameterValues(8)) & "','" & SqlText(ParameterValues(9)) & "'," & ParameterValues(10) & ")")

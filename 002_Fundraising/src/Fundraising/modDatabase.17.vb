@@ -132,9 +132,5 @@ err_:
 		Return True
 err_:
 	End Function
-	Private Function EscapeSqlText(ByVal value As Object) As String
-		Return ("" & value).Replace("'", "''")
-	End Function
-
 End Module
 End Namespace

@@ -222,10 +222,6 @@ Partial Public Module modDatabase
         End If
     End Function
 
-    Private Function SqlText(ByVal value As Object) As String
-        Return ("" & value).Replace("'", "''")
-    End Function
-
     Public Function InsertDonor(ByVal ParamArray ParameterValues() As Object) As Boolean
         'Adds a donor record to the Donors database table
         On Error GoTo DBError

@@ -60,11 +60,6 @@ Problem:
         Return False
     End Function
 
-    Private Function EscapeSqlText(ByVal value As Object) As String
-        If value Is Nothing OrElse IsDBNull(value) Then Return ""
-        Return Replace(CStr(value), "'", "''")
-    End Function
-
     Function DeleteDonor(ByVal DonorID As Int16, ByVal value As Int16) As Boolean
 
         On Error GoTo Problem

@@ -11,11 +11,6 @@ Partial Public Module modDatabase
 
 #Region "Slipts"
 
-    Private Function SqlText(ByVal value As Object) As String
-        If value Is Nothing OrElse IsDBNull(value) Then Return ""
-        Return Replace(CStr(value), "'", "''")
-    End Function
-
     Private Function SqlNumber(ByVal value As Object) As String
         Return Convert.ToDecimal(value).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function

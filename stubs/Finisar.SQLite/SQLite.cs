@@ -1,0 +1,73 @@
+// A small replacement, written for this project, for the Finisar.SQLite ADO.NET provider, which
+// can't be had here. It keeps the members modDatabase.vb calls and hands the work on to
+// Mono.Data.Sqlite over the system's libsqlite3.
+using System;
+using System.Data;
+using Mono.Data.Sqlite;
+
+namespace Finisar.SQLite
+{
+    public class SQLiteConnection : IDisposable
+    {
+        private string connectionString = "";
+        internal SqliteConnection Inner;
+
+        // Finisar's "New=False" is not a Mono.Data.Sqlite keyword; "New=True" would create the file.
+        public string ConnectionString
+        {
+            get { return connectionString; }
+            set { connectionString = value ?? ""; }
+        }
+
+        public ConnectionState State
+        {
+            get { return Inner == null ? ConnectionState.Closed : Inner.State; }
+        }
+
+        public void Open()
+        {
+            var builder = new SqliteConnectionStringBuilder(connectionString);
+            builder.Remove("New");
+            builder.FailIfMissing = true;
+            Inner = new SqliteConnection(builder.ConnectionString);
+            Inner.Open();
+        }
+
+        public void Dispose()
+        {
+            if (Inner != null) Inner.Dispose();
+            Inner = null;
+        }
+    }
+
+    public class SQLiteCommand
+    {
+        public SQLiteConnection Connection { get; set; }
+        public string CommandText { get; set; }
+
+        public int ExecuteNonQuery()
+        {
+            using (var cmd = new SqliteCommand(CommandText, Connection.Inner))
+                return cmd.ExecuteNonQuery();
+        }
+    }
+
+    public class SQLiteDataAdapter
+    {
+        private readonly string sql;
+        private readonly SQLiteConnection connection;
+
+        public SQLiteDataAdapter(string sql, SQLiteConnection connection)
+        {
+            this.sql = sql;
+            this.connection = connection;
+        }
+
+        public int Fill(DataSet dataSet, string srcTable)
+        {
+            using (var cmd = new SqliteCommand(sql, connection.Inner))
+            using (var adapter = new SqliteDataAdapter(cmd))
+                return adapter.Fill(dataSet, srcTable);
+        }
+    }
+}

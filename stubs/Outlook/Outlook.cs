@@ -1,0 +1,157 @@
+// A plain stand-in for Outlook, written for this project: Outlook is a host program and isn't rebuilt.
+// Its contacts folder holds the contacts of the CSV file that the user names in the environment
+// variable FUNDRAISING_OUTLOOK_CONTACTS (UTF-8; the first line names ContactItem properties such as
+// FirstName,LastName,Email1Address; fields may be quoted with "" as in ordinary CSV). No contacts
+// are built in: without that file there is no Outlook, and new ApplicationClass() throws.
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Runtime.CompilerServices;
+using System.Text;
+
+namespace Microsoft.Office.Interop.Outlook
+{
+    public enum OlDefaultFolders { olFolderContacts }
+
+    public class ApplicationClass
+    {
+        const string ContactsVariable = "FUNDRAISING_OUTLOOK_CONTACTS";
+
+        readonly List<ContactItem> contacts = new List<ContactItem>();
+
+        public ApplicationClass()
+        {
+            string path = Environment.GetEnvironmentVariable(ContactsVariable);
+            if (string.IsNullOrEmpty(path))
+                throw new InvalidOperationException("Outlook is not available: " + ContactsVariable + " names no contacts file.");
+            if (!File.Exists(path))
+                throw new FileNotFoundException("Outlook is not available: the contacts file was not found.", path);
+
+            List<List<string>> rows = Csv.Read(File.ReadAllText(path, Encoding.UTF8));
+            if (rows.Count == 0) return;
+            List<string> header = rows[0];
+            for (int r = 1; r < rows.Count; r++)
+            {
+                ContactItem contact = new ContactItem();
+                for (int c = 0; c < header.Count && c < rows[r].Count; c++)
+                    contact.Fields[header[c].Trim()] = rows[r][c];
+                contacts.Add(contact);
+            }
+        }
+
+        public NameSpace GetNamespace(string type)
+        {
+            if (!string.Equals(type, "MAPI", StringComparison.OrdinalIgnoreCase))
+                throw new ArgumentException("Only the MAPI namespace is available.", "type");
+            return new NameSpace(contacts);
+        }
+    }
+
+    public class NameSpace
+    {
+        readonly List<ContactItem> contacts;
+
+        internal NameSpace(List<ContactItem> contacts) { this.contacts = contacts; }
+
+        public MAPIFolder GetDefaultFolder(OlDefaultFolders folderType)
+        {
+            if (folderType != OlDefaultFolders.olFolderContacts)
+                throw new ArgumentException("Only the contacts folder is available.", "folderType");
+            return new MAPIFolder(contacts);
+        }
+    }
+
+    public class MAPIFolder
+    {
+        readonly List<ContactItem> contacts;
+
+        internal MAPIFolder(List<ContactItem> contacts) { this.contacts = contacts; }
+
+        public Items Items { get { return new Items(contacts); } }
+    }
+
+    // GetFirst starts at the first contact, GetNext gives the one after the last given, and both
+    // return null past the end, so a GetFirst/GetNext loop sees every contact once.
+    public class Items
+    {
+        readonly List<ContactItem> contacts;
+        int next;
+
+        internal Items(List<ContactItem> contacts) { this.contacts = contacts; }
+
+        public int Count { get { return contacts.Count; } }
+
+        public object GetFirst()
+        {
+            next = 0;
+            return GetNext();
+        }
+
+        public object GetNext()
+        {
+            if (next >= contacts.Count) return null;
+            return contacts[next++];
+        }
+    }
+
+    // A field that the file does not give reads as "".
+    public class ContactItem
+    {
+        internal readonly Dictionary<string, string> Fields = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+
+        string Get([CallerMemberName] string name = null)
+        {
+            string value;
+            return Fields.TryGetValue(name, out value) ? value : "";
+        }
+
+        public string FirstName { get { return Get(); } }
+        public string MiddleName { get { return Get(); } }
+        public string LastName { get { return Get(); } }
+        public string Email1Address { get { return Get(); } }
+        public string PrimaryTelephoneNumber { get { return Get(); } }
+        public string HomeTelephoneNumber { get { return Get(); } }
+        public string HomeAddress { get { return Get(); } }
+        public string MailingAddress { get { return Get(); } }
+        public string HomeAddressCity { get { return Get(); } }
+        public string HomeAddressState { get { return Get(); } }
+        public string HomeAddressPostalCode { get { return Get(); } }
+        public string HomeAddressCountry { get { return Get(); } }
+    }
+
+    // Ordinary CSV: comma separated, fields may be quoted, "" in a quoted field is one quote, and a
+    // quoted field may hold commas and line breaks. Blank lines are skipped.
+    static class Csv
+    {
+        internal static List<List<string>> Read(string text)
+        {
+            List<List<string>> rows = new List<List<string>>();
+            List<string> row = new List<string>();
+            StringBuilder field = new StringBuilder();
+            bool quoted = false, rowHasData = false;
+            for (int i = 0; i < text.Length; i++)
+            {
+                char ch = text[i];
+                if (quoted)
+                {
+                    if (ch != '"') field.Append(ch);
+                    else if (i + 1 < text.Length && text[i + 1] == '"') { field.Append('"'); i++; }
+                    else quoted = false;
+                }
+                else if (ch == '"') { quoted = true; rowHasData = true; }
+                else if (ch == ',') { row.Add(field.ToString()); field.Clear(); rowHasData = true; }
+                else if (ch == '\r' || ch == '\n')
+                {
+                    if (ch == '\r' && i + 1 < text.Length && text[i + 1] == '\n') i++;
+                    if (rowHasData || field.Length > 0) { row.Add(field.ToString()); rows.Add(row); }
+                    row = new List<string>();
+                    field.Clear();
+                    rowHasData = false;
+                }
+                else { field.Append(ch); rowHasData = true; }
+            }
+            if (rowHasData || field.Length > 0) { row.Add(field.ToString()); rows.Add(row); }
+            return rows;
+        }
+    }
+}
