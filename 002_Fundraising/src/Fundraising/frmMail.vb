@@ -1,0 +1,6 @@
+' An empty form that stands in for this screen until the issue that asks for it brings it.
+Namespace fundraising
+Public Class frmMail
+    Inherits System.Windows.Forms.Form
+End Class
+End Namespace

@@ -1,0 +1,9 @@
+' An empty form that stands in for this screen until the issue that asks for it brings it.
+Namespace fundraising
+Public Class frmTendersChecks
+    Inherits System.Windows.Forms.Form
+    Public DefaultName As String = ""
+    Public DonorID As Short = 0
+    Public CheckID As Short = 0
+End Class
+End Namespace
