@@ -779,7 +779,7 @@ namespace Fundraising
 								}
 							}
 							else
-								payment.Status = PaymentStatus.Unknown;
+								payment.Status = PaymentStatus.Successful;
 						}
 						catch (ArgumentException exceptionx)
 						{
