@@ -76,18 +76,17 @@ Public Class frmAccounts
             lblDetails.Text = "Name error!"
         Else
             ReDim T(10)
-            ' Each single quote is doubled before saving, so Bob's is passed as Bob''s; the callee
-            ' receives the escaped text, not the raw text.
-            T(0) = Replace(txtName.Text, "'", "''")
-            T(1) = Replace(txtDescription.Text, "'", "''")
+            ' The text goes on as typed; InsertAccount escapes its quotes.
+            T(0) = txtName.Text
+            T(1) = txtDescription.Text
             T(2) = iTypes(cmbTypes.SelectedIndex)
-            T(3) = Replace(txtAccountNumber.Text, "'", "''")
-            T(4) = Replace(txtRoutingNumber.Text, "'", "''")
-            T(5) = Replace(txtBankName.Text, "'", "''")
-            T(6) = Replace(txtBankAddress1.Text, "'", "''")
-            T(7) = Replace(txtBankAddress2.Text, "'", "''")
-            T(8) = Replace(txtBankCSZ.Text, "'", "''")
-            T(9) = Replace(txtNote.Text, "'", "''")
+            T(3) = txtAccountNumber.Text
+            T(4) = txtRoutingNumber.Text
+            T(5) = txtBankName.Text
+            T(6) = txtBankAddress1.Text
+            T(7) = txtBankAddress2.Text
+            T(8) = txtBankCSZ.Text
+            T(9) = txtNote.Text
             ' A checked box is saved as 1 and an unchecked one as 0.
             T(10) = -CInt(chkActive.Checked)
 
@@ -115,16 +114,16 @@ Public Class frmAccounts
             lblDetails.Text = "You can't delete the default Account"
         Else
             ReDim T(10)
-            T(0) = Replace(txtName.Text, "'", "''")
-            T(1) = Replace(txtDescription.Text, "'", "''")
+            T(0) = txtName.Text
+            T(1) = txtDescription.Text
             T(2) = iTypes(cmbTypes.SelectedIndex)
-            T(3) = Replace(txtAccountNumber.Text, "'", "''")
-            T(4) = Replace(txtRoutingNumber.Text, "'", "''")
-            T(5) = Replace(txtBankName.Text, "'", "''")
-            T(6) = Replace(txtBankAddress1.Text, "'", "''")
-            T(7) = Replace(txtBankAddress2.Text, "'", "''")
-            T(8) = Replace(txtBankCSZ.Text, "'", "''")
-            T(9) = Replace(txtNote.Text, "'", "''")
+            T(3) = txtAccountNumber.Text
+            T(4) = txtRoutingNumber.Text
+            T(5) = txtBankName.Text
+            T(6) = txtBankAddress1.Text
+            T(7) = txtBankAddress2.Text
+            T(8) = txtBankCSZ.Text
+            T(9) = txtNote.Text
             T(10) = -CInt(chkActive.Checked)
 
             If UpdateAccount(AccID, T) Then
@@ -152,16 +151,16 @@ Public Class frmAccounts
             lblDetails.Text = "You can't delete the default Account"
         Else
             ReDim T(10)
-            T(0) = Replace(txtName.Text, "'", "''")
-            T(1) = Replace(txtDescription.Text, "'", "''")
+            T(0) = txtName.Text
+            T(1) = txtDescription.Text
             T(2) = iTypes(cmbTypes.SelectedIndex)
-            T(3) = Replace(txtAccountNumber.Text, "'", "''")
-            T(4) = Replace(txtRoutingNumber.Text, "'", "''")
-            T(5) = Replace(txtBankName.Text, "'", "''")
-            T(6) = Replace(txtBankAddress1.Text, "'", "''")
-            T(7) = Replace(txtBankAddress2.Text, "'", "''")
-            T(8) = Replace(txtBankCSZ.Text, "'", "''")
-            T(9) = Replace(txtNote.Text, "'", "''")
+            T(3) = txtAccountNumber.Text
+            T(4) = txtRoutingNumber.Text
+            T(5) = txtBankName.Text
+            T(6) = txtBankAddress1.Text
+            T(7) = txtBankAddress2.Text
+            T(8) = txtBankCSZ.Text
+            T(9) = txtNote.Text
             ' The flag saved is the opposite of the checkbox: an active account (1) is saved as 0
             ' and an inactive one as 1. The other fields are saved as they stand in the boxes.
             T(10) = -CInt(Not chkActive.Checked)

@@ -94,9 +94,8 @@ Public Class frmBatches
             lblDetails.Text = "Name error!"
         Else
             ReDim eInfo(9)
-            ' Doubling apostrophes lets the name sit inside a quoted SQL literal, so O'Neil
-            ' becomes O''Neil.
-            eInfo(0) = Replace(txtName.Text, "'", "''")
+            ' The name goes on as typed; InsertBatch escapes its quotes.
+            eInfo(0) = txtName.Text
             eInfo(1) = iCampaign(cmbCampaign.SelectedIndex)
             eInfo(2) = iCurrency(cmbCurrency.SelectedIndex)
             eInfo(3) = generate_payment_type()
@@ -130,7 +129,7 @@ Public Class frmBatches
                 lblDetails.Text = "You can't delete the default Batch"
             Else
                 ReDim eInfo(8)
-                eInfo(0) = Replace(txtName.Text, "'", "''")
+                eInfo(0) = txtName.Text
                 eInfo(1) = iCampaign(cmbCampaign.SelectedIndex)
                 eInfo(2) = iCurrency(cmbCurrency.SelectedIndex)
                 eInfo(3) = generate_payment_type()
@@ -161,7 +160,7 @@ Public Class frmBatches
                 lblDetails.Text = "You can't delete the default Batch"
             Else
                 ReDim eInfo(8)
-                eInfo(0) = Replace(txtName.Text, "'", "''")
+                eInfo(0) = txtName.Text
                 eInfo(1) = iCampaign(cmbCampaign.SelectedIndex)
                 eInfo(2) = iCurrency(cmbCurrency.SelectedIndex)
                 eInfo(3) = generate_payment_type()

@@ -64,11 +64,11 @@ Public Class frmCmp
         If txtName.Text = "" Then
             lblDetails.Text = "Name error!"
         Else
-            ' Each text has its single quotes doubled, so "Kid's Fund" is passed as "Kid''s Fund".
-            If InsertCmp(Replace(txtName.Text, "'", "''"), _
-                                 Replace(txtText1.Text, "'", "''"), _
-                                 Replace(txtText2.Text, "'", "''"), _
-                                 Replace(txtCID.Text, "'", "''"), -CShort(chkActive.Checked)) = True Then
+            ' The texts go on as typed; InsertCmp escapes their quotes.
+            If InsertCmp(txtName.Text, _
+                                 txtText1.Text, _
+                                 txtText2.Text, _
+                                 txtCID.Text, -CShort(chkActive.Checked)) = True Then
                 SetMode(1)
                 ' Set after SetMode(1), because ClearAll inside it blanks lblDetails.
                 lblDetails.Text = "Campaign Added"
@@ -87,10 +87,10 @@ Public Class frmCmp
         ElseIf CmpID = 1 And chkActive.Checked = False Then
             lblDetails.Text = "You can't delete the default campaign"
         Else
-            If UpdateCmp(CmpID, Replace(txtName.Text, "'", "''"), _
-                                 Replace(txtText1.Text, "'", "''"), _
-                                 Replace(txtText2.Text, "'", "''"), _
-                                 Replace(txtCID.Text, "'", "''"), -CShort(chkActive.Checked)) = True Then
+            If UpdateCmp(CmpID, txtName.Text, _
+                                 txtText1.Text, _
+                                 txtText2.Text, _
+                                 txtCID.Text, -CShort(chkActive.Checked)) = True Then
                 GetListOfCmp(lvCmp, -CShort(chkActive.Checked), CmpID)
                 SetMode(2)
                 lblDetails.Text = "Campaign Updated"
@@ -114,10 +114,10 @@ Public Class frmCmp
             ' Sends the opposite of the list filter. From the active list the flag becomes 0
             ' (retire), and from the retired list it becomes 1 (restore). The edited text fields
             ' are saved with it.
-            If UpdateCmp(CmpID, Replace(txtName.Text, "'", "''"), _
-                                 Replace(txtText1.Text, "'", "''"), _
-                                 Replace(txtText2.Text, "'", "''"), _
-                                 Replace(txtCID.Text, "'", "''"), -CShort(Not chkShowActive.Checked)) = True Then
+            If UpdateCmp(CmpID, txtName.Text, _
+                                 txtText1.Text, _
+                                 txtText2.Text, _
+                                 txtCID.Text, -CShort(Not chkShowActive.Checked)) = True Then
                 SetMode(1)
 
                 If chkShowActive.Checked Then

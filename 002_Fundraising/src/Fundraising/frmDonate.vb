@@ -270,8 +270,8 @@ Public Class frmDonate
             nStatus = cmbStatus.SelectedIndex
 
             ' This shifts the status by two. Pending (1) becomes Deleted (3), and Deleted (3) goes
-            ' back to Pending (1).
-            If nStatus > 2 Then
+            ' back to Pending (1); Successful (0) and Canceled (2) likewise.
+            If nStatus >= 2 Then
                 nStatus = nStatus - 2
             Else
                 nStatus = nStatus + 2
@@ -302,13 +302,13 @@ Public Class frmDonate
                               ) Then
 
                 SetMode(1)
-                If nStatus > 2 Then
+                If nStatus >= 2 Then
                     lblDetails.Text = "Donation Deleted"
                 Else
                     lblDetails.Text = "Donation Restored"
                 End If
             Else
-                If nStatus > 2 Then
+                If nStatus >= 2 Then
                     lblDetails.Text = "Delete Error"
                 Else
                     lblDetails.Text = "Restore Error"

@@ -19,10 +19,9 @@ Partial Public Class frmDonorDetails
             ' Type 0 removes the family member first and then the relation. Type 1 removes only
             ' the relation. Any other type deletes nothing but still refreshes the list.
             If iRelationType = 0 Then
-                ' Apostrophes are doubled (O'Neil becomes O''Neil) so the name can sit inside a
-                ' single-quoted literal for the member lookup.
-                sLastname = Replace(lvFamilyRelations.SelectedItems(0).SubItems(2).Text, "'", "''")
-                sFirstname = Replace(lvFamilyRelations.SelectedItems(0).SubItems(3).Text, "'", "''")
+                ' The names go to the member lookup as shown; GetFamilyMemberId escapes them.
+                sLastname = lvFamilyRelations.SelectedItems(0).SubItems(2).Text
+                sFirstname = lvFamilyRelations.SelectedItems(0).SubItems(3).Text
                 If DeleteFamilyMember(GetFamilyMemberId(sLastname, sFirstname, DonorID)) Then
                     ' This runs only after the member was deleted. If it fails, the member is
                     ' already gone.

@@ -64,10 +64,9 @@ Public Class frmDonorGroups
             lblDetails.Text = "Name error!"
         Else
             ReDim sFields(2)
-            ' Single quotes are doubled before the text is passed on, as in every write on this
-            ' form.
-            sFields(0) = Replace(txtName.Text, "'", "''")
-            sFields(1) = Replace(txtDetails.Text, "'", "''")
+            ' The texts go on as typed; InsertDonorGroup escapes their quotes.
+            sFields(0) = txtName.Text
+            sFields(1) = txtDetails.Text
             ' CInt(True) is -1, so the stored flag is 1 or 0.
             sFields(2) = -CInt(chkActive.Checked)
             If InsertDonorGroup(sFields) = True Then
@@ -86,7 +85,7 @@ Public Class frmDonorGroups
         If txtName.Text = "" Then
             lblDetails.Text = "Name error!"
         Else
-            If UpdateDonorGroup(GroupID, Replace(txtName.Text, "'", "''"), Replace(txtDetails.Text, "'", "''"), -chkActive.Checked) = True Then
+            If UpdateDonorGroup(GroupID, txtName.Text, txtDetails.Text, -chkActive.Checked) = True Then
                 ' SetMode(2) does not reload the group list, so it is refreshed here first.
                 GetListOfDonorGroups(lvDonorGroups, -chkDeleted.Checked, GroupID)
                 SetMode(2)
@@ -105,7 +104,7 @@ Public Class frmDonorGroups
         Else
             ' This argument takes the active flag, as at the Update call. With the active list
             ' shown it writes 0 (delete); with the deleted list shown it writes 1 (restore).
-            If UpdateDonorGroup(GroupID, Replace(txtName.Text, "'", "''"), Replace(txtDetails.Text, "'", "''"), -Not chkDeleted.Checked) = True Then
+            If UpdateDonorGroup(GroupID, txtName.Text, txtDetails.Text, -Not chkDeleted.Checked) = True Then
                 SetMode(1)
                 If chkDeleted.Checked = True Then
                     ' Set after SetMode(1) for the same reason: ClearAll would blank it.

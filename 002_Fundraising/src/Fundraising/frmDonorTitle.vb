@@ -55,8 +55,8 @@ Public Class frmDonorTitle
             Exit Sub
         End If
 
-        ' Single quotes are doubled before the name is passed on, e.g. O'Neil becomes O''Neil.
-        Params(0) = Replace(txtName.Text, "'", "''")
+        ' The name goes on as typed; InsertDonorTitle escapes its quotes.
+        Params(0) = txtName.Text
         Params(1) = -CInt(chkActive.Checked)
 
         'Insert the new donor title into the database
@@ -87,7 +87,7 @@ Public Class frmDonorTitle
             Exit Sub
         End If
 
-        If UpdateDonorTitle(TitleID, Replace(txtName.Text, "'", "''"), CShort(-CInt(chkActive.Checked))) = True Then
+        If UpdateDonorTitle(TitleID, txtName.Text, CShort(-CInt(chkActive.Checked))) = True Then
             Call GetListOfDonorTitles(lvDonorTitles, CShort(-CInt(chkDeleted.Checked)), TitleID)
             Call SetMode(2)
             lblDetails.Text = "Donor Title Updated"
@@ -118,7 +118,7 @@ Public Class frmDonorTitle
 
         ' The stored flag is the inverse of the filter: 0 deactivates while showing only active
         ' titles, 1 restores.
-        If UpdateDonorTitle(TitleID, Replace(txtName.Text, "'", "''"), CShort(-CInt(Not chkDeleted.Checked))) = True Then
+        If UpdateDonorTitle(TitleID, txtName.Text, CShort(-CInt(Not chkDeleted.Checked))) = True Then
             Call SetMode(1)
             If chkDeleted.Checked = True Then
                 lblDetails.Text = "Donor Title Deleted"

@@ -268,11 +268,11 @@ Public Class frmFamilyRelationNew
                     ' here, so the Hebrew fields sit at 25–29. In the update array below there is
                     ' no DonorID and they sit at 24–28.
                     valuesMember( _
-                        0) = Replace(txtFirstName.Text, "'", "''")
+                        0) = txtFirstName.Text
                     valuesMember( _
-                        1) = Replace(txtMI.Text, "'", "''")
+                        1) = txtMI.Text
                     valuesMember( _
-                        2) = Replace(txtLastName.Text, "'", "''")
+                        2) = txtLastName.Text
                     valuesMember( _
                         3) = cmbTitle.SelectedIndex
                     valuesMember( _
@@ -286,56 +286,56 @@ Public Class frmFamilyRelationNew
                     valuesMember( _
                         7) = cmbMaritalStatus.SelectedIndex
                     valuesMember( _
-                        8) = Replace(txtJob.Text, "'", "''")
+                        8) = txtJob.Text
                     valuesMember( _
-                        9) = Replace(txtCompany.Text, "'", "''")
+                        9) = txtCompany.Text
                     valuesMember( _
-                        10) = Replace(txtSSN.Text, "'", "''")
+                        10) = txtSSN.Text
                     valuesMember( _
-                        11) = Replace(txtPhoneHome.Text, "'", "''")
+                        11) = txtPhoneHome.Text
                     valuesMember( _
-                        12) = Replace(txtPhoneWork.Text, "'", "''")
+                        12) = txtPhoneWork.Text
                     valuesMember( _
-                        13) = Replace(txtPhoneMobile.Text, "'", "''")
+                        13) = txtPhoneMobile.Text
                     valuesMember( _
-                        14) = Replace(txtEmail.Text, "'", "''")
+                        14) = txtEmail.Text
                     valuesMember( _
-                        15) = Replace(txtAddress1.Text, "'", "''")
+                        15) = txtAddress1.Text
                     valuesMember( _
-                        16) = Replace(txtAddress2.Text, "'", "''")
+                        16) = txtAddress2.Text
                     ' CInt(True) is -1 in VB, so the negation stores 1 for checked and 0 for
                     ' unchecked.
                     valuesMember( _
                         17) = -CInt(chkBadAddress.Checked)
                     valuesMember( _
-                        18) = Replace(txtCity.Text, "'", "''")
+                        18) = txtCity.Text
                     valuesMember( _
-                        19) = Replace(txtState.Text, "'", "''")
+                        19) = txtState.Text
                     valuesMember( _
-                        20) = Replace(txtZip.Text, "'", "''")
+                        20) = txtZip.Text
                     valuesMember( _
-                        21) = Replace(txtCountry.Text, "'", "''")
+                        21) = txtCountry.Text
                     valuesMember( _
-                        22) = Replace(txtMisc.Text, "'", "''")
+                        22) = txtMisc.Text
                     valuesMember( _
-                        23) = Replace(txtNickname.Text, "'", "''")
+                        23) = txtNickname.Text
                     valuesMember( _
                         24) = DonorID
                     'details for the hebrew names
                     valuesMember( _
-                        25) = Replace(txtHFirstName.Text, "'", "''")
+                        25) = txtHFirstName.Text
                     valuesMember( _
-                        26) = Replace(txtHMI.Text, "'", "''")
+                        26) = txtHMI.Text
                     valuesMember( _
-                        27) = Replace(txtHLastname.Text, "'", "''")
+                        27) = txtHLastname.Text
                     valuesMember( _
-                        28) = Replace(txtHNickname.Text, "'", "''")
+                        28) = txtHNickname.Text
                     valuesMember( _
-                        29) = Replace(txtHBirthDate.Text, "'", "''")
+                        29) = txtHBirthDate.Text
 
                     If InsertFamilyMember(valuesMember) Then
                         'The member is added get the id
-                        SelectedDonor = GetFamilyMemberId(Replace(txtFirstName.Text, "'", "''"), Replace(txtLastName.Text, "'", "''"), DonorID)
+                        SelectedDonor = GetFamilyMemberId(txtFirstName.Text, txtLastName.Text, DonorID)
                         'we insert the relation
                         Dim values2(3) As Object
                         values2(0) = SelectedType
@@ -387,11 +387,11 @@ Public Class frmFamilyRelationNew
             ' UpdateFamilyMember reads.
             Dim values(28) As Object
             values( _
-                0) = Replace(txtFirstName.Text, "'", "''")
+                0) = txtFirstName.Text
             values( _
-                1) = Replace(txtMI.Text, "'", "''")
+                1) = txtMI.Text
             values( _
-                2) = Replace(txtLastName.Text, "'", "''")
+                2) = txtLastName.Text
             values( _
                 3) = cmbTitle.SelectedIndex
             values( _
@@ -403,48 +403,48 @@ Public Class frmFamilyRelationNew
             values( _
                 7) = cmbMaritalStatus.SelectedIndex
             values( _
-                8) = Replace(txtJob.Text, "'", "''")
+                8) = txtJob.Text
             values( _
-                9) = Replace(txtCompany.Text, "'", "''")
+                9) = txtCompany.Text
             values( _
-                10) = Replace(txtSSN.Text, "'", "''")
+                10) = txtSSN.Text
             values( _
-                11) = Replace(txtPhoneHome.Text, "'", "''")
+                11) = txtPhoneHome.Text
             values( _
-                12) = Replace(txtPhoneWork.Text, "'", "''")
+                12) = txtPhoneWork.Text
             values( _
-                13) = Replace(txtPhoneMobile.Text, "'", "''")
+                13) = txtPhoneMobile.Text
             values( _
-                14) = Replace(txtEmail.Text, "'", "''")
+                14) = txtEmail.Text
             values( _
-                15) = Replace(txtAddress1.Text, "'", "''")
+                15) = txtAddress1.Text
             values( _
-                16) = Replace(txtAddress2.Text, "'", "''")
+                16) = txtAddress2.Text
             values( _
                 17) = -CInt(chkBadAddress.Checked)
             values( _
-                18) = Replace(txtCity.Text, "'", "''")
+                18) = txtCity.Text
             values( _
-                19) = Replace(txtState.Text, "'", "''")
+                19) = txtState.Text
             values( _
-                20) = Replace(txtZip.Text, "'", "''")
+                20) = txtZip.Text
             values( _
-                21) = Replace(txtCountry.Text, "'", "''")
+                21) = txtCountry.Text
             values( _
-                22) = Replace(txtMisc.Text, "'", "''")
+                22) = txtMisc.Text
             values( _
-                23) = Replace(txtNickname.Text, "'", "''")
+                23) = txtNickname.Text
 
             'hebrew fields
             values( _
-                24) = Replace(txtHFirstName.Text, "'", "''")
+                24) = txtHFirstName.Text
             values( _
-                25) = Replace(txtHMI.Text, "'", "''")
+                25) = txtHMI.Text
             values( _
-                26) = Replace(txtHLastname.Text, "'", "''")
+                26) = txtHLastname.Text
             values( _
-                27) = Replace(txtHNickname.Text, "'", "''")
-            values(28) = Replace(txtHBirthDate.Text, "'", "''")
+                27) = txtHNickname.Text
+            values(28) = txtHBirthDate.Text
 
             If UpdateFamilyMember(SelectedMember, values) Then
 
@@ -505,7 +505,7 @@ Public Class frmFamilyRelationNew
                 lblDetails.Text = "Please enter Last Name"
             ElseIf InStr(txtLastName.Text, "_") Or InStr(txtLastName.Text, "%") Then
                 lblDetails.Text = "Please enter Last Name correctly"
-            ElseIf DonorExists(Replace(txtFirstName.Text, "'", "''"), Replace(txtLastName.Text, "'", "''")) Then
+            ElseIf DonorExists(txtFirstName.Text, txtLastName.Text) Then
                 lblDetails.Text = "The Donor already exists"
             Else
                 ' 40 slots (0–39), laid out differently from the family-member arrays: Misc moves
@@ -513,11 +513,11 @@ Public Class frmFamilyRelationNew
                 ' InsertDonor reads.
                 Dim valuesDonor(39) As Object
                 valuesDonor( _
-                    0) = Replace(txtFirstName.Text, "'", "''")
+                    0) = txtFirstName.Text
                 valuesDonor( _
-                    1) = Replace(txtMI.Text, "'", "''")
+                    1) = txtMI.Text
                 valuesDonor( _
-                    2) = Replace(txtLastName.Text, "'", "''")
+                    2) = txtLastName.Text
                 valuesDonor( _
                     3) = cmbTitle.SelectedIndex
                 valuesDonor( _
@@ -529,33 +529,33 @@ Public Class frmFamilyRelationNew
                 valuesDonor( _
                     7) = cmbMaritalStatus.SelectedIndex
                 valuesDonor( _
-                    8) = Replace(txtJob.Text, "'", "''")
+                    8) = txtJob.Text
                 valuesDonor( _
-                    9) = Replace(txtCompany.Text, "'", "''")
+                    9) = txtCompany.Text
                 valuesDonor( _
-                    10) = Replace(txtSSN.Text, "'", "''")
+                    10) = txtSSN.Text
                 valuesDonor( _
-                    11) = Replace(txtPhoneHome.Text, "'", "''")
+                    11) = txtPhoneHome.Text
                 valuesDonor( _
-                    12) = Replace(txtPhoneWork.Text, "'", "''")
+                    12) = txtPhoneWork.Text
                 valuesDonor( _
-                    13) = Replace(txtPhoneMobile.Text, "'", "''")
+                    13) = txtPhoneMobile.Text
                 valuesDonor( _
-                    14) = Replace(txtEmail.Text, "'", "''")
+                    14) = txtEmail.Text
                 valuesDonor( _
-                    15) = Replace(txtAddress1.Text, "'", "''")
+                    15) = txtAddress1.Text
                 valuesDonor( _
-                    16) = Replace(txtAddress2.Text, "'", "''")
+                    16) = txtAddress2.Text
                 valuesDonor( _
                     17) = -CInt(chkBadAddress.Checked)
                 valuesDonor( _
-                    18) = Replace(txtCity.Text, "'", "''")
+                    18) = txtCity.Text
                 valuesDonor( _
-                    19) = Replace(txtState.Text, "'", "''")
+                    19) = txtState.Text
                 valuesDonor( _
-                    20) = Replace(txtZip.Text, "'", "''")
+                    20) = txtZip.Text
                 valuesDonor( _
-                    21) = Replace(txtCountry.Text, "'", "''")
+                    21) = txtCountry.Text
                 ' Slots 22–25 stamp the current date and optUserID twice. Slots 27 and 29–34 are
                 ' fixed values.
                 valuesDonor( _
@@ -567,11 +567,11 @@ Public Class frmFamilyRelationNew
                 valuesDonor( _
                     25) = optUserID
                 valuesDonor( _
-                    26) = Replace(txtMisc.Text, "'", "''")
+                    26) = txtMisc.Text
                 valuesDonor( _
                     27) = 1
                 valuesDonor( _
-                    28) = Replace(txtNickname.Text, "'", "''")
+                    28) = txtNickname.Text
                 valuesDonor( _
                     29) = 0
                 valuesDonor( _
@@ -586,20 +586,20 @@ Public Class frmFamilyRelationNew
                     34) = ""
 
                 valuesDonor( _
-                    35) = Replace(txtHFirstName.Text, "'", "''")
+                    35) = txtHFirstName.Text
                 valuesDonor( _
-                    36) = Replace(txtHMI.Text, "'", "''")
+                    36) = txtHMI.Text
                 valuesDonor( _
-                    37) = Replace(txtHLastname.Text, "'", "''")
+                    37) = txtHLastname.Text
                 valuesDonor( _
-                    38) = Replace(txtHNickname.Text, "'", "''")
+                    38) = txtHNickname.Text
                 valuesDonor( _
-                    39) = Replace(txtHBirthDate.Text, "'", "''")
+                    39) = txtHBirthDate.Text
 
 
                 If InsertDonor(valuesDonor) Then
                     'The donor is added get the id
-                    SelectedMember = GetDonorId(Replace(txtFirstName.Text, "'", "''"), Replace(txtLastName.Text, "'", "''"))
+                    SelectedMember = GetDonorId(txtFirstName.Text, txtLastName.Text)
                     'we insert the relation
                     Dim values(3) As Object
                     values(0) = SelectedType

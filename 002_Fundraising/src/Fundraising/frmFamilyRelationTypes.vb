@@ -49,7 +49,7 @@ Public Class frmFamilyRelationTypes
             lblDetails.Text = "Name error!"
         Else
             Dim args(1) As Object
-            args(0) = Replace(txtName.Text, "'", "''")
+            args(0) = txtName.Text
             args(1) = -CInt(chkActive.Checked)
             If InsertFamilyRelationTypes(args) = True Then
                 ' SetMode(1) clears lblDetails, so the result message must be set after it.
@@ -67,7 +67,7 @@ Public Class frmFamilyRelationTypes
         If txtName.Text = "" Then
             lblDetails.Text = "Name error!"
         Else
-            If UpdateFamilyRelationTypes(FamilyRelationTypeID, Replace(txtName.Text, "'", "''"), -CShort(chkActive.Checked)) = True Then
+            If UpdateFamilyRelationTypes(FamilyRelationTypeID, txtName.Text, -CShort(chkActive.Checked)) = True Then
                 GetListOfFamilyRelationTypes(lvFamilyRelations, -CShort(chkDeleted.Checked), FamilyRelationTypeID)
                 ' Mode 2 keeps the edited type in the fields instead of clearing them.
                 SetMode(2)
@@ -86,7 +86,7 @@ Public Class frmFamilyRelationTypes
         Else
             ' Delete and Restore reuse the third argument that Update fills from chkActive: 0
             ' while the filter shows active types, 1 while it shows deleted ones.
-            If UpdateFamilyRelationTypes(FamilyRelationTypeID, Replace(txtName.Text, "'", "''"), -CShort(Not chkDeleted.Checked)) = True Then
+            If UpdateFamilyRelationTypes(FamilyRelationTypeID, txtName.Text, -CShort(Not chkDeleted.Checked)) = True Then
                 SetMode(1)
                 If chkDeleted.Checked = True Then
                     lblDetails.Text = "Family Relation Type Deleted"

@@ -118,7 +118,7 @@ Partial Public Class frmJournalDetails
                                 txtValue.Text, _
                                 Format(CDate(cmbDate.Text), DateFormat), _
                                 iPages(cmbPage.SelectedIndex), _
-                                -CInt(chkActive.Checked), Replace(txtMisc.Text, "'", "''")) Then
+                                -CInt(chkActive.Checked), txtMisc.Text) Then
                 lblDetails.Text = "Journal Updated"
             Else
                 lblDetails.Text = "Update Error!"
@@ -131,7 +131,7 @@ Partial Public Class frmJournalDetails
                                 txtValue.Text, _
                                 Format(CDate(cmbDate.Text), DateFormat), _
                                 iPages(cmbPage.SelectedIndex), _
-                                -CInt(chkActive.Checked), Replace(txtMisc.Text, "'", "''")) Then
+                                -CInt(chkActive.Checked), txtMisc.Text) Then
                 lblDetails.Text = "Journal Added"
                 Button3.Text = "Update"
                 Button4.Enabled = True
@@ -195,7 +195,7 @@ Partial Public Class frmJournalDetails
                 If txtHonoreeLastName.Text = "" Then
                     lblDetails.Text = "Please enter Honoree Last Name!"
                 Else
-                    If modDatabase.InsertJournalHonoree(Replace(txtHonoreeFirstName.Text, "'", "''"), Replace(txtHonoreeLastName.Text, "'", "''"), JournalID) Then
+                    If modDatabase.InsertJournalHonoree(txtHonoreeFirstName.Text, txtHonoreeLastName.Text, JournalID) Then
                         lblDetails.Text = "Honoree Added!"
                         Call GetListOfJournalHonorees(lvHonorees, JournalID)
                     Else

@@ -68,11 +68,11 @@ Public Class frmJournalPageTypes
         lblDetails.Text = "Name error!"
       Else
         Dim arrFieldsToInsert(3)
-        ' Single quotes are doubled so the text can sit inside a quoted SQL literal. The price is
+        ' The texts go on as typed (InsertJournalPageType escapes their quotes). The price is
         ' not quoted; it only passes once IsNumeric accepts it.
-        arrFieldsToInsert(0) = Replace(txtName.Text, "'", "''")
+        arrFieldsToInsert(0) = txtName.Text
         arrFieldsToInsert(1) = txtPrice.Text
-        arrFieldsToInsert(2) = Replace(txtCID.Text, "'", "''")
+        arrFieldsToInsert(2) = txtCID.Text
         arrFieldsToInsert(3) = -1 * chkActive.Checked
 
         If InsertJournalPageType(arrFieldsToInsert) Then
@@ -106,7 +106,7 @@ Public Class frmJournalPageTypes
       ElseIf TypeID = 1 And chkActive.Checked = False Then
         lblDetails.Text = "You can't delete the default Journal Page Type"
       Else
-        If UpdateJournalPageType(TypeID, Replace(txtName.Text, "'", "''"), txtPrice.Text, Replace(txtCID.Text, "'", "''"), -1 * chkActive.Checked) Then
+        If UpdateJournalPageType(TypeID, txtName.Text, txtPrice.Text, txtCID.Text, -1 * chkActive.Checked) Then
           ' The list reloads with TypeID rather than -1 before staying in mode 2.
           Call GetListOfJournalPageTypes(lvTypes, -1 * chkDeleted.Checked, TypeID)
           SetMode(2)
@@ -141,7 +141,7 @@ Public Class frmJournalPageTypes
       Else
         ' VB's True is -1, so this stores 0 when showing only active types (Delete) and 1 when
         ' showing all (Restore). The caption set in SetMode follows the same flag.
-        If UpdateJournalPageType(TypeID, Replace(txtName.Text, "'", "''"), txtPrice.Text, Replace(txtCID.Text, "'", "''"), -1 * Not chkDeleted.Checked) Then
+        If UpdateJournalPageType(TypeID, txtName.Text, txtPrice.Text, txtCID.Text, -1 * Not chkDeleted.Checked) Then
           SetMode(1)
           If chkDeleted.Checked = True Then
             lblDetails.Text = "Journal Page Type Deleted"

@@ -71,7 +71,7 @@ Public Class frmOccasions
             myArgs(0) = DonorID
             myArgs(1) = Format(CDate(cmbDate.Text), DateFormat)
             myArgs(2) = iOccasionsTypes(cmbType.SelectedIndex)
-            myArgs(3) = Replace(txtDetails.Text, "'", "''")
+            myArgs(3) = txtDetails.Text
             myArgs(4) = optUserID
             myArgs(5) = Format(Date.Now, DateFormat)
             myArgs(6) = optUserID
@@ -94,7 +94,7 @@ Public Class frmOccasions
             myArgs(0) = OccasionsID
             myArgs(1) = Format(CDate(cmbDate.Text), DateFormat)
             myArgs(2) = iOccasionsTypes(cmbType.SelectedIndex)
-            myArgs(3) = Replace(txtDetails.Text, "'", "''")
+            myArgs(3) = txtDetails.Text
             ' Keeps the original creator and creation date, taken from the labels get_cc_details
             ' filled.
             myArgs(4) = lblAddedUser.Tag

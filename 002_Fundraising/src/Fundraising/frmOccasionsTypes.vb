@@ -66,8 +66,8 @@ Public Class frmOccasionsTypes
             GoTo EventExitSub
         End If
         Dim stTemp(2) As Object
-        ' Single quotes are doubled before passing on, so Mother's Day becomes Mother''s Day.
-        stTemp(0) = Replace(txtName.Text, "'", "''")
+        ' The name goes on as typed; InsertOccasionsTypes escapes its quotes.
+        stTemp(0) = txtName.Text
         stTemp(1) = Me.Set_Occasion_Types()
         stTemp(2) = -CInt(chkActive.Checked)
 
@@ -92,7 +92,7 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        If UpdateOccasionsTypes(OccasionTypeID, Replace(txtName.Text, "'", "''"), Me.Set_Occasion_Types, -CShort(chkActive.Checked)) = True Then
+        If UpdateOccasionsTypes(OccasionTypeID, txtName.Text, Me.Set_Occasion_Types, -CShort(chkActive.Checked)) = True Then
             Call GetListOfOccasionsTypes(lvOccasionTypes, -CShort(chkDeleted.Checked), OccasionTypeID)
             ' Mode 2 keeps the fields filled so the same type can be edited again.
             SetMode(2)
@@ -115,7 +115,7 @@ EventExitSub:
 
         ' The active flag is derived from the view: active-only gives Not True = 0 (delete), the
         ' full view gives 1 (restore). Name and frequency are resent from the fields.
-        If UpdateOccasionsTypes(OccasionTypeID, Replace(txtName.Text, "'", "''"), Me.Set_Occasion_Types, -CShort(Not chkDeleted.Checked)) = True Then
+        If UpdateOccasionsTypes(OccasionTypeID, txtName.Text, Me.Set_Occasion_Types, -CShort(Not chkDeleted.Checked)) = True Then
             SetMode(1)
             If chkDeleted.Checked = True Then
                 lblDetails.Text = "Occasion Type Deleted"

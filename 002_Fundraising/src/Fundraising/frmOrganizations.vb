@@ -67,13 +67,12 @@ Public Class frmOrganizations
         If txtName.Text = "" Then
             lblDetails.Text = "Name error!"
         Else
-            ' Each single quote is doubled before the text is passed on, so O'Neil is sent as
-            ' O''Neil. -CInt(True) gives 1 and -CInt(False) gives 0, so the active flag goes out
-            ' as 1 or 0.
-            If InsertOrganization(Replace(txtName.Text, "'", "''"), Replace(txtDetails.Text, "'", "''"), Replace(txtAddress1.Text, "'", "''"), _
-                                    Replace(txtAddress2.Text, "'", "''"), Replace(txtCity.Text, "'", "''"), Replace(txtState.Text, "'", "''"), _
-                                    Replace(txtZip.Text, "'", "''"), Replace(txtCountry.Text, "'", "''"), Replace(txtPhone.Text, "'", "''"), _
-                                    Replace(txtFax.Text, "'", "''"), Replace(txtEmail.Text, "'", "''"), Replace(txtCID.Text, "'", "''"), -CInt(chkActive.Checked)) = True Then
+            ' The texts go on as typed (InsertOrganization escapes their quotes). -CInt(True)
+            ' gives 1 and -CInt(False) gives 0, so the active flag goes out as 1 or 0.
+            If InsertOrganization(txtName.Text, txtDetails.Text, txtAddress1.Text, _
+                                    txtAddress2.Text, txtCity.Text, txtState.Text, _
+                                    txtZip.Text, txtCountry.Text, txtPhone.Text, _
+                                    txtFax.Text, txtEmail.Text, txtCID.Text, -CInt(chkActive.Checked)) = True Then
                 SetMode(1)
                 lblDetails.Text = "Organization Added"
             Else
@@ -93,10 +92,10 @@ Public Class frmOrganizations
             If OrgID = 1 And chkActive.Checked = False Then
                 lblDetails.Text = "You can't delete the default organization"
             Else
-                If UpdateOrganization(OrgID, Replace(txtName.Text, "'", "''"), Replace(txtDetails.Text, "'", "''"), Replace(txtAddress1.Text, "'", "''"), _
-                                    Replace(txtAddress2.Text, "'", "''"), Replace(txtCity.Text, "'", "''"), Replace(txtState.Text, "'", "''"), _
-                                    Replace(txtZip.Text, "'", "''"), Replace(txtCountry.Text, "'", "''"), Replace(txtPhone.Text, "'", "''"), _
-                                    Replace(txtFax.Text, "'", "''"), Replace(txtEmail.Text, "'", "''"), Replace(txtCID.Text, "'", "''"), -CInt(chkActive.Checked)) = True Then
+                If UpdateOrganization(OrgID, txtName.Text, txtDetails.Text, txtAddress1.Text, _
+                                    txtAddress2.Text, txtCity.Text, txtState.Text, _
+                                    txtZip.Text, txtCountry.Text, txtPhone.Text, _
+                                    txtFax.Text, txtEmail.Text, txtCID.Text, -CInt(chkActive.Checked)) = True Then
                     ' The list is reloaded for the record's new active state, so the edited row
                     ' stays listed even if it moved between active and inactive.
                     Call GetListOfOrganizations(lvOrg, -CShort(chkActive.Checked), OrgID)
@@ -122,10 +121,10 @@ Public Class frmOrganizations
                 ' Delete and restore are the same update with the active flag inverted. A checked
                 ' record is written with 0 and an unchecked one with 1. Any edits made to the
                 ' other fields are saved along with it.
-                If UpdateOrganization(OrgID, Replace(txtName.Text, "'", "''"), Replace(txtDetails.Text, "'", "''"), Replace(txtAddress1.Text, "'", "''"), _
-                                    Replace(txtAddress2.Text, "'", "''"), Replace(txtCity.Text, "'", "''"), Replace(txtState.Text, "'", "''"), _
-                                    Replace(txtZip.Text, "'", "''"), Replace(txtCountry.Text, "'", "''"), Replace(txtPhone.Text, "'", "''"), _
-                                    Replace(txtFax.Text, "'", "''"), Replace(txtEmail.Text, "'", "''"), Replace(txtCID.Text, "'", "''"), -CInt(Not chkActive.Checked)) = True Then
+                If UpdateOrganization(OrgID, txtName.Text, txtDetails.Text, txtAddress1.Text, _
+                                    txtAddress2.Text, txtCity.Text, txtState.Text, _
+                                    txtZip.Text, txtCountry.Text, txtPhone.Text, _
+                                    txtFax.Text, txtEmail.Text, txtCID.Text, -CInt(Not chkActive.Checked)) = True Then
                     SetMode(1)
                     If chkShowActive.Checked Then
                         lblDetails.Text = "Campaign Deleted"

@@ -119,7 +119,7 @@ Public Class frmPledge
             Button4.Enabled = True
             Button3.Enabled = True
         End If
-        If cmbStatus.SelectedIndex = 2 Then
+        If cmbStatus.SelectedIndex = 4 Then
             Button4.Text = "Restore"
         Else
             Button4.Text = "Delete"
@@ -330,8 +330,8 @@ Public Class frmPledge
         Me.Cursor = Cursors.WaitCursor
         If good_to_go() Then
             ' 4 is the position of "Deleted" in cmbStatus, so the row is kept and saved with that
-            ' status.
-            intStatus = 4
+            ' status; a deleted pledge is restored as Active (0).
+            If cmbStatus.SelectedIndex = 4 Then intStatus = 0 Else intStatus = 4
             If modDatabase.UpdatePledges(PledgeID, New Object() {iCampaign(cmbCampaign.SelectedIndex), _
                 iDonor(cmbDonor.SelectedIndex), Format(CDate(cmbDate.Text), DateFormat), txtValue.Text, _
                 iCurrency(cmbCurrency.SelectedIndex), txtPayments.Text, txtPaid.Text, _
@@ -340,13 +340,13 @@ Public Class frmPledge
                 -CInt(chkPledgeOverdue.Checked), iPledgeOverdue(cbPledgeOverdue.SelectedIndex), _
                 txtPledgeOverdue.Text, -CInt(chkRenew.Checked), cmbOverDueReminder.SelectedIndex, idJournal}) Then
                 Call SetMode(1)
-                If intStatus = 2 Then
+                If intStatus = 4 Then
                     lblDetails.Text = "Pledge Deleted"
                 Else
                     lblDetails.Text = "Pledge Restored"
                 End If
             Else
-                If intStatus = 2 Then
+                If intStatus = 4 Then
                     lblDetails.Text = "Deleted Error"
                 Else
                     lblDetails.Text = "Restore Error"
@@ -373,7 +373,7 @@ Public Class frmPledge
                 lblDetails.Text = ""
                 cmbDonor.Text = dsDetails.Tables(0).Rows(0).Item("FirstName") & " " & dsDetails.Tables(0).Rows(0).Item("LastName")
                 cmbCampaign.Text = dsDetails.Tables(0).Rows(0).Item("CmpName")
-                cmbDate.Text = Format(CDate(dsDetails.Tables(0).Rows(0).Item("aDate")), DateFormat)
+                cmbDate.Text = CDate(dsDetails.Tables(0).Rows(0).Item("aDate"))
                 txtValue.Text = dsDetails.Tables(0).Rows(0).Item("Value")
                 cmbCurrency.Text = dsDetails.Tables(0).Rows(0).Item("CurrencyName")
                 txtPayments.Text = dsDetails.Tables(0).Rows(0).Item("Payments")

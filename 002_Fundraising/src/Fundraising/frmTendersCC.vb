@@ -56,15 +56,15 @@ Public Class frmTendersCC
             ElseIf InStr(txtCvv.Text, "_") Or InStr(txtCvv.Text, "%") Then
                 lblDetails.Text = "Please enter CVV correctly"
                 Exit Sub
-            ElseIf TendersCCExists(Replace(txtCCNo.Text, "'", "''")) Then
+            ElseIf TendersCCExists(txtCCNo.Text) Then
                 lblDetails.Text = "Credit Card already entered!"
                 Exit Sub
             End If
-            If InsertTendersCC(DonorID, Replace(txtHoldersName.Text, "'", "''"), Replace(txtCCNo.Text, "'", "''"), Format(CDate(cmbExpDate.Text), DateFormat), Replace(txtCvv.Text, "'", "''"), cmbCType.SelectedIndex, Replace(txtBillingAddress.Text, "'", "''"), -CInt(chkActive.Checked)) Then
+            If InsertTendersCC(DonorID, txtHoldersName.Text, txtCCNo.Text, Format(CDate(cmbExpDate.Text), DateFormat), txtCvv.Text, cmbCType.SelectedIndex, txtBillingAddress.Text, -CInt(chkActive.Checked)) Then
                 lblDetails.Text = "Credit Card Added"
                 Button2.Text = "Update"
                 Button3.Enabled = True
-                CCID = TendersCCId(Replace(txtCCNo.Text, "'", "''"))
+                CCID = TendersCCId(txtCCNo.Text)
             Else
                 lblDetails.Text = "Add Error!"
             End If
@@ -88,7 +88,7 @@ Public Class frmTendersCC
                 lblDetails.Text = "Please enter CVV correctly"
                 Exit Sub
             End If
-            If UpdateTendersCC(CCID, Replace(txtHoldersName.Text, "'", "''"), Replace(txtCCNo.Text, "'", "''"), Format(CDate(cmbExpDate.Text), DateFormat), Replace(txtCvv.Text, "'", "''"), cmbCType.SelectedIndex, Replace(txtBillingAddress.Text, "'", "''"), -CInt(chkActive.Checked)) Then
+            If UpdateTendersCC(CCID, txtHoldersName.Text, txtCCNo.Text, Format(CDate(cmbExpDate.Text), DateFormat), txtCvv.Text, cmbCType.SelectedIndex, txtBillingAddress.Text, -CInt(chkActive.Checked)) Then
                 lblDetails.Text = "Credit Card Updated"
                 If chkActive.Checked Then Button3.Text = "Delete" Else Button3.Text = "Restore"
             Else

@@ -135,9 +135,9 @@ Partial Public Class frmTickets
 
         If Button2.Text = "Reply" Then
             Dim strExistUsers As String
-            strExistUsers = Replace(cmbMailUsers.Text, "'", "''")
+            strExistUsers = cmbMailUsers.Text
             Dim strExistSubject As String
-            strExistSubject = Replace(txtMailSubject.Text, "'", "''")
+            strExistSubject = txtMailSubject.Text
 
             SetMode(1)
 
@@ -156,7 +156,7 @@ Partial Public Class frmTickets
             Else
                 If InsertTicket(0, _
                                 Format(Today, DateFormat), iUsers(cmbMailUsers.SelectedIndex), usrID, _
-                                Replace(txtMailSubject.Text, "'", "''"), Replace(txtMailBody.Text, "'", "''")) Then
+                                txtMailSubject.Text, txtMailBody.Text) Then
 
                     SetMode(1)
 
@@ -168,7 +168,7 @@ Partial Public Class frmTickets
         Else
             If InsertTicket(1, _
                             Format(Today, DateFormat), usrID, usrID, _
-                            Replace(txtNotesTitle.Text, "'", "''"), Replace(txtNotesBody.Text, "'", "''")) Then
+                            txtNotesTitle.Text, txtNotesBody.Text) Then
 
                 SetMode(1)
 
@@ -187,7 +187,7 @@ Partial Public Class frmTickets
         If rb2.Checked Then
             If UpdateTicket(TicketID, 1, _
                             Format(Today, DateFormat), usrID, usrID, _
-                            Replace(txtNotesTitle.Text, "'", "''"), Replace(txtNotesBody.Text, "'", "''")) Then
+                            txtNotesTitle.Text, txtNotesBody.Text) Then
 
                 SetMode(1)
 

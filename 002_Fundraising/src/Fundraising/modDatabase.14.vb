@@ -222,8 +222,9 @@ ErrorHandler:
                 ValueNewPledges = pledgesDS.Tables("Pledges").Rows(i)("Payments") - 1
                 ' With Payments 1, the result is 0 and the last instalment is not renewed. With
                 ' Payments 3, the new pledge gets 2. With Payments 0, the result is -1, which
-                ' passes this test and is stored as 0, so the new pledge stays open-ended.
-                If ValueNewPledges <> 0 And Not PledgeExists(pledgesDS.Tables("Pledges").Rows(i)("idCmp"), pledgesDS.Tables("Pledges").Rows(i)("idDonor"), pledgesDS.Tables("Pledges").Rows(i)("aDate")) Then
+                ' passes this test and is stored as 0, so the new pledge stays open-ended. An
+                ' instalment already made for the next date is not made again.
+                If ValueNewPledges <> 0 And Not PledgeExists(pledgesDS.Tables("Pledges").Rows(i)("idCmp"), pledgesDS.Tables("Pledges").Rows(i)("idDonor"), generate_date(pledgesDS.Tables("Pledges").Rows(i)("Frequency"), pledgesDS.Tables("Pledges").Rows(i)("FrequencyCustom"), pledgesDS.Tables("Pledges").Rows(i)("aDate"))) Then
                     If ValueNewPledges = -1 Then ValueNewPledges = 0
                     InsertedPledge = InsertPledges(pledgesDS.Tables("Pledges").Rows(i)("idCmp"), pledgesDS.Tables("Pledges").Rows(i)("idDonor"), _
                                                 generate_date(pledgesDS.Tables("Pledges").Rows(i)("Frequency"), _
@@ -231,7 +232,7 @@ ErrorHandler:
                                                 pledgesDS.Tables("Pledges").Rows(i)("aDate")), _
                                                 pledgesDS.Tables("Pledges").Rows(i)("Value"), _
                                                 pledgesDS.Tables("Pledges").Rows(i)("idCurrency"), _
-                                        ValueNewPledges, 0, pledgesDS.Tables("Pledges").Rows(i)("Status"), _
+                                        ValueNewPledges, 0, 0, _
                                         pledgesDS.Tables("Pledges").Rows(i)("Frequency"), pledgesDS.Tables("Pledges").Rows(i)("FrequencyCustom"), _
                                         pledgesDS.Tables("Pledges").Rows(i)("ReminderSend"), pledgesDS.Tables("Pledges").Rows(i)("ReminderID"), _
                                         pledgesDS.Tables("Pledges").Rows(i)("ReminderDays"), pledgesDS.Tables("Pledges").Rows(i)("OverdueSend"), _
@@ -246,19 +247,20 @@ ErrorHandler:
             End If
         Next
 
-        ' This must run after the renewal loop, which reads Status = 1. Every active pledge is
-        ' moved to 2, then only pledges dated checkDay become 1 again. A renewed pledge inserted
-        ' with Status 1 stays active only if its date is checkDay.
+        ' This must run after the renewal loop, which reads Status = 1. Every due pledge is
+        ' moved to 2 (Overdue), then the active pledges dated checkDay become 1 (Due). A renewed
+        ' pledge is inserted Active (0) and becomes due on its own date.
         ExecuteCommand("UPDATE Pledges SET [Status] = 2 WHERE [Status] = 1")
         ' Matches only when aDate is stored in the same DateFormat text as checkDay.
-        ExecuteCommand("UPDATE Pledges SET [Status] = 1 WHERE aDate = '" & Format(checkDay, DateFormat) & "'")
+        ExecuteCommand("UPDATE Pledges SET [Status] = 1 WHERE [Status] = 0 AND aDate = '" & Format(checkDay, DateFormat) & "'")
 
-        pledgesDS = QuerryDatabase("SELECT * FROM Pledges WHERE ReminderSend = 1 AND ReminderID <> 0", "Pledges")
+        ' Paid (3) and deleted (4) pledges get no reminder or overdue letter.
+        pledgesDS = QuerryDatabase("SELECT * FROM Pledges WHERE ReminderSend = 1 AND ReminderID <> 0 AND [Status] < 3", "Pledges")
         For i = 0 To pledgesDS.Tables("Pledges").Rows.Count - 1
             pledgeReminder = pledgesDS.Tables("Pledges").Rows(i)("aDate")
             pledgeReminder = pledgeReminder.AddDays(-CInt(pledgesDS.Tables("Pledges").Rows(i)("ReminderDays")))
             If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then
-
+                InsertMail(pledgesDS.Tables("Pledges").Rows(i)("PledgeID"), 2, Format(pledgeReminder, DateFormat), "", "", "")
             End If
         Next
 
@@ -266,7 +268,7 @@ ErrorHandler:
 
         ' Se trimite overdue, daca este cazul
 
-        pledgesDS = QuerryDatabase("SELECT * FROM Pledges WHERE OverdueSend = 1 AND OverdueID <> 0", "Pledges")
+        pledgesDS = QuerryDatabase("SELECT * FROM Pledges WHERE OverdueSend = 1 AND OverdueID <> 0 AND [Status] < 3", "Pledges")
         For i = 0 To pledgesDS.Tables("Pledges").Rows.Count - 1
             Dim OverdueDate As Boolean = False
 

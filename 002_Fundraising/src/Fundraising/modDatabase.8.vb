@@ -74,7 +74,7 @@ hell:
         If ds.Tables("Pledges").Rows.Count > 0 Then
             If ds.Tables("Pledges").Rows(0)("Frequency") > 1 And ds.Tables("Pledges").Rows(0)("Renew") = 1 Then
                 Dim payments As Short = ds.Tables("Pledges").Rows(0)("Payments") - 1
-                If Not payments = 0 And Not PledgeExists(ds.Tables("Pledges").Rows(0)("idCmp"), ds.Tables("Pledges").Rows(0)("idDonor"), ds.Tables("Pledges").Rows(0)("aDate")) Then
+                If Not payments = 0 And Not PledgeExists(ds.Tables("Pledges").Rows(0)("idCmp"), ds.Tables("Pledges").Rows(0)("idDonor"), generate_date(ds.Tables("Pledges").Rows(0)("Frequency"), ds.Tables("Pledges").Rows(0)("FrequencyCustom"), ds.Tables("Pledges").Rows(0)("aDate"))) Then
                     If payments = -1 Then
                         payments = 0
                     End If
@@ -86,7 +86,7 @@ hell:
                     params(4) = ds.Tables("Pledges").Rows(0)("idCurrency")
                     params(5) = payments
                     params(6) = 0 'normaly id payment is 0
-                    params(7) = ds.Tables("Pledges").Rows(0)("Status")
+                    params(7) = 0 'the next instalment starts Active
                     params(8) = ds.Tables("Pledges").Rows(0)("Frequency")
                     params(9) = ds.Tables("Pledges").Rows(0)("FrequencyCustom")
                     params(10) = ds.Tables("Pledges").Rows(0)("ReminderSend")
