@@ -125,11 +125,11 @@ Public Class DonationTests
 
     <Fact>
     Public Sub ChecksAndCardsAreChosenOrMadeForTheDonor()
-        Dim donor As Short = AddDonor("Carla", "Tender")
-        Assert.True(InsertTendersCheck(donor, "Carla Tender", "CHK-7701", "2026/04/01", 55, 1, 0, "", 1))
+        Dim donor As Short = AddDonor("Carla", "O'Tender")
+        Assert.True(InsertTendersCheck(donor, "Carla O'Tender", "CHK-7701", "2026/04/01", 55, 1, 0, "", 1))
         Dim check As String = Db("SELECT id FROM Tenders_Checks WHERE number = 'CHK-7701'")
 
-        Dim f As frmDonate = OpenWithDonor("Carla Tender")
+        Dim f As frmDonate = OpenWithDonor("Carla O'Tender")
         f.rb2.Checked = True
         Assert.Equal(3, f.cmbPaymentDetails.Items.Count)
         Assert.Equal("CHK-7701", f.cmbPaymentDetails.Items(2))
@@ -140,7 +140,7 @@ Public Class DonationTests
         Assert.Equal("1", Db("SELECT Used FROM Tenders_Checks WHERE id = " & check))
 
         ' "New" opens frmTendersCC for this donor; the card made there is chosen.
-        Pick(f.cmbDonor, "Carla Tender")
+        Pick(f.cmbDonor, "Carla O'Tender")
         f.rb1.Checked = True
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -148,7 +148,7 @@ Public Class DonationTests
                                    Dim cc As frmTendersCC = TryCast(frm, frmTendersCC)
                                    If cc IsNot Nothing AndAlso cc.Visible Then
                                        t.Stop()
-                                       Assert.Equal("Carla Tender", cc.txtHoldersName.Text)
+                                       Assert.Equal("Carla O'Tender", cc.txtHoldersName.Text)
                                        cc.txtCCNo.Text = "4111-7702"
                                        cc.txtCvv.Text = "123"
                                        cc.Button2.PerformClick()
@@ -163,6 +163,7 @@ Public Class DonationTests
         Assert.Equal("4111-7702", f.cmbPaymentDetails.Text)
         f.txtValue.Text = "20"
         f.Button2.PerformClick()
+        Assert.Equal("Carla O'Tender", Db("SELECT name FROM Tenders_CC WHERE no = '4111-7702'"))
         Assert.Equal("0|" & Db("SELECT id FROM Tenders_CC WHERE no = '4111-7702' AND idDonor = " & donor), Db("SELECT PaymentType, PaymentDetails FROM Payments WHERE DonorID = " & donor & " AND Value = 20"))
         f.Close()
     End Sub
