@@ -148,6 +148,10 @@ Partial Public Class frmDonorExport
         If cmb29.Text <> "-" Then verify(cmb29)
     End Sub
 
+    Private Sub cmb30_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb30.SelectedIndexChanged
+        If cmb30.Text <> "-" Then verify(cmb30)
+    End Sub
+
     Private Sub cmb31_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb31.SelectedIndexChanged
         If cmb31.Text <> "-" Then verify(cmb31)
     End Sub
@@ -293,7 +297,8 @@ Partial Public Class frmDonorExport
                     line = line.Remove(line.Length - 1, 1)
                     line += vbCrLf
                 Next k
-                line = line.Remove(line.Length - 1, 1)
+                ' Drops the CR LF after the last row.
+                line = line.Remove(line.Length - 2, 2)
 
                 txtPreview.Text = line
             Else

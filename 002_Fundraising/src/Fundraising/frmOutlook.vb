@@ -101,11 +101,10 @@ L0:
                 ' list order: email SubItems(4) goes to slot 14, and the phones SubItems(5) and
                 ' (6) go to slots 11 and 12.
                 ReDim donor(39)
-                ' Single quotes are doubled, so InsertDonor gets "O''Brien" rather than the
-                ' "O'Brien" shown in the list.
-                donor(0) = Replace(lv.Items.Item(counter).SubItems(1).Text, "'", "''")
-                donor(1) = Replace(lv.Items.Item(counter).SubItems(2).Text, "'", "''")
-                donor(2) = Replace(lv.Items.Item(counter).SubItems(3).Text, "'", "''")
+                ' InsertDonor doubles single quotes itself, so the names go as they are shown.
+                donor(0) = lv.Items.Item(counter).SubItems(1).Text
+                donor(1) = lv.Items.Item(counter).SubItems(2).Text
+                donor(2) = lv.Items.Item(counter).SubItems(3).Text
                 donor(3) = 0
                 donor(4) = 0 '.o1
                 donor(5) = 0 '.o2
@@ -114,17 +113,17 @@ L0:
                 donor(8) = "" 'pledged monthly date
                 donor(9) = ""  'pledged monthly amount
                 donor(10) = "" 'totalpledged
-                donor(11) = Replace(lv.Items.Item(counter).SubItems(5).Text, "'", "''")
-                donor(12) = Replace(lv.Items.Item(counter).SubItems(6).Text, "'", "''")
+                donor(11) = lv.Items.Item(counter).SubItems(5).Text
+                donor(12) = lv.Items.Item(counter).SubItems(6).Text
                 donor(13) = ""
-                donor(14) = Replace(lv.Items.Item(counter).SubItems(4).Text, "'", "''")
-                donor(15) = Replace(lv.Items.Item(counter).SubItems(7).Text, "'", "''")
-                donor(16) = Replace(lv.Items.Item(counter).SubItems(8).Text, "'", "''")
+                donor(14) = lv.Items.Item(counter).SubItems(4).Text
+                donor(15) = lv.Items.Item(counter).SubItems(7).Text
+                donor(16) = lv.Items.Item(counter).SubItems(8).Text
                 donor(17) = 0
-                donor(18) = Replace(lv.Items.Item(counter).SubItems(9).Text, "'", "''")
-                donor(19) = Replace(lv.Items.Item(counter).SubItems(10).Text, "'", "''")
-                donor(20) = Replace(lv.Items.Item(counter).SubItems(11).Text, "'", "''")
-                donor(21) = Replace(lv.Items.Item(counter).SubItems(12).Text, "'", "''")
+                donor(18) = lv.Items.Item(counter).SubItems(9).Text
+                donor(19) = lv.Items.Item(counter).SubItems(10).Text
+                donor(20) = lv.Items.Item(counter).SubItems(11).Text
+                donor(21) = lv.Items.Item(counter).SubItems(12).Text
                 donor(22) = Format(Date.Now, DateFormat)
                 donor(23) = optUserID
                 donor(24) = Format(Date.Now, DateFormat)
