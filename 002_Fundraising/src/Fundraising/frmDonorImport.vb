@@ -719,9 +719,8 @@ Public Class frmDonorImport
                         If InStr("_", fields(2).ToString) Or InStr("%", fields(2).ToString) Then
                             ok1 = False
                         Else
-                            ' Only the lookup gets doubled single quotes. The names in fields stay
-                            ' unchanged for InsertDonor.
-                            If DonorExists(Replace(fields(0).ToString, "'", "''"), Replace(fields(2).ToString, "'", "''")) Then
+                            ' DonorExists doubles single quotes itself, as InsertDonor does.
+                            If DonorExists(fields(0).ToString, fields(2).ToString) Then
                                 ok1 = False
                             End If
                         End If
