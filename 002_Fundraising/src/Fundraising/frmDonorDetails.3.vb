@@ -41,8 +41,8 @@ Partial Public Class frmDonorDetails
             'Family Relation
             GetListOfFamilyRelations(lvFamilyRelations, DonorID, -1)
             'Groups
-            If cbGroups.SelectedIndex = 0 Then
-                ' With the first entry selected, no group is preselected when the list is rebuilt.
+            If cbGroups.SelectedIndex < 1 Then
+                ' With the first entry (or none yet) selected, no group is preselected when the list is rebuilt.
                 GetListOfDonorGroupsDrop(cbGroups, iDonorGroups, -1)
             Else
                 ' The first combo entry has no counterpart in iDonorGroups, so the array index is
@@ -105,7 +105,7 @@ Partial Public Class frmDonorDetails
         txtFirstName.Text = ""
         txtMI.Text = ""
         txtLastName.Text = ""
-        GetListOfCmpDrop(cmbCurrencyPledge, iCurrencyPledge, False)
+        GetListOfCurrencyDrop(cmbCurrencyPledge, iCurrencyPledge, False)
         'rSex
         rSex1.Checked = True
         rSex2.Checked = False
@@ -152,6 +152,155 @@ Partial Public Class frmDonorDetails
         txtTotalCurrencyDonation.Text = ""
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills the fields from the saved donor. GetDonorInfo hands back no row for a special donor
+    ''' when the user may not see them, and then the fields stay as they are.
+    ''' </summary>
+    Private Sub get_donor_details()
+        Dim DS As New DataSet
+        If GetDonorInfo(DS, DonorID) AndAlso DS.Tables(0).Rows.Count > 0 Then
+            txtFirstName.Text = DS.Tables(0).Rows(0).Item("FirstName")
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("MiddleInitial")) Then
+                txtMI.Text = DS.Tables(0).Rows(0).Item("MiddleInitial")
+            Else
+                txtMI.Text = ""
+            End If
+            txtLastName.Text = DS.Tables(0).Rows(0).Item("LastName")
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Nickname")) Then
+                txtNickname.Text = DS.Tables(0).Rows(0).Item("Nickname")
+            Else
+                txtNickname.Text = ""
+            End If
+            GetListOfDonorTitlesDrop(cmbTitle, iDonorTitles, DS.Tables(0).Rows(0).Item("dTitle"))
+            ' Sex 0 selects M, and any other value selects F.
+            If DS.Tables(0).Rows(0).Item("Sex") = 0 Then
+                rSex1.Checked = True
+                rSex2.Checked = False
+            Else
+                rSex1.Checked = False
+                rSex2.Checked = True
+            End If
+            cmbType.SelectedIndex = DS.Tables(0).Rows(0).Item("dType")
+            cmbBirth.Text = Format(CDate(DS.Tables(0).Rows(0).Item("BirthDate")), DateFormat)
+            cmbMaritalStatus.SelectedIndex = DS.Tables(0).Rows(0).Item("dMaritalStatus")
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("JobTitle")) Then
+                txtJob.Text = DS.Tables(0).Rows(0).Item("JobTitle")
+            Else
+                txtJob.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Company")) Then
+                txtCompany.Text = DS.Tables(0).Rows(0).Item("Company")
+            Else
+                txtCompany.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("SSN")) Then
+                txtSSN.Text = DS.Tables(0).Rows(0).Item("SSN")
+            Else
+                txtSSN.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("PhoneHome")) Then
+                txtPhoneHome.Text = DS.Tables(0).Rows(0).Item("PhoneHome")
+            Else
+                txtPhoneHome.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("PhoneWork")) Then
+                txtPhoneWork.Text = DS.Tables(0).Rows(0).Item("PhoneWork")
+            Else
+                txtPhoneWork.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("PhoneMobile")) Then
+                txtPhoneMobile.Text = DS.Tables(0).Rows(0).Item("PhoneMobile")
+            Else
+                txtPhoneMobile.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Email")) Then
+                txtEmail.Text = DS.Tables(0).Rows(0).Item("Email")
+            Else
+                txtEmail.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Address1")) Then
+                txtAddress1.Text = DS.Tables(0).Rows(0).Item("Address1")
+            Else
+                txtAddress1.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Address2")) Then
+                txtAddress2.Text = DS.Tables(0).Rows(0).Item("Address2")
+            Else
+                txtAddress2.Text = ""
+            End If
+            chkBadAddress.Checked = DS.Tables(0).Rows(0).Item("BadAddress")
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("City")) Then
+                txtCity.Text = DS.Tables(0).Rows(0).Item("City")
+            Else
+                txtCity.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("State")) Then
+                txtState.Text = DS.Tables(0).Rows(0).Item("State")
+            Else
+                txtState.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Zip")) Then
+                txtZip.Text = DS.Tables(0).Rows(0).Item("Zip")
+            Else
+                txtZip.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Country")) Then
+                txtCountry.Text = DS.Tables(0).Rows(0).Item("Country")
+            Else
+                txtCountry.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("Misc")) Then
+                txtMisc.Text = DS.Tables(0).Rows(0).Item("Misc")
+            Else
+                txtMisc.Text = ""
+            End If
+            'Added/Modified: columns 0 and 1 are the added-by and modified-by user names.
+            lblAddedDate.Text = Format(CDate(DS.Tables(0).Rows(0).Item("AddDate")), DateFormat)
+            lblAddedUser.Text = DS.Tables(0).Rows(0).Item(0)
+            lblModifiedDate.Text = Format(CDate(DS.Tables(0).Rows(0).Item("ModifyDate")), DateFormat)
+            lblModifiedUser.Text = DS.Tables(0).Rows(0).Item(1)
+            chkActive.Checked = DS.Tables(0).Rows(0).Item("Active")
+            chkSpecialDonor.Checked = DS.Tables(0).Rows(0).Item("SpecialDonor")
+            chkNocall.Checked = DS.Tables(0).Rows(0).Item("nocall")
+            chkNomail.Checked = DS.Tables(0).Rows(0).Item("nomail")
+            chkNoexchange.Checked = DS.Tables(0).Rows(0).Item("noexchange")
+            chkDeceased.Checked = DS.Tables(0).Rows(0).Item("deceased")
+            'Hebrew Data
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("cDonorID")) Then
+                txtCID.Text = DS.Tables(0).Rows(0).Item("cDonorID")
+            Else
+                txtCID.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("HFirstName")) Then
+                txtHFirstName.Text = DS.Tables(0).Rows(0).Item("HFirstName")
+            Else
+                txtHFirstName.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("HMI")) Then
+                txtHMI.Text = DS.Tables(0).Rows(0).Item("HMI")
+            Else
+                txtHMI.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("HLastName")) Then
+                txtHLastname.Text = DS.Tables(0).Rows(0).Item("HLastName")
+            Else
+                txtHLastname.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("HNickName")) Then
+                txtHNickname.Text = DS.Tables(0).Rows(0).Item("HNickName")
+            Else
+                txtHNickname.Text = ""
+            End If
+            If Not IsDBNull(DS.Tables(0).Rows(0).Item("HBirthDate")) Then
+                txtHBirthDate.Text = DS.Tables(0).Rows(0).Item("HBirthDate")
+            Else
+                txtHBirthDate.Text = ""
+            End If
+            Me.Text = txtFirstName.Text + " " + txtLastName.Text + " - Donor Details"
+        End If
+        DS.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -296,6 +445,183 @@ Partial Public Class frmDonorDetails
         Else
             MsgBox("Add a donor first!", MsgBoxStyle.Information, "Credit Card error!")
         End If
+    End Sub
+
+    'Totals by currency
+    Private Sub cmbCurrencyPledge_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCurrencyPledge.SelectedIndexChanged
+        txtTotalCurrencyPledge.Text = TotalPledgeByCurrency(DonorID, iCurrencyPledge(cmbCurrencyPledge.SelectedIndex))
+    End Sub
+
+    Private Sub cmbCurrencyDonation_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCurrencyDonation.SelectedIndexChanged
+        txtTotalCurrencyDonation.Text = TotalDonationsByCurrency(DonorID, iCurrencyDonation(cmbCurrencyDonation.SelectedIndex))
+    End Sub
+
+    ''' <summary>
+    ''' The balance is what the donor has pledged in that currency and not yet given.
+    ''' </summary>
+    Private Sub cmbCurrencyBallance_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCurrencyBallance.SelectedIndexChanged
+        txtCurrencyBallance.Text = TotalPledgeByCurrency(DonorID, iCurrencyBallance(cmbCurrencyBallance.SelectedIndex)) - TotalDonationsByCurrency(DonorID, iCurrencyBallance(cmbCurrencyBallance.SelectedIndex))
+    End Sub
+
+    'Credit cards
+    Private Sub cmdNewCreditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCreditCard.Click
+        If DonorID <> 0 Then
+            Dim frmCC As New frmTendersCC
+            frmCC.DonorID = DonorID
+            frmCC.DefaultName = txtFirstName.Text & " " & txtLastName.Text
+            frmCC.ShowDialog()
+            GetListOfTendersCC(lvCreditCards, DonorID, -CInt(chkShowActiveCC.Checked), frmCC.CCID)
+        Else
+            MsgBox("Add a donor first!", MsgBoxStyle.Information, "Credit Card error!")
+        End If
+    End Sub
+
+    Private Sub lvCreditCards_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvCreditCards.DoubleClick
+        If lvCreditCards.SelectedItems.Count = 1 Then
+            Dim frmCC As New frmTendersCC
+            frmCC.DonorID = DonorID
+            frmCC.CCID = lvCreditCards.SelectedItems(0).Tag
+            frmCC.ShowDialog()
+            GetListOfTendersCC(lvCreditCards, DonorID, -CInt(chkShowActiveCC.Checked), frmCC.CCID)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected card of the active list, or restores one of the inactive list.
+    ''' </summary>
+    Private Sub cmdDeleteCreditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteCreditCard.Click
+        If lvCreditCards.SelectedItems.Count = 1 Then
+            If DeleteTendersCC(lvCreditCards.SelectedItems(0).Tag, -CShort(Not chkShowActiveCC.Checked)) Then
+                If chkShowActiveCC.Checked Then lblDetails.Text = "Credit Card Deleted" Else lblDetails.Text = "Credit Card Restored"
+                GetListOfTendersCC(lvCreditCards, DonorID, -CInt(chkShowActiveCC.Checked), -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Credit Card first!", MsgBoxStyle.Information, "Credit Card error!")
+        End If
+    End Sub
+
+    Private Sub chkShowActiveCC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowActiveCC.CheckedChanged
+        If chkShowActiveCC.Checked Then cmdDeleteCreditCard.Text = "Delete" Else cmdDeleteCreditCard.Text = "Restore"
+        GetListOfTendersCC(lvCreditCards, DonorID, -CInt(chkShowActiveCC.Checked), -1)
+    End Sub
+
+    'Checks
+    Private Sub cmdNewCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCheck.Click
+        If DonorID <> 0 Then
+            Dim frmCheck As New frmTendersChecks
+            frmCheck.DonorID = DonorID
+            frmCheck.DefaultName = txtFirstName.Text & " " & txtLastName.Text
+            frmCheck.ShowDialog()
+            GetListOfTendersChecks(lvChecks, DonorID, -CInt(chkShowActiveChecks.Checked), frmCheck.CheckID)
+        Else
+            MsgBox("Add a donor first!", MsgBoxStyle.Information, "Check error!")
+        End If
+    End Sub
+
+    Private Sub lvChecks_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvChecks.DoubleClick
+        If lvChecks.SelectedItems.Count = 1 Then
+            Dim frmCheck As New frmTendersChecks
+            frmCheck.DonorID = DonorID
+            frmCheck.CheckID = lvChecks.SelectedItems(0).Tag
+            frmCheck.ShowDialog()
+            GetListOfTendersChecks(lvChecks, DonorID, -CInt(chkShowActiveChecks.Checked), frmCheck.CheckID)
+        End If
+    End Sub
+
+    Private Sub cmdDeleteCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteCheck.Click
+        If lvChecks.SelectedItems.Count = 1 Then
+            If DeleteTendersCheck(lvChecks.SelectedItems(0).Tag, -CShort(Not chkShowActiveChecks.Checked)) Then
+                If chkShowActiveChecks.Checked Then lblDetails.Text = "Check Deleted" Else lblDetails.Text = "Check Restored"
+                GetListOfTendersChecks(lvChecks, DonorID, -CInt(chkShowActiveChecks.Checked), -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Check first!", MsgBoxStyle.Information, "Check error!")
+        End If
+    End Sub
+
+    Private Sub chkShowActiveChecks_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowActiveChecks.CheckedChanged
+        If chkShowActiveChecks.Checked Then cmdDeleteCheck.Text = "Delete" Else cmdDeleteCheck.Text = "Restore"
+        GetListOfTendersChecks(lvChecks, DonorID, -CInt(chkShowActiveChecks.Checked), -1)
+    End Sub
+
+    'Communications
+    Private Sub cmdNewCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCommunication.Click
+        If DonorID <> 0 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = DonorID
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, DonorID, frmComm.CommunicationsID)
+        Else
+            MsgBox("Add a donor first!", MsgBoxStyle.Information, "Communications error!")
+        End If
+    End Sub
+
+    Private Sub lvCommunications_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvCommunications.DoubleClick
+        If lvCommunications.SelectedItems.Count = 1 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = DonorID
+            frmComm.CommunicationsID = lvCommunications.SelectedItems(0).Tag
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, DonorID, frmComm.CommunicationsID)
+        End If
+    End Sub
+
+    Private Sub cmdDeleteCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteCommunication.Click
+        If lvCommunications.SelectedItems.Count = 1 Then
+            If DeleteCommunications(lvCommunications.SelectedItems(0).Tag) Then
+                lblDetails.Text = "Communication Deleted"
+                GetListOfCommunications(lvCommunications, DonorID, -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Communication first!", MsgBoxStyle.Information, "Communications error!")
+        End If
+    End Sub
+
+    'Occasions
+    Private Sub cmdNewOccasion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewOccasion.Click
+        If DonorID <> 0 Then
+            Dim frmOcc As New frmOccasions
+            frmOcc.DonorID = DonorID
+            frmOcc.ShowDialog()
+            GetListOfOccasions(lvOccasions, DonorID, frmOcc.OccasionsID)
+        Else
+            MsgBox("Add a donor first!", MsgBoxStyle.Information, "Occasions error!")
+        End If
+    End Sub
+
+    Private Sub lvOccasions_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvOccasions.DoubleClick
+        If lvOccasions.SelectedItems.Count = 1 Then
+            Dim frmOcc As New frmOccasions
+            frmOcc.DonorID = DonorID
+            frmOcc.OccasionsID = lvOccasions.SelectedItems(0).Tag
+            frmOcc.ShowDialog()
+            GetListOfOccasions(lvOccasions, DonorID, frmOcc.OccasionsID)
+        End If
+    End Sub
+
+    Private Sub cmdDeleteOccasion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteOccasion.Click
+        If lvOccasions.SelectedItems.Count = 1 Then
+            If DeleteOccasions(lvOccasions.SelectedItems(0).Tag) Then
+                lblDetails.Text = "Occasion Deleted"
+                GetListOfOccasions(lvOccasions, DonorID, -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select an Occasion first!", MsgBoxStyle.Information, "Occasions error!")
+        End If
+    End Sub
+
+    Private Sub cmdSetOccasions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetOccasions.Click
+        Dim newForm As New frmOccasionsTypes
+        newForm.MdiParent = Me.MdiParent
+        newForm.Show()
     End Sub
 
 End Class

@@ -3,7 +3,11 @@ Partial Public Class frmDonorDetails
     Inherits System.Windows.Forms.Form
 
     Public DonorID As Short
-    Private iDonorGroups() As Short
+    Private iDonorGroups(10000) As Short
+    Dim iDonorTitles(10000) As Short
+    Dim iCurrencyPledge(10000) As Short
+    Dim iCurrencyDonation(10000) As Short
+    Dim iCurrencyBallance(10000) As Short
 
     Friend WithEvents lblDetails As System.Windows.Forms.Label
     Friend WithEvents lvFamilyRelations As System.Windows.Forms.ListView
@@ -49,14 +53,14 @@ Partial Public Class frmDonorDetails
 
     End Sub
 
-    Private Sub cmdSetGroups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSetGroups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetGroups.Click
         Dim newForm As New frmDonorGroups
         newForm.MdiParent = Me.MdiParent
         newForm.Show()
 
     End Sub
 
-    Private Sub cmdDeleteMembership_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDeleteMembership_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteMembership.Click
 
         If lvGroups.SelectedItems.Count = 1 Then
             If DeleteDonorGroupMembership(lvGroups.SelectedItems(0).Tag) Then
@@ -71,7 +75,7 @@ Partial Public Class frmDonorDetails
 
     End Sub
 
-    Private Sub cmdAddMembership_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddMembership_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddMembership.Click
         Dim values(1) As Object
         If cbGroups.SelectedIndex < 1 Then
             lblDetails.Text = "Select a valid Group"
@@ -92,7 +96,7 @@ Partial Public Class frmDonorDetails
 
     End Sub
 
-    Private Sub cmdNewAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNewAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewAddress.Click
         ' DonorID 0 means the donor has not been saved yet, so no address can be attached.
         If DonorID <> 0 Then
             Dim newForm As New frmDonorAddresses
@@ -105,7 +109,7 @@ Partial Public Class frmDonorDetails
         End If
     End Sub
 
-    Private Sub cmdDeleteAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDeleteAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteAddress.Click
         If lvAddresses.SelectedItems.Count = 1 Then
             If DeleteDonorAddress(lvAddresses.SelectedItems(0).Tag) Then
                 lblDetails.Text = "Address Deleted"
@@ -119,7 +123,7 @@ Partial Public Class frmDonorDetails
 
     End Sub
 
-    Private Sub lvAddresses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvAddresses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvAddresses.DoubleClick
         If lvAddresses.SelectedItems.Count = 1 Then
             Dim newForm As New frmDonorAddresses
             newForm.DonorID = DonorID
@@ -130,6 +134,55 @@ Partial Public Class frmDonorDetails
             GetListOfAddresses(lvAddresses, DonorID, -1)
 
         End If
+    End Sub
+
+    'Family relations: New Relation offers an existing donor or a new family member.
+    Private Sub cmdNewRelation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewRelation.Click
+        If DonorID <> 0 Then
+            cms.Show(cmdNewRelation, 0, cmdNewRelation.Height)
+        Else
+            MsgBox("Add a donor first!", MsgBoxStyle.Information, "Family Relations error!")
+        End If
+    End Sub
+
+    Private Sub WithExistingDonorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WithExistingDonorToolStripMenuItem.Click
+        Dim newForm As New frmFamilyRelationExisting
+        newForm.DonorID = DonorID
+        newForm.ShowDialog()
+        GetListOfFamilyRelations(lvFamilyRelations, DonorID, -1)
+    End Sub
+
+    Private Sub WithNewMemberToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WithNewMemberToolStripMenuItem.Click
+        Dim newForm As New frmFamilyRelationNew
+        newForm.DonorID = DonorID
+        newForm.ShowDialog()
+        GetListOfFamilyRelations(lvFamilyRelations, DonorID, -1)
+    End Sub
+
+    ''' <summary>
+    ''' DD 1 marks a relation with an existing donor; any other value, one with a family member.
+    ''' </summary>
+    Private Sub lvFamilyRelations_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvFamilyRelations.DoubleClick
+        If lvFamilyRelations.SelectedItems.Count = 1 Then
+            If GetFamilyRelationType(lvFamilyRelations.SelectedItems(0).Tag) = 1 Then
+                Dim newForm As New frmFamilyRelationExisting
+                newForm.DonorID = DonorID
+                newForm.FamilyRelationID = lvFamilyRelations.SelectedItems(0).Tag
+                newForm.ShowDialog()
+            Else
+                Dim newForm As New frmFamilyRelationNew
+                newForm.DonorID = DonorID
+                newForm.FamilyRelationID = lvFamilyRelations.SelectedItems(0).Tag
+                newForm.ShowDialog()
+            End If
+            GetListOfFamilyRelations(lvFamilyRelations, DonorID, -1)
+        End If
+    End Sub
+
+    Private Sub cmdSetRelations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetRelations.Click
+        Dim newForm As New frmFamilyRelationTypes
+        newForm.MdiParent = Me.MdiParent
+        newForm.Show()
     End Sub
 
 End Class
