@@ -26,7 +26,7 @@ Public Class frmCommunications
     Private Sub get_communication_details()
         Dim DS As New DataSet
         If GetCommunicationsInfo(DS, CommunicationsID) Then
-            cmbDate.Text = Format(CDate(DS.Tables(0).Rows(0).Item("aDate")), DateFormat)
+            cmbDate.Value = CDate(DS.Tables(0).Rows(0).Item("aDate"))
             cmbType.SelectedIndex = DS.Tables(0).Rows(0).Item("aType")
             GetListOfCmpDrop2(cmbCampaign, iCampaigns, DS.Tables(0).Rows(0).Item("idCampaign"))
             If Not IsDBNull(DS.Tables(0).Rows(0).Item("Response")) Then txtResponse.Text = DS.Tables(0).Rows(0).Item("Response") Else txtResponse.Text = ""

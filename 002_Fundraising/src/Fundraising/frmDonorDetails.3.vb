@@ -183,7 +183,7 @@ Partial Public Class frmDonorDetails
                 rSex2.Checked = True
             End If
             cmbType.SelectedIndex = DS.Tables(0).Rows(0).Item("dType")
-            cmbBirth.Text = Format(CDate(DS.Tables(0).Rows(0).Item("BirthDate")), DateFormat)
+            cmbBirth.Value = CDate(DS.Tables(0).Rows(0).Item("BirthDate"))
             cmbMaritalStatus.SelectedIndex = DS.Tables(0).Rows(0).Item("dMaritalStatus")
             If Not IsDBNull(DS.Tables(0).Rows(0).Item("JobTitle")) Then
                 txtJob.Text = DS.Tables(0).Rows(0).Item("JobTitle")
@@ -394,9 +394,12 @@ Partial Public Class frmDonorDetails
                     ' the donor has just been deactivated.
                     If chkActive.Checked Then
                         lblDetails.Text = "Donor Deleted"
+                        Button4.Text = "Restore"
                     Else
                         lblDetails.Text = "Donor Restored"
+                        Button4.Text = "Delete"
                     End If
+                    chkActive.Checked = Not chkActive.Checked
                 Else
                     If chkActive.Checked Then
                         lblDetails.Text = "Delete Error"
@@ -503,7 +506,7 @@ Partial Public Class frmDonorDetails
     End Sub
 
     Private Sub chkShowActiveCC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowActiveCC.CheckedChanged
-        If chkShowActiveCC.Checked Then cmdDeleteCreditCard.Text = "Delete" Else cmdDeleteCreditCard.Text = "Restore"
+        If chkShowActiveCC.Checked Then cmdDeleteCreditCard.Text = "Delete Credit Card" Else cmdDeleteCreditCard.Text = "Restore Credit Card"
         GetListOfTendersCC(lvCreditCards, DonorID, -CInt(chkShowActiveCC.Checked), -1)
     End Sub
 
@@ -544,7 +547,7 @@ Partial Public Class frmDonorDetails
     End Sub
 
     Private Sub chkShowActiveChecks_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowActiveChecks.CheckedChanged
-        If chkShowActiveChecks.Checked Then cmdDeleteCheck.Text = "Delete" Else cmdDeleteCheck.Text = "Restore"
+        If chkShowActiveChecks.Checked Then cmdDeleteCheck.Text = "Delete Check" Else cmdDeleteCheck.Text = "Restore Check"
         GetListOfTendersChecks(lvChecks, DonorID, -CInt(chkShowActiveChecks.Checked), -1)
     End Sub
 

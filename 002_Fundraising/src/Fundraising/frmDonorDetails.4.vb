@@ -31,7 +31,7 @@ Partial Public Class frmDonorDetails
                     ' This runs only after the member was deleted. If it fails, the member is
                     ' already gone.
                     If DeleteFamilyRelation(lvFamilyRelations.SelectedItems(0).Tag) Then
-                        Me.Close()
+                        lblDetails.Text = "Family Relation Deleted"
                     Else
                         lblDetails.Text = "Delete Error!"
                     End If
@@ -45,7 +45,6 @@ Partial Public Class frmDonorDetails
                     lblDetails.Text = "Delete Error!"
                 End If
             End If
-            ' This still runs after Me.Close(), because Close does not leave the Sub.
             GetListOfFamilyRelations(lvFamilyRelations, DonorID, -1)
         Else
             MsgBox("Select a Family Relation first!", MsgBoxStyle.Information, "Family Relations error!")

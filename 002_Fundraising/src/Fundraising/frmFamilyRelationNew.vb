@@ -120,8 +120,8 @@ Public Class frmFamilyRelationNew
                 End If
 
                 cmbType.SelectedIndex = DBMemData.Tables(0).Rows(0).Item("dType")
-                ' BirthDate goes through CDate and DateFormat before reaching the picker's text.
-                cmbBirth.Text = Format(CDate(DBMemData.Tables(0).Rows(0).Item("BirthDate")), DateFormat)
+                ' BirthDate goes through CDate to the picker's value.
+                cmbBirth.Value = CDate(DBMemData.Tables(0).Rows(0).Item("BirthDate"))
                 cmbMaritalStatus.SelectedIndex = DBMemData.Tables(0).Rows(0).Item("dMaritalStatus")
                 If Not IsDBNull(DBMemData.Tables(0).Rows(0).Item("JobTitle")) Then
                     txtJob.Text = DBMemData.Tables(0).Rows(0).Item("JobTitle")

@@ -38,7 +38,7 @@ Public Class frmOccasions
         Dim DS As New DataSet
         ' When nothing is returned, the fields keep their blank defaults.
         If GetOccasionsInfo(DS, OccasionsID) Then
-            cmbDate.Text = Format(CDate(DS.Tables(0).Rows(0).Item("aDate")), DateFormat)
+            cmbDate.Value = CDate(DS.Tables(0).Rows(0).Item("aDate"))
             GetListOfOccasionsTypesDrop(cmbType, iOccasionsTypes, CShort(DS.Tables(0).Rows(0).Item("OccasionTypeID")))
             SelectedType = CShort(DS.Tables(0).Rows(0).Item("OccasionTypeID"))
 

@@ -23,7 +23,7 @@ Public Class frmTendersCC
         If GetTendersCCInfo(cc, CCID) = True Then
             txtHoldersName.Text = cc.Tables(0).Rows(0).Item("name")
             txtCCNo.Text = cc.Tables(0).Rows(0).Item("no")
-            cmbExpDate.Text = Format(CDate(cc.Tables(0).Rows(0).Item("expDate")), "yyyy/MM")
+            cmbExpDate.Value = CDate(cc.Tables(0).Rows(0).Item("expDate"))
             txtCvv.Text = cc.Tables(0).Rows(0).Item("cvv")
             cmbCType.SelectedIndex = cc.Tables(0).Rows(0).Item("cType")
             If Not IsDBNull(cc.Tables(0).Rows(0).Item("billingAddress")) Then txtBillingAddress.Text = cc.Tables(0).Rows(0).Item("billingAddress") Else txtBillingAddress.Text = ""

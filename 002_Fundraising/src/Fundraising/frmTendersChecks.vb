@@ -28,7 +28,7 @@ Public Class frmTendersChecks
         If GetTendersCheckInfo(ch, CheckID) = True Then
             txtHoldersName.Text = ch.Tables(0).Rows(0).Item("name")
             txtNumber.Text = ch.Tables(0).Rows(0).Item("number")
-            cmbDate.Text = Format(CDate(ch.Tables(0).Rows(0).Item("aDate")), DateFormat)
+            cmbDate.Value = CDate(ch.Tables(0).Rows(0).Item("aDate"))
             txtValue.Text = ch.Tables(0).Rows(0).Item("value")
             GetListOfCurrencyDrop2(cmbCurrency, iCurrency, ch.Tables(0).Rows(0).Item("idCurrency"))
             chkUsed.Checked = ch.Tables(0).Rows(0).Item("Used")
