@@ -45,6 +45,33 @@ Public Module TestSupport
         Return seen
     End Function
 
+    ''' <summary>Runs an action that shows a modal dialog of type T; when it is up, work fills it
+    ''' in and the dialog is closed. Returns the dialog (Nothing if none was shown).</summary>
+    Public Function Dialog(Of T As Form)(ByVal work As Action(Of T), ByVal action As Action) As T
+        Dim shown As T = Nothing
+        Dim tm As New Timer()
+        tm.Interval = 50
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms
+                                    If TypeOf f Is T AndAlso f.Modal AndAlso f.Visible Then
+                                        tm.Stop()
+                                        shown = DirectCast(f, T)
+                                        work(shown)
+                                        f.Close()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Try
+            action()
+        Finally
+            tm.Stop()
+            tm.Dispose()
+        End Try
+        Return shown
+    End Function
+
     Private Function MessageText(ByVal f As Form) As String
         For Each fi As FieldInfo In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
             If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower().Contains("text") Then Return CStr(fi.GetValue(f))
