@@ -302,9 +302,9 @@ L0:
             Me.lblDetails.Text = "Name error!"
         Else
             Dim Letter(3) As Object
-            Letter(0) = Replace(Me.txtName.Text, "'", "''")
+            Letter(0) = Me.txtName.Text
             Letter(1) = Me.cmbType.SelectedIndex
-            Letter(2) = Replace(Me.txtDescription.Text, "'", "''")
+            Letter(2) = Me.txtDescription.Text
             Letter(3) = Me.htmlEditorControl.DocumentHtml
             If InsertLetter(Letter) Then
                 Me.SetMode(1)
@@ -321,7 +321,7 @@ L0:
         If Me.txtName.Text = "" Then
             Me.lblDetails.Text = "Name error!"
         Else
-            If UpdateLetter(Me.LetterID, Replace(Me.txtName.Text, "'", "''"), Me.cmbType.SelectedIndex, Replace(Me.txtDescription.Text, "'", "''"), Me.htmlEditorControl.DocumentHtml) Then
+            If UpdateLetter(Me.LetterID, Me.txtName.Text, Me.cmbType.SelectedIndex, Me.txtDescription.Text, Me.htmlEditorControl.DocumentHtml) Then
                 GetListOfLetters(Me.lvLetters, Generate_strSQL, Me.LetterID)
                 Me.SetMode(2)
                 Me.lblDetails.Text = "Letter Updated"

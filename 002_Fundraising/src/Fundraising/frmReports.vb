@@ -1,6 +1,43 @@
-' An empty form that stands in for this screen until the issue that asks for it brings it.
+Option Explicit On
+
 Namespace fundraising
-Public Class frmReports
-    Inherits System.Windows.Forms.Form
+Partial Public Class frmReports
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    ' The report data: Cmp, Currency, Donors and Payments, as GetReport2 reads them.
+    Private dsReport As New SQLServerDataSet
+
+    Private Sub frmReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Cursor = Cursors.WaitCursor
+        GetReport2(dsReport)
+        cmbReport.SelectedIndex = 0
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen report: the donors, the campaigns or the donations.
+    ''' </summary>
+    Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
+        Select Case cmbReport.SelectedIndex
+            Case 0 : dgReport.DataSource = dsReport.Donors
+            Case 1 : dgReport.DataSource = dsReport.Cmp
+            Case 2 : dgReport.DataSource = dsReport.Payments
+        End Select
+        lblDetails.Text = CType(dgReport.DataSource, DataTable).Rows.Count & " rows"
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
 End Class
 End Namespace

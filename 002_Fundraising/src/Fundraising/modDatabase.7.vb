@@ -31,7 +31,6 @@ Partial Public Module modDatabase
             idLetter = dsMail.Tables("Mail").Rows(0).Item("idLetter")
             idLetterType = dsMail.Tables("Mail").Rows(0).Item("idLetterType")
             aDate = dsMail.Tables("Mail").Rows(0).Item("aDate")
-            strSubject = GetLetterSubject(dsMail.Tables("Mail").Rows(0).Item("idLetter"))
 
             '0=thank you
             '2=pledge reminder
@@ -57,6 +56,7 @@ Partial Public Module modDatabase
 
                     ' The thank-you template is the one recorded on the payment (TYID).
                     strMail = GetLetterBody(dsDonor.Tables(0).Rows(0).Item("TYID"))
+                    strSubject = GetLetterSubject(dsDonor.Tables(0).Rows(0).Item("TYID"))
 
                     BuildMail(strMail, dsDonor.Tables(0).Rows(0).Item("DonorID"), dsDonor.Tables(0).Rows(0).Item("CmpID"), dsDonor.Tables(0).Rows(0).Item("PledgeID"), dsDonor.Tables(0).Rows(0).Item("ID"))
                 Else
@@ -83,6 +83,7 @@ Partial Public Module modDatabase
                     ' The reminder template comes from the pledge's own ReminderID, not from the
                     ' Mail row.
                     strMail = GetLetterBody(dsPledge.Tables(0).Rows(0).Item("ReminderID"))
+                    strSubject = GetLetterSubject(dsPledge.Tables(0).Rows(0).Item("ReminderID"))
 
                     ' Pledge letters have no payment row, so 0 goes where the thank-you path
                     ' passes Payments.ID.
@@ -111,6 +112,7 @@ Partial Public Module modDatabase
                     ' The overdue template comes from the pledge's OverdueID, so reminders and
                     ' overdue notices for one pledge can use different letters.
                     strMail = GetLetterBody(dsOverdue.Tables(0).Rows(0).Item("OverdueID"))
+                    strSubject = GetLetterSubject(dsOverdue.Tables(0).Rows(0).Item("OverdueID"))
 
                     BuildMail(strMail, dsOverdue.Tables(0).Rows(0).Item("DonorID"), dsOverdue.Tables(0).Rows(0).Item("idCmp"), dsOverdue.Tables(0).Rows(0).Item("PledgeID"), 0)
                 Else
