@@ -81,6 +81,93 @@ Public Class SmtpListener
     End Sub
 End Class
 
+''' <summary>A CUPS scheduler of the test's own with one printer, FilePrinter, that writes each job
+''' to a file (job-N.ps) in Folder; this process talks to it through CUPS_SERVER. It runs until the
+''' process ends, as Mono keeps the printer it has seen.</summary>
+Public Class FilePrinter
+    Implements IDisposable
+    Public ReadOnly Folder As String
+    Private ReadOnly root As String
+    Private ReadOnly cupsd As Process
+
+    Private Shared running As FilePrinter
+
+    ''' <summary>The printer, with no jobs printed yet.</summary>
+    Public Shared Function Started() As FilePrinter
+        If running Is Nothing Then
+            running = New FilePrinter
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() running.Dispose()
+        End If
+        For Each f As String In IO.Directory.GetFiles(running.Folder)
+            IO.File.Delete(f)
+        Next
+        Return running
+    End Function
+
+    Private Sub New()
+        root = IO.Path.Combine(IO.Path.GetTempPath(), "fundraising-cups-" & Process.GetCurrentProcess().Id)
+        Folder = IO.Path.Combine(root, "out")
+        If IO.Directory.Exists(root) Then IO.Directory.Delete(root, True)
+        For Each d As String In {"etc", "spool/tmp", "cache", "state", "log", "bin/backend", "out"}
+            IO.Directory.CreateDirectory(IO.Path.Combine(root, d))
+        Next
+        Run("ln", "-s /usr/lib/cups/daemon " & root & "/bin/daemon")
+        Run("chmod", "777 " & Folder)
+        Write("bin/backend/tofile", "#!/bin/sh" & vbLf & "[ $# -eq 0 ] && exit 0" & vbLf & _
+              "if [ -n ""$6"" ]; then cat ""$6""; else cat; fi > ""${DEVICE_URI#tofile:}/job-$1.ps""" & vbLf)
+        Run("chmod", "755 " & root & "/bin/backend/tofile")
+        Write("etc/cupsd.conf", "Listen " & root & "/cups.sock" & vbLf & "<Location />" & vbLf & "Order allow,deny" & vbLf & "Allow all" & vbLf & "</Location>" & vbLf)
+        Write("etc/cups-files.conf", "ServerRoot " & root & "/etc" & vbLf & "ServerBin " & root & "/bin" & vbLf & "RequestRoot " & root & "/spool" & vbLf & _
+              "TempDir " & root & "/spool/tmp" & vbLf & "CacheDir " & root & "/cache" & vbLf & "StateDir " & root & "/state" & vbLf & _
+              "ErrorLog " & root & "/log/error_log" & vbLf & "AccessLog " & root & "/log/access_log" & vbLf & "PageLog " & root & "/log/page_log" & vbLf)
+        Write("etc/printers.conf", "<DefaultPrinter FilePrinter>" & vbLf & "DeviceURI tofile:" & Folder & vbLf & "State Idle" & vbLf & "Accepting Yes" & vbLf & "</DefaultPrinter>" & vbLf)
+        Dim info As New ProcessStartInfo("cupsd", "-f -c " & root & "/etc/cupsd.conf -s " & root & "/etc/cups-files.conf")
+        info.UseShellExecute = False
+        cupsd = Process.Start(info)
+        Dim until As Date = Date.Now.AddSeconds(10)
+        While Not IO.File.Exists(root & "/cups.sock") AndAlso Date.Now < until
+            Thread.Sleep(50)
+        End While
+        Environment.SetEnvironmentVariable("CUPS_SERVER", root & "/cups.sock")
+    End Sub
+
+    Private Sub Write(ByVal name As String, ByVal text As String)
+        IO.File.WriteAllText(IO.Path.Combine(root, name), text)
+    End Sub
+
+    Private Shared Sub Run(ByVal file As String, ByVal args As String)
+        Dim info As New ProcessStartInfo(file, args)
+        info.UseShellExecute = False
+        Process.Start(info).WaitForExit()
+    End Sub
+
+    ''' <summary>Waits for n printed jobs and returns their text, read with Ghostscript.</summary>
+    Public Function Printed(ByVal n As Integer) As List(Of String)
+        Dim until As Date = Date.Now.AddSeconds(15)
+        While IO.Directory.GetFiles(Folder).Length < n AndAlso Date.Now < until
+            Thread.Sleep(100)
+        End While
+        Thread.Sleep(300)
+        Dim texts As New List(Of String)
+        For Each f As String In IO.Directory.GetFiles(Folder)
+            Dim info As New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- " & f)
+            info.UseShellExecute = False
+            info.RedirectStandardOutput = True
+            Dim gs As Process = Process.Start(info)
+            texts.Add(gs.StandardOutput.ReadToEnd())
+            gs.WaitForExit()
+        Next
+        Return texts
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("CUPS_SERVER", Nothing)
+        If Not cupsd.HasExited Then cupsd.Kill()
+        cupsd.WaitForExit()
+        IO.Directory.Delete(root, True)
+    End Sub
+End Class
+
 Public Class MailTests
     Public Sub New()
         FreshDatabase()
@@ -240,5 +327,56 @@ Public Class MailTests
         Assert.Null(Item(frm.lvMail, 2, payment))
         Assert.Equal(0, Rows("SELECT * FROM Mail WHERE idLetterType = 0 AND idLetter = " & payment).Count)
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AdvertisementIsMailedAndPrintedForTwoChosenDonors()
+        Assert.True(InsertLetter("Spam Gala", 1, "", "<html><head></head><body><p>Hello %DonorFirstName %DonorLastName, come to our gala.</p></body></html>"))
+        AddDonor("Sam", "Spamtester", "sam@example.org")
+        AddDonor("Sue", "Spamtester", "sue@example.org")
+        AddDonor("Sid", "Spamtester", "sid@example.org")
+        Dim printer As FilePrinter = FilePrinter.Started()
+        Using smtp As New SmtpListener
+            Dim frm As New frmSpam
+            frm.Show()
+            frm.txtFilter.Text = "Spamtester"
+            Assert.Equal(3, frm.lvDonors.Items.Count)
+            frm.cbLetters.Text = "Spam Gala"
+            Assert.Contains("%DonorFirstName", frm.txtMail.Text)
+            Item(frm.lvDonors, 1, "Sam").Checked = True
+            Item(frm.lvDonors, 1, "Sue").Checked = True
+
+            Assert.EndsWith(": 2 Emails Sent!", Answering(DialogResult.OK, Sub() frm.Button1.PerformClick()).Single())
+            Dim got As List(Of String) = smtp.Received(2)
+            Assert.Equal(2, got.Count)
+            Assert.Contains(got, Function(m) m.Contains("RCPT TO: sam@example.org") And m.Contains("To:Sam Spamtester <sam@example.org>") And m.Contains("Hello Sam Spamtester, come to our gala."))
+            Assert.Contains(got, Function(m) m.Contains("RCPT TO: sue@example.org") And m.Contains("Hello Sue Spamtester, come"))
+
+            ' Printed on the printer of the print dialog, one letter a donor.
+            Dim dialog As New System.Windows.Forms.Timer()
+            dialog.Interval = 100
+            AddHandler dialog.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms
+                                            If f.Text = "Print" AndAlso f.Visible Then f.DialogResult = DialogResult.OK : Exit For
+                                        Next
+                                    End Sub
+            dialog.Start()
+            frm.Button4.PerformClick()
+            dialog.Stop()
+            Dim printed As List(Of String) = printer.Printed(2)
+            Assert.Equal(2, printed.Count)
+            Assert.Contains(printed, Function(t) t.Contains("Hello Sam Spamtester, come to our gala."))
+            Assert.Contains(printed, Function(t) t.Contains("Hello Sue Spamtester, come to our gala."))
+            frm.Close()
+        End Using
+
+        ' With no server listening, nothing is counted as sent.
+        Dim frm2 As New frmSpam
+        frm2.Show()
+        frm2.txtFilter.Text = "Spamtester"
+        frm2.cbLetters.Text = "Spam Gala"
+        Item(frm2.lvDonors, 1, "Sid").Checked = True
+        Assert.EndsWith(": Mail Not Sent!", Answering(DialogResult.OK, Sub() frm2.Button1.PerformClick()).Single())
+        frm2.Close()
     End Sub
 End Class

@@ -305,7 +305,6 @@ Partial Class frmMain
         '
         Me.itmAdvertisments.Index = 2
         Me.itmAdvertisments.Text = "Send Advertisements"
-        Me.itmAdvertisments.Visible = False
         '
         'itmEditor
         '

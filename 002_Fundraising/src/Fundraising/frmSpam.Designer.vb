@@ -377,6 +377,7 @@ Partial Class frmSpam
         '
         'PrintDialog1
         '
+        Me.PrintDialog1.Document = Me.PrintDocument1
         Me.PrintDialog1.UseEXDialog = True
         '
         'PrintDocument1

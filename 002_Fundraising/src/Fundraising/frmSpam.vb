@@ -309,7 +309,7 @@ Public Class frmSpam
                     ' Subitem 6 is the Email column. Ticked donors with no email are skipped and
                     ' are not counted.
                     If item.SubItems(6).Text <> "" Then
-                        If SendMail("", item.SubItems(1).Text & " " & item.SubItems(3).Text, item.SubItems(6).Text, strTMP) Then
+                        If SendMail("", item.SubItems(1).Text & " " & item.SubItems(2).Text, item.SubItems(6).Text, strTMP) Then
                             iTmp += 1
                         Else
                             ' The first failed send stops the loop. Donors earlier in the list
@@ -335,8 +335,7 @@ MessNotSent:
     End Sub
 
     ''' <summary>
-    ''' Returns True whenever Send does not throw. Any exception returns False and resets the
-    ''' cursor.
+    ''' Returns True when Send reports "OK". Any exception returns False and resets the cursor.
     ''' </summary>
     Function SendMail(ByVal txtSubject As String, ByVal txtTo As String, ByVal txtToEmail As String, ByVal txtBody As String) As Boolean
         Try
@@ -367,7 +366,7 @@ MessNotSent:
             mySMTP.Dispose()
             mySMTP = Nothing
             Me.Cursor = Cursors.Arrow
-            Return True
+            Return strReturn = "OK"
         Catch ex As Exception
             Me.Cursor = Cursors.Arrow
             Return False
