@@ -17,7 +17,6 @@ Public Class ReportsTests
     Public Sub EachReportShowsTheRowsEntered()
         Dim donor As Short = AddDonor("Rita", "Reportson", "rita@example.org")
         Assert.True(InsertCmp("Report Drive", "", "", "", 1))
-        Dim cmp As Short = CShort(Shown(New frmReports(), 1, "CmpName").Count)
         Assert.True(InsertDonation(donor, 1, "2024/03/05", "42.5", 1, 0, 0, 0, 0, "2024/03/05", 1, "2024/03/05", 1, 0, 0, 1, 1, 1, 0))
 
         Dim frm As New frmReports
@@ -27,6 +26,8 @@ Public Class ReportsTests
         Assert.Contains("Report Drive", Shown(frm, 1, "CmpName"))
         Dim values As List(Of String) = Shown(frm, 2, "Value")
         Assert.Contains("42.5", values)
+        Assert.Contains("2024/03/05", Shown(frm, 2, "aDate"))
+        Assert.False(frm.dgReport.Columns("Date").Visible, "the server's Date column, empty here")
         Assert.Equal(values.Count & " rows", frm.lblDetails.Text)
         frm.Close()
     End Sub

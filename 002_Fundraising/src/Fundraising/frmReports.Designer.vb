@@ -65,7 +65,7 @@ Partial Public Class frmReports
         Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblTitle.Name = "lblTitle"
-        Me.lblTitle.Size = New System.Drawing.Size(184, 24)
+        Me.lblTitle.Size = New System.Drawing.Size(184, 31)
         Me.lblTitle.TabIndex = 99
         Me.lblTitle.Text = "Reports"
         '

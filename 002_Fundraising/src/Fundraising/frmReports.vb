@@ -27,12 +27,19 @@ Partial Public Class frmReports
     ''' Shows the chosen report: the donors, the campaigns or the donations.
     ''' </summary>
     Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
+        Dim table As DataTable
         Select Case cmbReport.SelectedIndex
-            Case 0 : dgReport.DataSource = dsReport.Donors
-            Case 1 : dgReport.DataSource = dsReport.Cmp
-            Case 2 : dgReport.DataSource = dsReport.Payments
+            Case 0 : table = dsReport.Donors
+            Case 1 : table = dsReport.Cmp
+            Case Else : table = dsReport.Payments
         End Select
-        lblDetails.Text = CType(dgReport.DataSource, DataTable).Rows.Count & " rows"
+        dgReport.DataSource = table
+        ' The typed tables name a few columns as the server does (Payments' Date, upsize_ts); the
+        ' local database fills its own (aDate) instead, so columns left empty are not shown.
+        For Each col As DataGridViewColumn In dgReport.Columns
+            col.Visible = table.Rows.Count = 0 OrElse table.Select("[" & col.DataPropertyName & "] IS NOT NULL").Length > 0
+        Next
+        lblDetails.Text = table.Rows.Count & " rows"
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
