@@ -1,6 +1,19 @@
-' An empty form that stands in for this screen until the issue that asks for it brings it.
 Namespace fundraising
 Public Class frmAbout
-    Inherits System.Windows.Forms.Form
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblDetails.Text = ""
+        lblProduct.Text = Application.ProductName
+        lblVersion.Text = "Version " & Application.ProductVersion
+        If intRegister = -1 Then
+            lblRegister.Text = "Registered to " & optRegisterName
+        Else
+            lblRegister.Text = "Not registered: " & Math.Max(CInt(intRegister), 0) & " trial days left"
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
 End Class
 End Namespace

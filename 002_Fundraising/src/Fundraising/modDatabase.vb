@@ -219,7 +219,6 @@ Partial Public Module modDatabase
         For i = 0 To 15
             ParameterValues(i + 1).Checked = CBool(splitTable(i))
         Next
-        SeeSpecialDonors = splitTable(15)
     End Sub
     Public Sub GetUserRightsArray(ByVal usrName As String, ByVal RightsEncrypted As String)
         Dim Rights As String = EasyDecrypt(RightsEncrypted, usrName)
