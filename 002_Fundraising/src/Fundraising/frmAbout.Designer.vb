@@ -84,7 +84,7 @@ Partial Class frmAbout
         Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblTitle.Size = New System.Drawing.Size(164, 24)
-        Me.lblTitle.Text = "About Fundraising Organizer"
+        Me.lblTitle.Text = "About"
         Me.lblTitle.Name = "lblTitle"
         '
         'frmAbout

@@ -4,7 +4,7 @@ Public Class frmAbout
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblDetails.Text = ""
         lblProduct.Text = Application.ProductName
-        lblVersion.Text = "Version " & Application.ProductVersion
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
         If intRegister = -1 Then
             lblRegister.Text = "Registered to " & optRegisterName
         Else
