@@ -35,6 +35,7 @@ Partial Class frmAbout
         Me.lblProduct.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblProduct.Location = New System.Drawing.Point(12, 52)
         Me.lblProduct.Size = New System.Drawing.Size(320, 18)
+        Me.lblProduct.Text = "Fundraising Organizer"
         Me.lblProduct.Name = "lblProduct"
         '
         'lblVersion

@@ -3,8 +3,7 @@ Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblDetails.Text = ""
-        lblProduct.Text = Application.ProductName
-        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
+        lblVersion.Text = "Version " & Me.GetType().Assembly.GetName().Version.ToString()
         If intRegister = -1 Then
             lblRegister.Text = "Registered to " & optRegisterName
         Else
