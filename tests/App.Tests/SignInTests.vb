@@ -85,3 +85,33 @@ Public Class SignInTests
         Save_Options_Extended()
     End Sub
 End Class
+
+Public Class StartTests
+    Public Sub New()
+        FreshDatabase()
+    End Sub
+
+    <Fact>
+    Public Sub ExpiredTrialSignsNobodyInAndStaysUnregistered()
+        Dim saved As Date = optDate
+        Try
+            optDate = Date.Today.AddDays(-31)
+            intRegister = 0
+            Save_Options_Extended()
+            Dim appType As Type = GetType(frmMain).Assembly.GetType("My.MyApplication")
+            Dim app As Object = Activator.CreateInstance(appType, True)
+            Dim e As New Microsoft.VisualBasic.ApplicationServices.StartupEventArgs(New Collections.ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+            Dim startup = appType.GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim messages = Answering(DialogResult.No, Sub() startup.Invoke(app, New Object() {app, e}))
+            Assert.True(e.Cancel)
+            Assert.Contains(messages, Function(m) m.Contains("trial period"))
+            Assert.NotEqual(-1, CInt(intRegister))
+            Get_Options_Extended()
+            Assert.NotEqual(-1, CInt(intRegister))
+        Finally
+            optDate = saved
+            intRegister = 0
+            Save_Options_Extended()
+        End Try
+    End Sub
+End Class

@@ -16,6 +16,9 @@ Namespace My
             If Condition_intRegister(2) Then
                 Generate_intRegister()
                 If Condition_intRegister(4) Or Condition_intRegister(5) Then
+                    ' -1 marks a registered copy: an expired trial has no days left, whatever
+                    ' the count gave (30 - 31 days is -1).
+                    intRegister = 0
                     If MsgBox("The trial period of Fundraising Organizer is over." & vbCrLf & "Do you want to register it now?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "Trial Expired") = MsgBoxResult.Yes Then
                         Dim frmRegisterE As New frmRegister
                         frmRegisterE.ShowDialog()
