@@ -389,8 +389,7 @@ namespace Fundraising.BusinessLayer
         }
 
         /// <summary>
-        /// Returns the first default Phone contact, or "" when there is none. Only Type and the
-        /// default flag are checked, so any default phone qualifies, home or not.
+        /// Returns the first default home phone contact, or "" when there is none.
         /// </summary>
         public string DefaultPhoneHome()
         {
@@ -401,7 +400,7 @@ namespace Fundraising.BusinessLayer
 
             foreach (DonorContact temp in contacts)
             {
-                if (temp.Dflt && temp.Type == ContactType.Phone)
+                if (temp.Dflt && temp.Type == ContactType.PhoneHome)
                 {
                     return temp.Contact;
                 }

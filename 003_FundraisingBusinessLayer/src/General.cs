@@ -1,7 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Imba.UI.Controls;
-using Imba.UI;
 using Fundraising.DataLayer;
 using System.Data;
 

@@ -4,9 +4,7 @@ using System.Globalization;
 using System.Windows.Forms;
 
 using ImbaControls;
-using Fundraising.EncryptDecrypt;
 using Fundraising.DataLayer;
-using Fundraising.DataLayer.CollectionsManager;
 
 namespace Fundraising.BusinessLayer
 {
@@ -210,7 +208,7 @@ namespace Fundraising.BusinessLayer
 
             switch (type)
             {
-                case LetterType.ThankYouLetters:
+                case LetterType.ThankYou:
                     sql += " AND type = 0";
                     break;
                 case LetterType.PledgeLetters:

@@ -59,5 +59,11 @@ namespace Fundraising.Properties {
                 resourceCulture = value;
             }
         }
+        
+        internal static global::System.Drawing.Bitmap up {
+            get {
+                return ((global::System.Drawing.Bitmap)(ResourceManager.GetObject("up", resourceCulture)));
+            }
+        }
     }
 }
