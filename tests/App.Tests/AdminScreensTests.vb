@@ -336,4 +336,44 @@ Public Class AdminScreensTests
             optRegisterName = savedName
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DatabaseSetupKeepsTheLocalDatabaseAndReportsAServerThatDoesNotAnswer()
+        Dim frm As New frmDatabaseSetup
+        frm.Show()
+        Try
+            Assert.True(frm.rbLocal.Checked)
+            Assert.False(frm.grpServer.Enabled)
+            frm.rbSqlServer.Checked = True
+            frm.txtServer.Text = "127.0.0.1"
+            frm.Button3.PerformClick()
+            Assert.Equal("Server error!", frm.lblDetails.Text)
+            frm.txtDatabase.Text = "Fundraising"
+            frm.txtUser.Text = "sa"
+            frm.txtPassword.Text = "secret"
+            frm.Button3.PerformClick()
+            Assert.Equal("Connection failed!", frm.lblDetails.Text)
+            Assert.True(optUseLocalDatabase)
+
+            ' Switching asks for a restart; keeping the local database saves the server settings
+            ' for later and does not.
+            Assert.Contains("restart", Answering(DialogResult.OK, Sub() frm.Button2.PerformClick())(0))
+            Assert.False(optUseLocalDatabase)
+            frm.rbLocal.Checked = True
+            Assert.Single(Answering(DialogResult.OK, Sub() frm.Button2.PerformClick()))
+            Assert.Empty(Answering(DialogResult.OK, Sub() frm.Button2.PerformClick()))
+            Assert.Equal("Database Settings Saved", frm.lblDetails.Text)
+            optDBServer = ""
+            Get_Options_Extended()
+            Assert.True(optUseLocalDatabase)
+            Assert.Equal("127.0.0.1", optDBServer)
+            Assert.Equal("Fundraising", optDBdatabase)
+            Assert.True(UniqueUsername("nobody by that name"))
+        Finally
+            frm.Dispose()
+            optUseLocalDatabase = True
+            optDBServer = "" : optDBdatabase = "" : optDBuid = "" : optDBpwd = ""
+            Save_Options_Extended()
+        End Try
+    End Sub
 End Class
