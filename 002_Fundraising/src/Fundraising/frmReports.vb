@@ -18,7 +18,8 @@ Partial Public Class frmReports
 
     Private Sub frmReports_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
-        GetReport2(dsReport)
+        Dim ds As DataSet = dsReport
+        GetReport2(ds)
         cmbReport.SelectedIndex = 0
         Me.Cursor = Cursors.Default
     End Sub
