@@ -91,7 +91,7 @@ Public Class frmFamilyRelationTypes
                 If chkDeleted.Checked = True Then
                     lblDetails.Text = "Family Relation Type Deleted"
                 Else
-                    lblDetails.Text = "Family Relationn Type Restored"
+                    lblDetails.Text = "Family Relation Type Restored"
                 End If
             Else
                 If chkDeleted.Checked = True Then

@@ -24,10 +24,7 @@ Partial Public Class frmJournalDetails
             Call modDatabase.GetListOfCmpDrop2(cmbCampaign, iCampaigns, iCampaigns(cmbCampaign.SelectedIndex))
             Call GetListOfJournalPageTypesDrop(cmbTypes, iJournalTypes, iJournalTypes(cmbTypes.SelectedIndex))
             Call GetListOfCurrencyDrop2(cmbCurrencies, iCurrencies, iCurrencies(cmbCurrencies.SelectedIndex))
-            cmbDate.ResetText()
             Call GetListOfLettersDrop(cmbPage, iPages, 6, iPages(cmbPage.SelectedIndex))
-            chkActive.Checked = True            'Checked = Active so display Deactivate button
-            txtMisc.Text = ""
 
             Call GetListOfDonorsDrop(cmbDonors, iDonors, -1)
             Call GetListOfJournalDonors(lvDonors, JournalID)
@@ -84,7 +81,7 @@ Partial Public Class frmJournalDetails
             Call GetListOfJournalPageTypesDrop(cmbTypes, iJournalTypes, CShort(dds.Tables(0).Rows(0).Item("JournalTypeID")))
             Call GetListOfCurrencyDrop2(cmbCurrencies, iCurrencies, CShort(dds.Tables(0).Rows(0).Item("idCurrency")))
             txtValue.Text = CStr(dds.Tables(0).Rows(0).Item("PageValue"))
-            cmbDate.Text = CStr(dds.Tables(0).Rows(0).Item("JournalDate"))
+            cmbDate.Text = CDate(dds.Tables(0).Rows(0).Item("JournalDate"))
             Call GetListOfLettersDrop(cmbPage, iPages, 6, CShort(dds.Tables(0).Rows(0).Item("PageText")))
             chkActive.Checked = CBool(dds.Tables(0).Rows(0).Item("Active"))
             txtMisc.Text = CStr(dds.Tables(0).Rows(0).Item("JournalDetails"))
@@ -104,7 +101,19 @@ Partial Public Class frmJournalDetails
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-
+        ' Delete clears the page's active flag and Restore sets it, as the journal list does.
+        If modDatabase.DeleteJournal(JournalID, -CShort(Button4.Text = "Restore")) Then
+            chkActive.Checked = (Button4.Text = "Restore")
+            If chkActive.Checked Then
+                Button4.Text = "Delete"
+                lblDetails.Text = "Journal Restored"
+            Else
+                Button4.Text = "Restore"
+                lblDetails.Text = "Journal Deleted"
+            End If
+        Else
+            lblDetails.Text = Button4.Text & " Error!"
+        End If
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -149,7 +158,9 @@ Partial Public Class frmJournalDetails
 
     Private Sub cmdAddDonor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddDonor.Click
 
-        If cmbDonors.SelectedIndex < 0 Then
+        If JournalID = 0 Then
+            MsgBox("Add a journal first!", vbOKOnly + vbInformation, "Donor Error!")
+        ElseIf cmbDonors.SelectedIndex < 0 Then
             lblDetails.Text = "Please select a donor"
         ElseIf IsNumeric(txtAmount.Text) = False Then
             lblDetails.Text = "Please add the amount"
@@ -172,7 +183,7 @@ Partial Public Class frmJournalDetails
                                                 JournalID, _
                                                 txtAmount.Text, _
                                                 modDatabase.GetPledgeLastID, _
-                                                CInt(txtAmount.Text) + CInt(txtValue.Text)) Then
+                                                CDbl(txtAmount.Text) + CDbl(txtValue.Text)) Then
 
                     Call get_journal_details()
                     lblDetails.Text = "Donor added!"
@@ -182,6 +193,22 @@ Partial Public Class frmJournalDetails
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub cmdDeleteSelected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteSelected.Click
+
+        If lvDonors.SelectedItems.Count = 1 Then
+            ' Takes the donor's amount off the page and deletes the pledge made for it.
+            If modDatabase.JournalDeleteDonor(CShort(lvDonors.SelectedItems(0).Tag)) Then
+                Call get_journal_details()
+                lblDetails.Text = "Donor Deleted"
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Donor first!", vbOKOnly + vbInformation, "Donor Error!")
+        End If
+
     End Sub
 
     Private Sub cmdAddHonoree_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAddHonoree.Click

@@ -100,6 +100,8 @@ Public Class frmJournalList
             ' Tag of each row must hold a value convertible to Short.
             frmNewJournal.JournalID = CType(Me.lvJournals.SelectedItems(0).Tag, Short)
             frmNewJournal.MdiParent = Me.MdiParent
+            ' The list reloads when the page closes, as Activated doesn't follow a closing child everywhere.
+            AddHandler frmNewJournal.FormClosed, AddressOf frmDonorList_Activated
             frmNewJournal.Show()
         End If
     End Sub
@@ -115,9 +117,9 @@ Public Class frmJournalList
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Me.lvJournals.SelectedItems.Count = 1 Then
-            ' Not Checked as Short gives 0 when active entries are shown (Delete) and -1 when
-            ' deleted ones are shown (Restore), since VB True converts to -1.
-            If modDatabase.DeleteJournal(CType(Me.lvJournals.SelectedItems(0).Tag, Short), CType(Not Me.chkShowActive.Checked, Short)) Then
+            ' Writes 0 when active entries are shown (Delete) and 1 when deleted ones are shown
+            ' (Restore), the Active values the list filters on.
+            If modDatabase.DeleteJournal(CType(Me.lvJournals.SelectedItems(0).Tag, Short), -CType(Not Me.chkShowActive.Checked, Short)) Then
                 modDatabase.GetListOfJournals(Me.lvJournals, Generate_strSQL)
                 If Me.chkShowActive.Checked Then
                     Me.lblDetails.Text = "Journal Deleted"
@@ -138,6 +140,8 @@ Public Class frmJournalList
         Dim frmNewJournal As New frmJournalDetails
         frmNewJournal.JournalID = 0
         frmNewJournal.MdiParent = Me.MdiParent
+        ' The list reloads when the page closes, as Activated doesn't follow a closing child everywhere.
+        AddHandler frmNewJournal.FormClosed, AddressOf frmDonorList_Activated
         frmNewJournal.Show()
     End Sub
 

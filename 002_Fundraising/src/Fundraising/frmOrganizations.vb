@@ -128,9 +128,9 @@ Public Class frmOrganizations
                                     Replace(txtFax.Text, "'", "''"), Replace(txtEmail.Text, "'", "''"), Replace(txtCID.Text, "'", "''"), -CInt(Not chkActive.Checked)) = True Then
                     SetMode(1)
                     If chkShowActive.Checked Then
-                        lblDetails.Text = "Campaign Deleted"
+                        lblDetails.Text = "Organization Deleted"
                     Else
-                        lblDetails.Text = "Campaign Restored"
+                        lblDetails.Text = "Organization Restored"
                     End If
                 Else
                     If chkShowActive.Checked Then

@@ -63,6 +63,16 @@ err_:
 			ParameterValues(3) & ")")
 		Return True
 	End Function
+	Public Function JournalDeleteDonor(ByVal JDID As Short) As Boolean
+		On Error GoTo err_
+		' The page's value loses the donor's amount and the pledge made for it gets status 4 (Deleted).
+		ExecuteCommand("UPDATE Journal SET PageValue = PageValue - (SELECT Amount FROM Journal_Donors WHERE JDID = " & JDID & ") " & _
+			"WHERE JournalID = (SELECT idJournal FROM Journal_Donors WHERE JDID = " & JDID & ")")
+		ExecuteCommand("UPDATE Pledges SET Status = 4 WHERE PledgeID = (SELECT idPledge FROM Journal_Donors WHERE JDID = " & JDID & ")")
+		ExecuteCommand("DELETE FROM Journal_Donors WHERE JDID = " & JDID)
+		Return True
+err_:
+	End Function
 	Public Sub GetListOfJournalDonors(ByRef lv As ListView, ByVal idJournal As Short)
 		Try
 			Dim ds As New DataSet

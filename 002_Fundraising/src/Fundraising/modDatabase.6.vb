@@ -112,11 +112,11 @@ Partial Public Module modDatabase
             ' A journal is looked up only when idJournal is nonzero.
             If s.Tables("Pledges").Rows(0).Item("idJournal") <> 0 Then
                 Dim jnr As New DataSet
-                jnr = QuerryDatabase("SELECT * FROM Journal INNER JOIN [Currency] ON Pledges.idCurrency = Currency.CurrencyID WHERE JournalID = " & s.Tables("Pledges").Rows(0).Item("idJournal"), "jnr")
+                jnr = QuerryDatabase("SELECT * FROM Journal INNER JOIN [Currency] ON Journal.idCurrency = Currency.CurrencyID WHERE JournalID = " & s.Tables("Pledges").Rows(0).Item("idJournal"), "jnr")
                 Body = Replace(Body, "%JournalPageType", GetJournalPageTypeName(CShort(jnr.Tables(0).Rows(0).Item("JournalTypeID"))))
                 Body = Replace(Body, "%JournalCurrency", jnr.Tables(0).Rows(0).Item("CurrencyName"))
-                Body = Replace(Body, "%JournalDate", jnr.Tables(0).Rows(0).Item("PageValue"))
-                Body = Replace(Body, "%JournalPageType", jnr.Tables(0).Rows(0).Item("JournalDate"))
+                Body = Replace(Body, "%JournalValue", jnr.Tables(0).Rows(0).Item("PageValue"))
+                Body = Replace(Body, "%JournalDate", jnr.Tables(0).Rows(0).Item("JournalDate"))
                 If Not IsDBNull(jnr.Tables(0).Rows(0).Item("JournalDetails")) Then
                     Body = Replace(Body, "%JournalOtherInfo", jnr.Tables(0).Rows(0).Item("JournalDetails"))
                 Else
@@ -140,12 +140,12 @@ Partial Public Module modDatabase
             If s.Tables("Donations").Rows(0).Item("idJournal") <> 0 Then
 
                 Dim jnr As New DataSet
-                jnr = QuerryDatabase("SELECT * FROM Journal INNER JOIN [Currency] ON Pledges.idCurrency = Currency.CurrencyID WHERE JournalID = " & s.Tables("Donations").Rows(0).Item("idJournal"), "jnr")
+                jnr = QuerryDatabase("SELECT * FROM Journal INNER JOIN [Currency] ON Journal.idCurrency = Currency.CurrencyID WHERE JournalID = " & s.Tables("Donations").Rows(0).Item("idJournal"), "jnr")
 
                 Body = Replace(Body, "%JournalPageType", GetJournalPageTypeName(CShort(jnr.Tables(0).Rows(0).Item("JournalTypeID"))))
                 Body = Replace(Body, "%JournalCurrency", jnr.Tables(0).Rows(0).Item("CurrencyName"))
-                Body = Replace(Body, "%JournalDate", jnr.Tables(0).Rows(0).Item("PageValue"))
-                Body = Replace(Body, "%JournalPageType", jnr.Tables(0).Rows(0).Item("JournalDate"))
+                Body = Replace(Body, "%JournalValue", jnr.Tables(0).Rows(0).Item("PageValue"))
+                Body = Replace(Body, "%JournalDate", jnr.Tables(0).Rows(0).Item("JournalDate"))
                 If Not IsDBNull(jnr.Tables(0).Rows(0).Item("JournalDetails")) Then
                     Body = Replace(Body, "%JournalOtherInfo", jnr.Tables(0).Rows(0).Item("JournalDetails"))
                 Else
