@@ -1,0 +1,355 @@
+' The list-and-details screens: campaigns, organizations, accounts, batches, donor titles,
+' occasion types, family relation types, donor groups and journal page types, driven as frmMain
+' opens them: list with Show Active, add, change, delete and restore, and the protected rows.
+
+Public Class ListScreensTests
+    Public Sub New()
+        FreshDatabase()
+        For i As Integer = 0 To 15
+            usrRights(i) = True
+        Next
+        SeeSpecialDonors = True
+    End Sub
+
+    Friend Shared Sub SelectRow(ByVal lv As ListView, ByVal text As String)
+        lv.SelectedItems.Clear()
+        For Each item As ListViewItem In lv.Items
+            If item.Text = text Then item.Selected = True : Return
+        Next
+        Assert.True(False, text & " is not listed")
+    End Sub
+
+    Friend Shared Function Listed(ByVal lv As ListView, ByVal text As String) As Boolean
+        For Each item As ListViewItem In lv.Items
+            If item.Text = text Then Return True
+        Next
+        Return False
+    End Function
+
+    Friend Shared Function NewDonor(ByVal first As String, ByVal last As String) As Short
+        Dim today As String = Format(Date.Today, modOptions.DateFormat)
+        Assert.True(InsertDonor(first, "", last, 0, 0, 0, today, 0, "", "", "", "", "", "", "", "", "", 0, "", "", "", "", _
+                                today, 1, today, 1, "", 1, "", 0, 0, 0, 0, 0, "", "", "", "", "", ""))
+        Return GetDonorId(first, last)
+    End Function
+
+    ''' <summary>Deletes the selected row from the active list, finds it in the inactive list and
+    ''' restores it; the row is listed again with Show Active ticked.</summary>
+    Private Shared Sub DeleteAndRestore(ByVal lv As ListView, ByVal showActive As CheckBox, ByVal button As Button, ByVal lbl As Label, ByVal name As String, ByVal deleted As String, ByVal restored As String)
+        SelectRow(lv, name)
+        Assert.Equal("Delete", button.Text)
+        button.PerformClick()
+        Assert.Equal(deleted, lbl.Text)
+        Assert.False(Listed(lv, name))
+        showActive.Checked = False
+        SelectRow(lv, name)
+        Assert.Equal("Restore", button.Text)
+        button.PerformClick()
+        Assert.Equal(restored, lbl.Text)
+        Assert.False(Listed(lv, name))
+        showActive.Checked = True
+        Assert.True(Listed(lv, name))
+    End Sub
+
+    <Fact>
+    Public Sub CampaignsAddChangeDeleteRestoreAndTheDefaultStays()
+        Dim frm As New frmCmp
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"Gala 7b", "Drive 7b"}
+            frm.txtName.Text = name
+            frm.txtCID.Text = "C-" & name
+            frm.Button2.PerformClick()
+            Assert.Equal("Campaign Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvCmp, "Gala 7b")
+        Assert.Equal("C-Gala 7b", frm.txtCID.Text)
+        frm.txtText1.Text = "In May"
+        frm.Button3.PerformClick()
+        Assert.Equal("Campaign Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvCmp, "Gala 7b")
+        Assert.Equal("In May", frm.txtText1.Text)
+        DeleteAndRestore(frm.lvCmp, frm.chkShowActive, frm.Button4, frm.lblDetails, "Drive 7b", "Campaign Deleted", "Campaign Restored")
+
+        SelectRow(frm.lvCmp, "Default Campaign")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default campaign", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default campaign", frm.lblDetails.Text)
+        usrRights(3) = False
+        SelectRow(frm.lvCmp, "Drive 7b")
+        frm.Button4.PerformClick()
+        Assert.Equal("You don't have permission!", frm.lblDetails.Text)
+        Assert.True(Listed(frm.lvCmp, "Drive 7b"))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub OrganizationsAddChangeDeleteRestoreAndTheDefaultStays()
+        Dim frm As New frmOrganizations
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"North 7b", "South 7b"}
+            frm.txtName.Text = name
+            frm.txtCity.Text = "Boston"
+            frm.Button2.PerformClick()
+            Assert.Equal("Organization Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvOrg, "North 7b")
+        frm.txtCity.Text = "Cambridge"
+        frm.Button3.PerformClick()
+        Assert.Equal("Organization Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvOrg, "North 7b")
+        Assert.Equal("Cambridge", frm.txtCity.Text)
+        DeleteAndRestore(frm.lvOrg, frm.chkShowActive, frm.Button4, frm.lblDetails, "South 7b", "Organization Deleted", "Organization Restored")
+
+        SelectRow(frm.lvOrg, "Default Organization")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default organization", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default organization", frm.lblDetails.Text)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AccountsAddChangeDeleteRestoreAndTheDefaultStays()
+        Dim frm As New frmAccounts
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"Checking 7b", "Savings 7b"}
+            frm.txtName.Text = name
+            frm.txtAccountNumber.Text = "12345"
+            frm.Button2.PerformClick()
+            Assert.Equal("Account Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvAcc, "Checking 7b")
+        frm.txtBankName.Text = "First Bank"
+        frm.Button3.PerformClick()
+        Assert.Equal("Account Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvAcc, "Checking 7b")
+        Assert.Equal("First Bank", frm.txtBankName.Text)
+        Assert.Equal("12345", frm.txtAccountNumber.Text)
+        DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Savings 7b", "Account Deleted", "Account Restored")
+
+        SelectRow(frm.lvAcc, "Default Account")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default Account", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default Account", frm.lblDetails.Text)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BatchesOpenOneAndListItsDonations()
+        Dim frm As New frmBatches
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"May 7b", "June 7b"}
+            frm.txtName.Text = name
+            frm.cmbCampaign.SelectedIndex = 1
+            frm.rb3.Checked = True
+            frm.Button2.PerformClick()
+            Assert.Equal("Batch Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvBatches, "May 7b")
+        Assert.True(frm.rb3.Checked)
+        Assert.Equal("Default Campaign", frm.cmbCampaign.Text)
+        frm.txtName.Text = "May 7b"
+        frm.rb2.Checked = True
+        frm.Button3.PerformClick()
+        Assert.Equal("Batch Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvBatches, "May 7b")
+        Assert.True(frm.rb2.Checked)
+
+        frm.cmbOpen.PerformClick()
+        Assert.True(Listed(frm.lvBatches, "*May 7b"))
+        Dim open As New Label
+        GetOpenBatch(open)
+        Assert.Equal("May 7b", open.Text)
+        Dim mayID As Short = CShort(open.Tag), juneID As Short = 0
+        For Each item As ListViewItem In frm.lvBatches.Items
+            If item.Text = "June 7b" Then juneID = CShort(item.Tag)
+        Next
+
+        Dim donor As Short = NewDonor("Batch", "Giver7b")
+        Dim today As String = Format(Date.Today, modOptions.DateFormat)
+        Assert.True(InsertDonation(donor, 1, today, 21, 1, 0, 0, 0, 0, today, 1, today, 1, 2, 0, 1, 1, mayID, 0))
+        Assert.True(InsertDonation(donor, 1, today, 34, 1, 0, 0, 0, 0, today, 1, today, 1, 2, 0, 1, 1, juneID, 0))
+        frm.cmbDonations.PerformClick()
+        Dim donations As frmDonate = Application.OpenForms.OfType(Of frmDonate)().Last()
+        Assert.Equal(1, donations.lvDonation.Items.Count)
+        Assert.Equal("21", donations.lvDonation.Items(0).SubItems(2).Text)
+        donations.Dispose()
+
+        frm.Button5.PerformClick()
+        DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "June 7b", "Batch Deleted", "Batch Restored")
+        SelectRow(frm.lvBatches, "Default Batch")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DonorTitlesAddChangeDeleteRestoreAndTitleZeroStays()
+        Dim frm As New frmDonorTitle
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"Dr. 7b", "Prof. 7b"}
+            frm.txtName.Text = name
+            frm.Button2.PerformClick()
+            Assert.Equal("Donor Title Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvDonorTitles, "Dr. 7b")
+        frm.txtName.Text = "Dr 7b"
+        frm.Button3.PerformClick()
+        Assert.Equal("Donor Title Updated", frm.lblDetails.Text)
+        Assert.True(Listed(frm.lvDonorTitles, "Dr 7b"))
+        DeleteAndRestore(frm.lvDonorTitles, frm.chkDeleted, frm.Button4, frm.lblDetails, "Prof. 7b", "Donor Title Deleted", "Donor Title Restored")
+
+        SelectRow(frm.lvDonorTitles, "-")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default title", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default title", frm.lblDetails.Text)
+        Assert.True(Listed(frm.lvDonorTitles, "-"))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub OccasionTypesKeepTheirFrequency()
+        Dim frm As New frmOccasionsTypes
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        frm.txtName.Text = "Anniversary 7b"
+        frm.rb3.Checked = True
+        frm.Button2.PerformClick()
+        frm.txtName.Text = "Call 7b"
+        frm.rb2.Checked = True
+        frm.Button2.PerformClick()
+        Assert.Equal("Occasion Type Added", frm.lblDetails.Text)
+        SelectRow(frm.lvOccasionTypes, "Anniversary 7b")
+        Assert.True(frm.rb3.Checked)
+        frm.txtName.Text = "Wedding 7b"
+        frm.rb1.Checked = True
+        frm.Button3.PerformClick()
+        Assert.Equal("Occasion Type Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvOccasionTypes, "Wedding 7b")
+        Assert.True(frm.rb1.Checked)
+        DeleteAndRestore(frm.lvOccasionTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Call 7b", "Occasion Type Deleted", "Occasion Type Restored")
+        SelectRow(frm.lvOccasionTypes, "Call 7b")
+        Assert.True(frm.rb2.Checked)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FamilyRelationTypesAddChangeDeleteRestore()
+        Dim frm As New frmFamilyRelationTypes
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"Sibling 7b", "Cousin 7b"}
+            frm.txtName.Text = name
+            frm.Button2.PerformClick()
+            Assert.Equal("Family Relation Type Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvFamilyRelations, "Sibling 7b")
+        frm.txtName.Text = "Brother 7b"
+        frm.Button3.PerformClick()
+        Assert.Equal("Family Relation Type Updated", frm.lblDetails.Text)
+        Assert.True(Listed(frm.lvFamilyRelations, "Brother 7b"))
+        DeleteAndRestore(frm.lvFamilyRelations, frm.chkDeleted, frm.Button4, frm.lblDetails, "Cousin 7b", "Family Relation Type Deleted", "Family Relation Type Restored")
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DonorGroupsTakeDonorsAndDropTheTickedOnes()
+        Dim anna As String = "Anna Group7b", carl As String = "Carl Group7b"
+        NewDonor("Anna", "Group7b")
+        NewDonor("Carl", "Group7b")
+        Dim frm As New frmDonorGroups
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        For Each name As String In {"Board 7b", "Helpers 7b"}
+            frm.txtName.Text = name
+            frm.Button2.PerformClick()
+            Assert.Equal("Donor Group Added", frm.lblDetails.Text)
+        Next
+        SelectRow(frm.lvDonorGroups, "Board 7b")
+        Assert.True(frm.grDonors.Enabled)
+        For Each donor As String In {anna, carl, anna}
+            frm.cmbDonors.SelectedIndex = frm.cmbDonors.Items.IndexOf(donor)
+            frm.cmdAddDonor.PerformClick()
+        Next
+        Assert.Equal("Membership already exists", frm.lblDetails.Text)
+        Assert.Equal(2, frm.lvDonors.Items.Count)
+        For Each item As ListViewItem In frm.lvDonors.Items
+            item.Checked = (item.SubItems(1).Text = "Anna")
+        Next
+        frm.cmdDeleteSelected.PerformClick()
+        Assert.Equal("1 memberships deleted successfully!", frm.lblDetails.Text)
+        Assert.Equal(1, frm.lvDonors.Items.Count)
+        Assert.Equal("Carl", frm.lvDonors.Items(0).SubItems(1).Text)
+
+        frm.txtDetails.Text = "Members of the board"
+        frm.Button3.PerformClick()
+        Assert.Equal("Donor Group Updated", frm.lblDetails.Text)
+        DeleteAndRestore(frm.lvDonorGroups, frm.chkDeleted, frm.Button4, frm.lblDetails, "Helpers 7b", "Donor Group Deleted", "Donor Group Restored")
+        SelectRow(frm.lvDonorGroups, "Board 7b")
+        Assert.Equal("Members of the board", frm.txtDetails.Text)
+        Assert.Equal(1, frm.lvDonors.Items.Count)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub JournalPageTypesCheckThePriceAndKeepTypeOne()
+        Dim frm As New frmJournalPageTypes
+        frm.Show()
+        frm.Button2.PerformClick()
+        Assert.Equal("Name error!", frm.lblDetails.Text)
+        frm.txtName.Text = "Half 7b"
+        frm.txtPrice.Text = "abc"
+        frm.Button2.PerformClick()
+        Assert.Equal("Default Price incorrect!", frm.lblDetails.Text)
+        frm.txtPrice.Text = "250"
+        frm.Button2.PerformClick()
+        Assert.Equal("Journal Page Type Added", frm.lblDetails.Text)
+        frm.txtName.Text = "Quarter 7b"
+        frm.txtPrice.Text = "125.5"
+        frm.Button2.PerformClick()
+        SelectRow(frm.lvTypes, "Half 7b")
+        frm.txtPrice.Text = "300"
+        frm.Button3.PerformClick()
+        Assert.Equal("Journal Page Type Updated", frm.lblDetails.Text)
+        frm.Button5.PerformClick()
+        SelectRow(frm.lvTypes, "Half 7b")
+        Assert.Equal(300.0, CDbl(frm.txtPrice.Text))
+        DeleteAndRestore(frm.lvTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Quarter 7b", "Journal Page Type Deleted", "Journal Page Type Restored")
+
+        SelectRow(frm.lvTypes, "Full Page")
+        frm.Button4.PerformClick()
+        Assert.Equal("You can't delete the default Journal Page Type", frm.lblDetails.Text)
+        frm.chkActive.Checked = False
+        frm.Button3.PerformClick()
+        Assert.Equal("You can't delete the default Journal Page Type", frm.lblDetails.Text)
+        frm.Dispose()
+    End Sub
+End Class
