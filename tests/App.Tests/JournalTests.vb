@@ -6,12 +6,17 @@ Public Class JournalTests
     Public Sub New()
         FreshDatabase()
         SeeSpecialDonors = True
+        optUserID = 1
     End Sub
 
     Private Shared Function OpenPage(ByVal list As frmJournalList, ByVal open As Action) As frmJournalDetails
         open()
         Return Application.OpenForms.OfType(Of frmJournalDetails)().Last()
     End Function
+
+    Private Shared Sub DoubleClick(ByVal c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
 
     Private Shared Function Pledge(ByVal id As Short) As DataRow
         Dim ds As New DataSet
@@ -97,7 +102,7 @@ Public Class JournalTests
 
         ' Opened again, the page shows what was saved, and an update keeps it.
         row.Selected = True
-        page = OpenPage(list, Sub() GetType(frmJournalList).GetMethod("lvJournals_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {list, EventArgs.Empty}))
+        page = OpenPage(list, Sub() DoubleClick(list.lvJournals))
         page.Activate()
         page.TabControl1.SelectedTab = page.TabPage1
         Assert.Equal("Back page 7b", page.txtMisc.Text)
@@ -144,5 +149,43 @@ Public Class JournalTests
         Dim body As String = "%JournalPageType for %JournalValue %JournalCurrency on %JournalDate: %JournalOtherInfo"
         Assert.Empty(Answering(DialogResult.OK, Sub() BuildMail(body, donor, 1, GetPledgeLastID(), 0)))
         Assert.Equal("Full Page for 75 USD on " & today & ": Inside cover", body)
+    End Sub
+    <Fact>
+    Public Sub ThePageKeepsCommunicationsWithTheSelectedDonor()
+        Dim donor As Short = ListScreensTests.NewDonor("Talk", "Journal7b")
+        Dim today As String = Format(Date.Today, modOptions.DateFormat)
+        Assert.True(InsertJournal(1, 1, 1, 0, today, 0, 1, "Talks 7b"))
+        Dim id As Short = GetJournalId()
+        Assert.True(InsertPledges(1, donor, today, 20, 1, 1, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, id))
+        Assert.True(JournalAddDonor(donor, id, 20, GetPledgeLastID(), 20))
+        Dim page As New frmJournalDetails With {.JournalID = id}
+        page.Show()
+        page.TabControl1.SelectedTab = page.TabPage4
+        Dim seen = Answering(DialogResult.OK, Sub() page.cmdNewCommunication.PerformClick())
+        Assert.Contains("Select a Donor first!", seen.Single())
+
+        page.TabControl1.SelectedTab = page.TabPage2
+        page.lvDonors.Items(0).Selected = True
+        page.TabControl1.SelectedTab = page.TabPage4
+        Dialog(Of frmCommunications)(
+            Sub(d)
+                Assert.Equal(donor, d.DonorID)
+                d.cmbType.SelectedIndex = 2
+                d.txtResponse.Text = "Wants the back page"
+                d.Button2.PerformClick()
+            End Sub, Sub() page.cmdNewCommunication.PerformClick())
+        Assert.Equal("Phone", page.lvCommunications.Items.Cast(Of ListViewItem)().Single().SubItems(1).Text)
+        page.lvCommunications.Items(0).Selected = True
+        Dialog(Of frmCommunications)(
+            Sub(d)
+                d.txtResponse.Text = "Took the back page"
+                d.Button2.PerformClick()
+            End Sub, Sub() DoubleClick(page.lvCommunications))
+        Assert.Equal("Took the back page", page.lvCommunications.Items(0).SubItems(4).Text)
+        page.lvCommunications.Items(0).Selected = True
+        page.cmdDeleteCommunication.PerformClick()
+        Assert.Equal("Communication Deleted", page.lblDetails.Text)
+        Assert.Empty(page.lvCommunications.Items)
+        page.Close()
     End Sub
 End Class

@@ -211,6 +211,52 @@ Partial Public Class frmJournalDetails
 
     End Sub
 
+    ''' <summary>
+    ''' The Communications tab holds the communications with the donor selected on the Donors tab.
+    ''' </summary>
+    Private Function SelectedDonorID() As Short
+        If lvDonors.SelectedItems.Count = 1 Then Return modDatabase.GetJournalDonorId(CShort(lvDonors.SelectedItems(0).Tag))
+        Return 0
+    End Function
+
+    Private Sub lvDonors_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvDonors.SelectedIndexChanged
+        GetListOfCommunications(lvCommunications, SelectedDonorID(), -1)
+    End Sub
+
+    Private Sub cmdNewCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCommunication.Click
+        If SelectedDonorID() <> 0 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = SelectedDonorID()
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, frmComm.DonorID, frmComm.CommunicationsID)
+        Else
+            MsgBox("Select a Donor first!", vbOKOnly + vbInformation, "Communications Error!")
+        End If
+    End Sub
+
+    Private Sub lvCommunications_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvCommunications.DoubleClick
+        If lvCommunications.SelectedItems.Count = 1 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = SelectedDonorID()
+            frmComm.CommunicationsID = CShort(lvCommunications.SelectedItems(0).Tag)
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, frmComm.DonorID, frmComm.CommunicationsID)
+        End If
+    End Sub
+
+    Private Sub cmdDeleteCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteCommunication.Click
+        If lvCommunications.SelectedItems.Count = 1 Then
+            If DeleteCommunications(CShort(lvCommunications.SelectedItems(0).Tag)) Then
+                lblDetails.Text = "Communication Deleted"
+                GetListOfCommunications(lvCommunications, SelectedDonorID(), -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Communication first!", vbOKOnly + vbInformation, "Communications Error!")
+        End If
+    End Sub
+
     Private Sub cmdAddHonoree_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAddHonoree.Click
 
         If JournalID = 0 Then

@@ -73,6 +73,12 @@ err_:
 		Return True
 err_:
 	End Function
+	Public Function GetJournalDonorId(ByVal JDID As Short) As Short
+		On Error GoTo err_
+		Dim ds As DataSet = QuerryDatabase("SELECT idDonor FROM Journal_Donors WHERE JDID = " & JDID, "JD")
+		Return ds.Tables("JD").Rows(0).Item("idDonor")
+err_:
+	End Function
 	Public Sub GetListOfJournalDonors(ByRef lv As ListView, ByVal idJournal As Short)
 		Try
 			Dim ds As New DataSet
