@@ -35,6 +35,9 @@ Public Class JournalTests
         Dim page As frmJournalDetails = OpenPage(list, Sub() list.Button2.PerformClick())
         Assert.Equal("Add", page.Button3.Text)
         Assert.False(page.Button4.Enabled)
+        page.txtMisc.Text = "draft"
+        page.Button5.PerformClick()
+        Assert.Equal("", page.txtMisc.Text)
 
         ' A donor needs a saved page.
         page.TabControl1.SelectedTab = page.TabPage2
@@ -107,6 +110,9 @@ Public Class JournalTests
         page.TabControl1.SelectedTab = page.TabPage1
         Assert.Equal("Back page 7b", page.txtMisc.Text)
         Assert.True(page.chkActive.Checked)
+        page.txtMisc.Text = "not saved"
+        page.Button5.PerformClick()
+        Assert.Equal("Back page 7b", page.txtMisc.Text)
         page.txtMisc.Text = "Back page, color 7b"
         page.Button3.PerformClick()
         Assert.Equal("Journal Updated", page.lblDetails.Text)

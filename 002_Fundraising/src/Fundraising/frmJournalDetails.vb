@@ -97,7 +97,7 @@ Partial Public Class frmJournalDetails
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Call ClearAll()
-        Call get_journal_details()
+        If JournalID <> 0 Then Call get_journal_details()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
