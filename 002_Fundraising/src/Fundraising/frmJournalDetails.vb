@@ -24,10 +24,7 @@ Partial Public Class frmJournalDetails
             Call modDatabase.GetListOfCmpDrop2(cmbCampaign, iCampaigns, iCampaigns(cmbCampaign.SelectedIndex))
             Call GetListOfJournalPageTypesDrop(cmbTypes, iJournalTypes, iJournalTypes(cmbTypes.SelectedIndex))
             Call GetListOfCurrencyDrop2(cmbCurrencies, iCurrencies, iCurrencies(cmbCurrencies.SelectedIndex))
-            cmbDate.ResetText()
             Call GetListOfLettersDrop(cmbPage, iPages, 6, iPages(cmbPage.SelectedIndex))
-            chkActive.Checked = True            'Checked = Active so display Deactivate button
-            txtMisc.Text = ""
 
             Call GetListOfDonorsDrop(cmbDonors, iDonors, -1)
             Call GetListOfJournalDonors(lvDonors, JournalID)
@@ -84,7 +81,7 @@ Partial Public Class frmJournalDetails
             Call GetListOfJournalPageTypesDrop(cmbTypes, iJournalTypes, CShort(dds.Tables(0).Rows(0).Item("JournalTypeID")))
             Call GetListOfCurrencyDrop2(cmbCurrencies, iCurrencies, CShort(dds.Tables(0).Rows(0).Item("idCurrency")))
             txtValue.Text = CStr(dds.Tables(0).Rows(0).Item("PageValue"))
-            cmbDate.Text = CStr(dds.Tables(0).Rows(0).Item("JournalDate"))
+            cmbDate.Text = CDate(dds.Tables(0).Rows(0).Item("JournalDate"))
             Call GetListOfLettersDrop(cmbPage, iPages, 6, CShort(dds.Tables(0).Rows(0).Item("PageText")))
             chkActive.Checked = CBool(dds.Tables(0).Rows(0).Item("Active"))
             txtMisc.Text = CStr(dds.Tables(0).Rows(0).Item("JournalDetails"))
@@ -100,11 +97,23 @@ Partial Public Class frmJournalDetails
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Call ClearAll()
-        Call get_journal_details()
+        If JournalID <> 0 Then Call get_journal_details()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-
+        ' Delete clears the page's active flag and Restore sets it, as the journal list does.
+        If modDatabase.DeleteJournal(JournalID, -CShort(Button4.Text = "Restore")) Then
+            chkActive.Checked = (Button4.Text = "Restore")
+            If chkActive.Checked Then
+                Button4.Text = "Delete"
+                lblDetails.Text = "Journal Restored"
+            Else
+                Button4.Text = "Restore"
+                lblDetails.Text = "Journal Deleted"
+            End If
+        Else
+            lblDetails.Text = Button4.Text & " Error!"
+        End If
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -149,7 +158,9 @@ Partial Public Class frmJournalDetails
 
     Private Sub cmdAddDonor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddDonor.Click
 
-        If cmbDonors.SelectedIndex < 0 Then
+        If JournalID = 0 Then
+            MsgBox("Add a journal first!", vbOKOnly + vbInformation, "Donor Error!")
+        ElseIf cmbDonors.SelectedIndex < 0 Then
             lblDetails.Text = "Please select a donor"
         ElseIf IsNumeric(txtAmount.Text) = False Then
             lblDetails.Text = "Please add the amount"
@@ -172,7 +183,7 @@ Partial Public Class frmJournalDetails
                                                 JournalID, _
                                                 txtAmount.Text, _
                                                 modDatabase.GetPledgeLastID, _
-                                                CInt(txtAmount.Text) + CInt(txtValue.Text)) Then
+                                                CDbl(txtAmount.Text) + CDbl(txtValue.Text)) Then
 
                     Call get_journal_details()
                     lblDetails.Text = "Donor added!"
@@ -181,6 +192,68 @@ Partial Public Class frmJournalDetails
                     lblDetails.Text = "Add error!"
                 End If
             End If
+        End If
+    End Sub
+
+    Private Sub cmdDeleteSelected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteSelected.Click
+
+        If lvDonors.SelectedItems.Count = 1 Then
+            ' Takes the donor's amount off the page and deletes the pledge made for it.
+            If modDatabase.JournalDeleteDonor(CShort(lvDonors.SelectedItems(0).Tag)) Then
+                Call get_journal_details()
+                lblDetails.Text = "Donor Deleted"
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Donor first!", vbOKOnly + vbInformation, "Donor Error!")
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' The Communications tab holds the communications with the donor selected on the Donors tab.
+    ''' </summary>
+    Private Function SelectedDonorID() As Short
+        If lvDonors.SelectedItems.Count = 1 Then Return modDatabase.GetJournalDonorId(CShort(lvDonors.SelectedItems(0).Tag))
+        Return 0
+    End Function
+
+    Private Sub lvDonors_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvDonors.SelectedIndexChanged
+        GetListOfCommunications(lvCommunications, SelectedDonorID(), -1)
+    End Sub
+
+    Private Sub cmdNewCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCommunication.Click
+        If SelectedDonorID() <> 0 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = SelectedDonorID()
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, frmComm.DonorID, frmComm.CommunicationsID)
+        Else
+            MsgBox("Select a Donor first!", vbOKOnly + vbInformation, "Communications Error!")
+        End If
+    End Sub
+
+    Private Sub lvCommunications_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvCommunications.DoubleClick
+        If lvCommunications.SelectedItems.Count = 1 Then
+            Dim frmComm As New frmCommunications
+            frmComm.DonorID = SelectedDonorID()
+            frmComm.CommunicationsID = CShort(lvCommunications.SelectedItems(0).Tag)
+            frmComm.ShowDialog()
+            GetListOfCommunications(lvCommunications, frmComm.DonorID, frmComm.CommunicationsID)
+        End If
+    End Sub
+
+    Private Sub cmdDeleteCommunication_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteCommunication.Click
+        If lvCommunications.SelectedItems.Count = 1 Then
+            If DeleteCommunications(CShort(lvCommunications.SelectedItems(0).Tag)) Then
+                lblDetails.Text = "Communication Deleted"
+                GetListOfCommunications(lvCommunications, SelectedDonorID(), -1)
+            Else
+                lblDetails.Text = "Delete Error!"
+            End If
+        Else
+            MsgBox("Select a Communication first!", vbOKOnly + vbInformation, "Communications Error!")
         End If
     End Sub
 
