@@ -719,7 +719,7 @@ Public Class frmDonorImport
                         If InStr("_", fields(2).ToString) Or InStr("%", fields(2).ToString) Then
                             ok1 = False
                         Else
-                            ' DonorExists and InsertDonor both escape the names themselves.
+                            ' DonorExists doubles single quotes itself, as InsertDonor does.
                             If DonorExists(fields(0).ToString, fields(2).ToString) Then
                                 ok1 = False
                             End If

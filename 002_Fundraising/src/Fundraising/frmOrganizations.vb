@@ -127,9 +127,9 @@ Public Class frmOrganizations
                                     txtFax.Text, txtEmail.Text, txtCID.Text, -CInt(Not chkActive.Checked)) = True Then
                     SetMode(1)
                     If chkShowActive.Checked Then
-                        lblDetails.Text = "Campaign Deleted"
+                        lblDetails.Text = "Organization Deleted"
                     Else
-                        lblDetails.Text = "Campaign Restored"
+                        lblDetails.Text = "Organization Restored"
                     End If
                 Else
                     If chkShowActive.Checked Then

@@ -101,7 +101,7 @@ L0:
                 ' list order: email SubItems(4) goes to slot 14, and the phones SubItems(5) and
                 ' (6) go to slots 11 and 12.
                 ReDim donor(39)
-                ' The texts go on as shown in the list; InsertDonor escapes their quotes.
+                ' InsertDonor doubles single quotes itself, so the names go as they are shown.
                 donor(0) = lv.Items.Item(counter).SubItems(1).Text
                 donor(1) = lv.Items.Item(counter).SubItems(2).Text
                 donor(2) = lv.Items.Item(counter).SubItems(3).Text
