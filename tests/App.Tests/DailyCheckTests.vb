@@ -16,7 +16,7 @@ Public Class DailyCheckTests
 
     <Fact>
     Public Sub DuePledgesAreRenewedOnceAndMadeOverdueWhileTodaysBecomeDue()
-        Dim donor As Short = AddDonor("Rene", "Renewal")
+        Dim donor As Short = NewDonor("Rene", "Renewal")
         Dim monthly As String = Pledge(donor, "2031/03/10", 100, 3, 1, 3)
         Dim lastOne As String = Pledge(donor, "2031/03/10", 90, 1, 1, 3)
         Dim onceDue As String = Pledge(donor, "2031/03/11", 50, 0, 0, 1)
@@ -37,7 +37,7 @@ Public Class DailyCheckTests
 
     <Fact>
     Public Sub ReminderAndOverdueLettersAreQueuedOnTheirDays()
-        Dim donor As Short = AddDonor("Rita", "Reminded")
+        Dim donor As Short = NewDonor("Rita", "Reminded")
         Assert.True(InsertLetter("Remind 7", 2, "", "<p>%PledgeDate</p>"))
         Assert.True(InsertLetter("Overdue 7", 3, "", "<p>%PledgeDate</p>"))
         Dim remind As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Remind 7'")
@@ -60,7 +60,7 @@ Public Class DailyCheckTests
 
     <Fact>
     Public Sub YearlyAndMonthlyOccasionsAreCarriedOn()
-        Dim donor As Short = AddDonor("Olga", "Occasion", "1980/07/04")
+        Dim donor As Short = NewDonor("Olga", "Occasion", "1980/07/04")
         Assert.True(InsertOccasionsTypes("Mother's visit", 2, 1))
         Dim monthly As String = Db("SELECT idOccasionType FROM Donors_Occasions_Types WHERE name = 'Mother''s visit'")
         Assert.True(InsertOccasions(donor, "2031/01/31", monthly, "Mom's day", 1, "2031/01/31", 1, "2031/01/31"))

@@ -20,8 +20,8 @@ Public Class DonationTests
 
     <Fact>
     Public Sub DonationIsAddedFoundViewedAndChanged()
-        Dim ann As Short = AddDonor("Annie", "O'Hagan")
-        AddDonor("Arthur", "Bell")
+        Dim ann As Short = NewDonor("Annie", "O'Hagan")
+        NewDonor("Arthur", "Bell")
         Dim f As frmDonate = OpenWithDonor("Annie O'Hagan")
         f.cmbDate.Value = New Date(2026, 3, 4)
         f.txtValue.Text = ""
@@ -57,7 +57,7 @@ Public Class DonationTests
 
     <Fact>
     Public Sub DeleteCancelsOrDeletesAndRestoreUndoesItWithRight7()
-        Dim donor As Short = AddDonor("Della", "Restor")
+        Dim donor As Short = NewDonor("Della", "Restor")
         Dim f As frmDonate = OpenWithDonor("Della Restor")
         f.txtValue.Text = "10"
         f.Button2.PerformClick()
@@ -97,7 +97,7 @@ Public Class DonationTests
 
     <Fact>
     Public Sub DonationPaysThePledgeAndRenewsARecurringOne()
-        Dim donor As Short = AddDonor("Paul", "Payer")
+        Dim donor As Short = NewDonor("Paul", "Payer")
         ' A monthly pledge of three payments and a one-time pledge.
         Assert.True(InsertPledges(1, donor, "2026/05/10", 100, 1, 3, 0, 1, 3, 0, 0, 0, 3, 0, 0, 1, 1, 0, 0))
         Assert.True(InsertPledges(1, donor, "2026/06/01", 70, 1, 0, 0, 0, 1, 0, 0, 0, 3, 0, 0, 1, 0, 0, 0))
@@ -125,7 +125,7 @@ Public Class DonationTests
 
     <Fact>
     Public Sub ChecksAndCardsAreChosenOrMadeForTheDonor()
-        Dim donor As Short = AddDonor("Carla", "O'Tender")
+        Dim donor As Short = NewDonor("Carla", "O'Tender")
         Assert.True(InsertTendersCheck(donor, "Carla O'Tender", "CHK-7701", "2026/04/01", 55, 1, 0, "", 1))
         Dim check As String = Db("SELECT id FROM Tenders_Checks WHERE number = 'CHK-7701'")
 
@@ -170,7 +170,7 @@ Public Class DonationTests
 
     <Fact>
     Public Sub ThankYouLetterIsQueuedAndDroppedWithTheTick()
-        Dim donor As Short = AddDonor("Tessa", "Thanks")
+        Dim donor As Short = NewDonor("Tessa", "Thanks")
         Assert.True(InsertLetter("Thanks 7", 0, "", "<p>Thank you %DonorFirstName</p>"))
         Dim f As frmDonate = OpenWithDonor("Tessa Thanks")
         f.txtValue.Text = "15"
@@ -197,7 +197,7 @@ Friend Module DonationData
         For i As Integer = 0 To 15 : usrRights(i) = True : Next
     End Sub
 
-    Friend Function AddDonor(ByVal first As String, ByVal last As String, Optional ByVal birth As String = "1970/01/01") As Short
+    Friend Function NewDonor(ByVal first As String, ByVal last As String, Optional ByVal birth As String = "1970/01/01") As Short
         ' The screens open with the first donor chosen, and load a donor's pledges when another
         ' is picked; so the donors of these tests never come first.
         If GetDonorId("Decoy", "First") = 0 Then InsertDonor("Decoy", "", "First", 0, 0, 1, "1970/01/01", 0, "", "", "", "", "", "", "", "", "", 0, "", "", "", "", "2026/01/01", 1, "2026/01/01", 1, "", 1, "", 0, 0, 0, 0, 0, "", "", "", "", "", "")

@@ -73,7 +73,7 @@ Public Class MainScreenTests
 
     <Fact>
     Public Sub SignInRunsTheDailyCheckForEachDayMissed()
-        Dim donor As Short = AddDonor("Mona", "Missed")
+        Dim donor As Short = NewDonor("Mona", "Missed")
         Dim twoDaysAgo As String = Format(Date.Today.AddDays(-2), modOptions.DateFormat)
         Dim today As String = Format(Date.Today, modOptions.DateFormat)
         Assert.True(InsertPledges(1, donor, twoDaysAgo, 75, 1, 0, 0, 0, 1, 0, 0, 0, 3, 0, 0, 1, 0, 0, 0))

@@ -16,7 +16,7 @@ Public Class PledgeTests
 
     <Fact>
     Public Sub PledgesAreAddedListedViewedAndChanged()
-        Dim donor As Short = AddDonor("Penny", "Pledge")
+        Dim donor As Short = NewDonor("Penny", "Pledge")
         Assert.True(InsertLetter("Reminder 7", 2, "", "<p>%PledgeValue</p>"))
         Dim f As frmPledge = OpenWithDonor("Penny Pledge")
         f.rb3.Checked = True
@@ -67,7 +67,7 @@ Public Class PledgeTests
 
     <Fact>
     Public Sub DeleteNeedsRight9AndDeletedPledgeIsRestored()
-        Dim donor As Short = AddDonor("Doris", "Dropped")
+        Dim donor As Short = NewDonor("Doris", "Dropped")
         Dim f As frmPledge = OpenWithDonor("Doris Dropped")
         f.txtValue.Text = "45"
         f.Button2.PerformClick()
