@@ -202,6 +202,14 @@ Public Class MailTests
         Return Nothing
     End Function
 
+    ' A pledge's mail may carry the same id as a payment's: look among the thank-you mails.
+    Private Shared Function ThankYou(ByVal lv As ListView, ByVal payment As String) As ListViewItem
+        For Each i As ListViewItem In lv.Items
+            If i.SubItems(1).Text = "Thank You" AndAlso i.SubItems(2).Text = payment Then Return i
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub LetterTemplateIsWrittenChangedAndDeletedInTheEditor()
         Dim frm As New frmEditor
@@ -275,7 +283,7 @@ Public Class MailTests
         Using smtp As New SmtpListener
             Dim frm As New frmMail
             frm.Show()
-            Dim queued As ListViewItem = Item(frm.lvMail, 2, payment)
+            Dim queued As ListViewItem = ThankYou(frm.lvMail, payment)
             Assert.Equal("Thank You", queued.SubItems(1).Text)
             queued.Selected = True
             Assert.Equal("mona@example.org", frm.txtTo.Text)
@@ -292,9 +300,9 @@ Public Class MailTests
             Assert.Contains("Subject:Mailbox Thanks", got)
             Assert.Contains("<p>Thank you Mona Mailer for 25 USD.</p>", got)
 
-            Assert.Null(Item(frm.lvMail, 2, payment))
+            Assert.Null(ThankYou(frm.lvMail, payment))
             frm.rb2.Checked = True
-            Dim sent As ListViewItem = Item(frm.lvMail, 2, payment)
+            Dim sent As ListViewItem = ThankYou(frm.lvMail, payment)
             Assert.Equal("mona@example.org", sent.SubItems(3).Text)
             Assert.Equal("Mailbox Thanks", sent.SubItems(4).Text)
             frm.Close()
@@ -309,22 +317,22 @@ Public Class MailTests
         Dim payment As String = QueueThankYou("Nora", "Nolistener", "30")
         Dim frm As New frmMail
         frm.Show()
-        Item(frm.lvMail, 2, payment).Selected = True
+        ThankYou(frm.lvMail, payment).Selected = True
         Dim told As List(Of String) = Answering(DialogResult.OK, Sub() frm.Button2.PerformClick())
         Assert.Single(told)
         Assert.Contains("Mail Not Sent!", told(0))
-        Assert.NotNull(Item(frm.lvMail, 2, payment))
+        Assert.NotNull(ThankYou(frm.lvMail, payment))
         Assert.Equal(0, CInt(Rows("SELECT Sent FROM Mail WHERE idLetter = " & payment)(0)(0)))
 
         ' With no mail server set, sending is off.
         blnMailOk = False
         frm.Button5.PerformClick()
-        Item(frm.lvMail, 2, payment).Selected = True
+        ThankYou(frm.lvMail, payment).Selected = True
         Assert.False(frm.Button2.Enabled)
 
         frm.Button4.PerformClick()
         Assert.Equal("Mail Deleted", frm.lblDetails.Text)
-        Assert.Null(Item(frm.lvMail, 2, payment))
+        Assert.Null(ThankYou(frm.lvMail, payment))
         Assert.Equal(0, Rows("SELECT * FROM Mail WHERE idLetterType = 0 AND idLetter = " & payment).Count)
         frm.Close()
     End Sub
