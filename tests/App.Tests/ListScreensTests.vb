@@ -201,6 +201,8 @@ Public Class ListScreensTests
         frm.Button3.PerformClick()
         Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
         frm.Dispose()
+        ' The database is shared: later donations must not take May 7b's defaults.
+        Db("UPDATE Batches SET BatchOpen = 0")
     End Sub
 
     <Fact>
