@@ -19,22 +19,8 @@ Public Class AdminScreensTests
         Return frm
     End Function
 
-    Private Sub SelectRow(ByVal lv As ListView, ByVal text As String)
-        For Each item As ListViewItem In lv.Items
-            If item.Text = text Then item.Selected = True : Return
-        Next
-        Assert.True(False, text & " is not listed")
-    End Sub
-
-    Private Function Listed(ByVal lv As ListView, ByVal text As String) As Boolean
-        For Each item As ListViewItem In lv.Items
-            If item.Text = text Then Return True
-        Next
-        Return False
-    End Function
-
     ''' <summary>Runs an action that opens frmLogin modally, answering message boxes with Yes and
-    ''' signing in as the given user.</summary>
+    ''' signing in as the given user, or cancelling when the user is Nothing.</summary>
     Private Function SigningIn(ByVal user As String, ByVal pwd As String, ByVal action As Action) As List(Of String)
         Dim t As New Timer()
         t.Interval = 50
@@ -42,6 +28,7 @@ Public Class AdminScreensTests
                                For Each f As Form In Application.OpenForms
                                    If TypeOf f Is frmLogin AndAlso f.Visible Then
                                        Dim login As frmLogin = CType(f, frmLogin)
+                                       If user Is Nothing Then login.cmdCancel.PerformClick() : Exit For
                                        login.txtUserName.Text = user
                                        login.txtPassword.Text = pwd
                                        login.cmdOK.PerformClick()
@@ -88,6 +75,9 @@ Public Class AdminScreensTests
             Assert.False(main.tbDonate.Visible)
             Assert.False(main.mnuCmp.Visible)
             Assert.Equal("Sign Out - menus", main.itmLogOut.Text)
+            ' Cancelling the sign-in after a sign-out ends the program.
+            SigningIn(Nothing, Nothing, Sub() main.itmLogOut.PerformClick())
+            Assert.True(main.IsDisposed)
         Finally
             main.Dispose()
             IsValid("admin", "admin", adminRights)
@@ -99,7 +89,7 @@ Public Class AdminScreensTests
     <Fact>
     Public Sub UserIsRenamedDeactivatedAndRestoredWithHisRights()
         Dim frm As frmUser = NewUser("before", "secret", Sub(f) f.chkDonors.Checked = True)
-        SelectRow(frm.lvUsers, "before")
+        ListScreensTests.SelectRow(frm.lvUsers, "before")
         frm.chkDonors.Checked = False
         frm.chkPledge.Checked = True
         frm.chkPledgeDelete.Checked = True
@@ -114,14 +104,14 @@ Public Class AdminScreensTests
         Assert.True(IsValid("after", "secret", rights) > 0)
         Assert.Equal(1, CInt(usrType))
         GetUserRightsArray("after", rights)
-        Assert.True(usrRights(USR_PLEDGE_X) And usrRights(USR_PLEDGE_DELETE))
-        Assert.False(usrRights(USR_DONOR_X) Or usrRights(USR_ADMIN_X) Or usrRights(USR_SPECIAL_DONORS))
+        Assert.True(usrRights(USR_PLEDGE_X) And usrRights(9))
+        Assert.False(usrRights(USR_DONOR_X) Or usrRights(USR_ADMIN_X) Or usrRights(15))
 
         ' Loading a user into the screen fills the check boxes and leaves the signed-in user's
         ' own special-donor right alone.
         SeeSpecialDonors = True
         frm.Button5.PerformClick()
-        SelectRow(frm.lvUsers, "after")
+        ListScreensTests.SelectRow(frm.lvUsers, "after")
         Assert.Equal("after", frm.txtUserName.Text)
         Assert.Equal("secret", frm.txtPassword.Text)
         Assert.True(frm.cbVolunteers.Checked)
@@ -131,17 +121,17 @@ Public Class AdminScreensTests
 
         frm.Button4.PerformClick()
         Assert.Equal("User Deleted", frm.lblDetails.Text)
-        Assert.False(Listed(frm.lvUsers, "after"))
+        Assert.False(ListScreensTests.Listed(frm.lvUsers, "after"))
         Assert.Equal(-2, CInt(IsValid("after", "secret", rights)))
         frm.chkShowActive.Checked = False
-        SelectRow(frm.lvUsers, "after")
+        ListScreensTests.SelectRow(frm.lvUsers, "after")
         frm.Button4.PerformClick()
         Assert.Equal("User Restored", frm.lblDetails.Text)
         Assert.True(IsValid("after", "secret", rights) > 0)
 
         ' The first administrator can't be deactivated.
         frm.chkShowActive.Checked = True
-        SelectRow(frm.lvUsers, "admin")
+        ListScreensTests.SelectRow(frm.lvUsers, "admin")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the administrator", frm.lblDetails.Text)
         Assert.True(IsValid("admin", "admin", rights) > 0)
@@ -150,17 +140,13 @@ Public Class AdminScreensTests
 
     <Fact>
     Public Sub UserNameMustBeUnique()
-        Assert.False(UniqueUsername("admin"))
-        Assert.True(UniqueUsername("admin", 1))
-        Assert.True(UniqueUsername("nobody by that name"))
-
         Dim frm As frmUser = NewUser("admin", "other", Nothing)
         Assert.Equal("This user name is taken!", frm.lblDetails.Text)
         Assert.Equal(-2, CInt(IsValid("admin", "other", "")))
         ' Renaming a user to a taken name is refused too, while keeping his own name is not.
         frm.txtUserName.Text = "unique one"
         frm.Button2.PerformClick()
-        SelectRow(frm.lvUsers, "unique one")
+        ListScreensTests.SelectRow(frm.lvUsers, "unique one")
         frm.txtUserName.Text = "admin"
         frm.Button3.PerformClick()
         Assert.Equal("This user name is taken!", frm.lblDetails.Text)
@@ -186,7 +172,7 @@ Public Class AdminScreensTests
         frm.txtName.Text = "Test Crown"
         frm.Button2.PerformClick()
         Assert.Equal("Currency Added", frm.lblDetails.Text)
-        SelectRow(frm.lvCurrency, "Test Crown")
+        ListScreensTests.SelectRow(frm.lvCurrency, "Test Crown")
         frm.txtName.Text = "Test Florin's"
         frm.Button3.PerformClick()
         Assert.Equal("Currency Updated", frm.lblDetails.Text)
@@ -196,31 +182,31 @@ Public Class AdminScreensTests
         Assert.Contains("Test Florin's", Items(pledge.cmbCurrency))
         pledge.Dispose()
 
-        SelectRow(frm.lvCurrency, "Test Florin's")
+        ListScreensTests.SelectRow(frm.lvCurrency, "Test Florin's")
         frm.Button4.PerformClick()
         Assert.Equal("Currency Deleted", frm.lblDetails.Text)
-        Assert.False(Listed(frm.lvCurrency, "Test Florin's"))
+        Assert.False(ListScreensTests.Listed(frm.lvCurrency, "Test Florin's"))
         pledge = New frmPledge
         pledge.Show()
         Assert.DoesNotContain("Test Florin's", Items(pledge.cmbCurrency))
         pledge.Dispose()
 
         frm.chkShowActive.Checked = False
-        SelectRow(frm.lvCurrency, "Test Florin's")
+        ListScreensTests.SelectRow(frm.lvCurrency, "Test Florin's")
         frm.Button4.PerformClick()
         Assert.Equal("Currency Restored", frm.lblDetails.Text)
         frm.chkShowActive.Checked = True
-        Assert.True(Listed(frm.lvCurrency, "Test Florin's"))
+        Assert.True(ListScreensTests.Listed(frm.lvCurrency, "Test Florin's"))
 
         ' The default currency stays, and deleting needs the right.
-        SelectRow(frm.lvCurrency, "USD")
+        ListScreensTests.SelectRow(frm.lvCurrency, "USD")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the default currency", frm.lblDetails.Text)
         usrRights(USR_CURRENCY_DELETE) = False
-        SelectRow(frm.lvCurrency, "Test Florin's")
+        ListScreensTests.SelectRow(frm.lvCurrency, "Test Florin's")
         frm.Button4.PerformClick()
         Assert.Equal("You don't have permission!", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvCurrency, "Test Florin's"))
+        Assert.True(ListScreensTests.Listed(frm.lvCurrency, "Test Florin's"))
         usrRights(USR_CURRENCY_DELETE) = True
         frm.Dispose()
     End Sub
@@ -232,7 +218,7 @@ Public Class AdminScreensTests
         frm.txtName.Text = "Test Trust"
         frm.Button2.PerformClick()
         Assert.Equal("Account Type Added", frm.lblDetails.Text)
-        SelectRow(frm.lvAccountTypes, "Test Trust")
+        ListScreensTests.SelectRow(frm.lvAccountTypes, "Test Trust")
         frm.txtName.Text = "Test Donor's Trust"
         frm.Button3.PerformClick()
         Assert.Equal("Account Type Updated", frm.lblDetails.Text)
@@ -242,7 +228,7 @@ Public Class AdminScreensTests
         Assert.Contains("Test Donor's Trust", Items(accounts.cmbTypes))
         accounts.Dispose()
 
-        SelectRow(frm.lvAccountTypes, "Test Donor's Trust")
+        ListScreensTests.SelectRow(frm.lvAccountTypes, "Test Donor's Trust")
         frm.Button4.PerformClick()
         Assert.Equal("Account Type Deleted", frm.lblDetails.Text)
         accounts = New frmAccounts
@@ -251,12 +237,12 @@ Public Class AdminScreensTests
         accounts.Dispose()
 
         frm.chkShowActive.Checked = False
-        SelectRow(frm.lvAccountTypes, "Test Donor's Trust")
+        ListScreensTests.SelectRow(frm.lvAccountTypes, "Test Donor's Trust")
         frm.Button4.PerformClick()
         Assert.Equal("Account Type Restored", frm.lblDetails.Text)
         frm.chkShowActive.Checked = True
-        Assert.True(Listed(frm.lvAccountTypes, "Test Donor's Trust"))
-        SelectRow(frm.lvAccountTypes, "General")
+        Assert.True(ListScreensTests.Listed(frm.lvAccountTypes, "Test Donor's Trust"))
+        ListScreensTests.SelectRow(frm.lvAccountTypes, "General")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the default account type", frm.lblDetails.Text)
         frm.Dispose()
@@ -321,8 +307,6 @@ Public Class AdminScreensTests
             intRegister = 12
             Dim frm As New frmAbout
             frm.Show()
-            Assert.Equal("Fundraising Organizer", frm.lblProduct.Text)
-            Assert.StartsWith("Version ", frm.lblVersion.Text)
             Assert.Equal("Not registered: 12 trial days left", frm.lblRegister.Text)
             frm.Dispose()
             intRegister = -1

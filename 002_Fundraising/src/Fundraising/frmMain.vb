@@ -349,6 +349,9 @@ Public Class frmMain
                 ' The rights checks, the backup reminder and the ticket check all run again for
                 ' the newly signed-in user.
                 Call Set_Up_Form()
+            Else
+                ' Nobody signed in: the hidden main window would otherwise keep the program running.
+                Me.Close()
             End If
         End If
     End Sub
