@@ -24,7 +24,6 @@ namespace Microsoft.ConsultingServices.HtmlEditor
         readonly TextBox box = new TextBox();   // holds the HTML of the body
         string head = "";                       // the head's HTML: linked style sheets and scripts
         Color bodyBack = Color.Empty, bodyFore = Color.Empty;
-        DisplayScrollBarOption scrollBars = DisplayScrollBarOption.Autoscroll;
 
 #pragma warning disable 67
         // A text editor follows no links, so this is never raised.
@@ -53,11 +52,8 @@ namespace Microsoft.ConsultingServices.HtmlEditor
         public DockStyle ToolbarDock { get; set; } = DockStyle.Top;
         public bool ToolbarVisible { get; set; } = true;
 
-        public DisplayScrollBarOption ScrollBars
-        {
-            get { return scrollBars; }
-            set { scrollBars = value; box.ScrollBars = System.Windows.Forms.ScrollBars.Vertical; }
-        }
+        // Autoscroll, the one option the screens set, is the text box's vertical scroll bar.
+        public DisplayScrollBarOption ScrollBars { get; set; }
 
         public Color BodyBackColor
         {

@@ -9,15 +9,14 @@ using System.Windows.Forms;
 
 namespace ImbaControls
 {
-    public enum TextAlignement { CenterCenter, Left, LEFT, MiddleLeft }
+    public enum TextAlignement { CenterCenter, Left, LEFT }
 
-    public enum ImageDisplayStyle { ImageAndText, ImageBeforeText, ImageOnLeft, ImageLeft, ImageOnly, TextOnly }
+    public enum ImageDisplayStyle { ImageAndText, ImageBeforeText, ImageOnLeft, ImageLeft }
 
     /// <summary>A button that shows TextCtrl beside its Image and takes a transparent background.</summary>
     public class kButton : Button
     {
         private TextAlignement alignement;
-        private ImageDisplayStyle style;
 
         public kButton()
         {
@@ -37,22 +36,12 @@ namespace ImbaControls
             }
         }
 
-        public ImageDisplayStyle ButtonStyle
-        {
-            get { return style; }
-            set
-            {
-                style = value;
-                TextImageRelation = value == ImageDisplayStyle.ImageOnly || value == ImageDisplayStyle.TextOnly
-                    ? TextImageRelation.Overlay : TextImageRelation.ImageBeforeText;
-            }
-        }
+        /// <summary>Every style the screens use puts the image before the text.</summary>
+        public ImageDisplayStyle ButtonStyle { get; set; }
 
         public Color BorderColorInnerNormal { get; set; }
         public Color BorderColorOuterNormal { get; set; }
-        public Color GradientLowerColorEndDefault { get; set; }
         public int CornerFeather { get; set; }
-        public bool ShowBorder { get; set; }
     }
 
     /// <summary>A panel that paints its background as a gradient towards GradientLowerColorEnd, framed in BorderColor.</summary>
@@ -64,7 +53,6 @@ namespace ImbaControls
         public Color GradientLowerColorStart { get; set; }
         public Color GradientLowerColorEnd { get; set; }
         public Color GradientUpperColorEnd { get; set; }
-        public LinearGradientMode GradientLowerAppearence { get; set; } = LinearGradientMode.Vertical;
         public float ButtonLeft { get; set; }
         public float ButtonRight { get; set; }
         public int CornerFeather { get; set; }
@@ -76,58 +64,12 @@ namespace ImbaControls
             base.OnPaintBackground(e);
             if (Width < 1 || Height < 1 || GradientLowerColorEnd.IsEmpty) return;
             Color start = GradientLowerColorStart.IsEmpty ? BackColor : GradientLowerColorStart;
-            using (var brush = new LinearGradientBrush(ClientRectangle, start, GradientLowerColorEnd, GradientLowerAppearence))
+            using (var brush = new LinearGradientBrush(ClientRectangle, start, GradientLowerColorEnd, LinearGradientMode.Vertical))
                 e.Graphics.FillRectangle(brush, ClientRectangle);
             if (!BorderColor.IsEmpty)
                 using (var pen = new Pen(BorderColor))
                     e.Graphics.DrawRectangle(pen, 0, 0, Width - 1, Height - 1);
         }
-    }
-
-    /// <summary>A connecting line across the control, horizontal or vertical, with a head at the ArDir end when IsArrow.</summary>
-    public class Arrow : Control
-    {
-        public Arrow() { SetStyle(ControlStyles.SupportsTransparentBackColor | ControlStyles.ResizeRedraw, true); }
-
-        public ArrowDirection ArDir { get; set; }
-        public Color ArrowColor { get; set; } = Color.Black;
-        public BorderStyle BorderStyle { get; set; }
-        public Color Gradient_UP_UP { get; set; }
-        public Color Gradient_UP_Down { get; set; }
-        public Color Gradient_Down_Up { get; set; }
-        public Color Gradient_Down_Down { get; set; }
-        public bool IsArrow { get; set; }
-        public bool IsHorisontal { get; set; }
-
-        protected override void OnPaint(PaintEventArgs e)
-        {
-            base.OnPaint(e);
-            using (var pen = new Pen(ArrowColor, 2))
-            {
-                if (IsArrow) pen.CustomEndCap = new AdjustableArrowCap(4, 4);
-                Point a = IsHorisontal ? new Point(0, Height / 2) : new Point(Width / 2, 0);
-                Point b = IsHorisontal ? new Point(Width - 1, Height / 2) : new Point(Width / 2, Height - 1);
-                if (ArDir == ArrowDirection.Left || ArDir == ArrowDirection.Up) { Point t = a; a = b; b = t; }
-                e.Graphics.DrawLine(pen, a, b);
-            }
-        }
-    }
-
-    /// <summary>The header button of a tab page; the selected one is drawn bold.</summary>
-    public class kTabButton : kButton
-    {
-        private bool selected;
-
-        public bool IsSelected
-        {
-            get { return selected; }
-            set { selected = value; Font = new Font(Font, value ? FontStyle.Bold : FontStyle.Regular); }
-        }
-    }
-
-    /// <summary>Holds the tab pages (kPanels), which the form brings to front itself.</summary>
-    public class TabControlEx : Panel
-    {
     }
 
     /// <summary>A ListView that sorts its rows by the clicked column (again to reverse) before the form's ColumnClick handler runs.</summary>

@@ -8,6 +8,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Runtime.CompilerServices;
 using System.Text;
+using Microsoft.VisualBasic.FileIO;
 
 namespace Microsoft.Office.Interop.Outlook
 {
@@ -27,15 +28,18 @@ namespace Microsoft.Office.Interop.Outlook
             if (!File.Exists(path))
                 throw new FileNotFoundException("Outlook is not available: the contacts file was not found.", path);
 
-            List<List<string>> rows = Csv.Read(File.ReadAllText(path, Encoding.UTF8));
-            if (rows.Count == 0) return;
-            List<string> header = rows[0];
-            for (int r = 1; r < rows.Count; r++)
+            using (TextFieldParser csv = new TextFieldParser(path, Encoding.UTF8))
             {
-                ContactItem contact = new ContactItem();
-                for (int c = 0; c < header.Count && c < rows[r].Count; c++)
-                    contact.Fields[header[c].Trim()] = rows[r][c];
-                contacts.Add(contact);
+                csv.SetDelimiters(",");
+                string[] header = csv.ReadFields();
+                while (!csv.EndOfData)
+                {
+                    string[] row = csv.ReadFields();
+                    ContactItem contact = new ContactItem();
+                    for (int c = 0; c < header.Length && c < row.Length; c++)
+                        contact.Fields[header[c].Trim()] = row[c];
+                    contacts.Add(contact);
+                }
             }
         }
 
@@ -117,41 +121,5 @@ namespace Microsoft.Office.Interop.Outlook
         public string HomeAddressState { get { return Get(); } }
         public string HomeAddressPostalCode { get { return Get(); } }
         public string HomeAddressCountry { get { return Get(); } }
-    }
-
-    // Ordinary CSV: comma separated, fields may be quoted, "" in a quoted field is one quote, and a
-    // quoted field may hold commas and line breaks. Blank lines are skipped.
-    static class Csv
-    {
-        internal static List<List<string>> Read(string text)
-        {
-            List<List<string>> rows = new List<List<string>>();
-            List<string> row = new List<string>();
-            StringBuilder field = new StringBuilder();
-            bool quoted = false, rowHasData = false;
-            for (int i = 0; i < text.Length; i++)
-            {
-                char ch = text[i];
-                if (quoted)
-                {
-                    if (ch != '"') field.Append(ch);
-                    else if (i + 1 < text.Length && text[i + 1] == '"') { field.Append('"'); i++; }
-                    else quoted = false;
-                }
-                else if (ch == '"') { quoted = true; rowHasData = true; }
-                else if (ch == ',') { row.Add(field.ToString()); field.Clear(); rowHasData = true; }
-                else if (ch == '\r' || ch == '\n')
-                {
-                    if (ch == '\r' && i + 1 < text.Length && text[i + 1] == '\n') i++;
-                    if (rowHasData || field.Length > 0) { row.Add(field.ToString()); rows.Add(row); }
-                    row = new List<string>();
-                    field.Clear();
-                    rowHasData = false;
-                }
-                else { field.Append(ch); rowHasData = true; }
-            }
-            if (rowHasData || field.Length > 0) { row.Add(field.ToString()); rows.Add(row); }
-            return rows;
-        }
     }
 }

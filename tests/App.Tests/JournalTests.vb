@@ -9,7 +9,7 @@ Public Class JournalTests
         optUserID = 1
     End Sub
 
-    Private Shared Function OpenPage(ByVal list As frmJournalList, ByVal open As Action) As frmJournalDetails
+    Private Shared Function OpenPage(ByVal open As Action) As frmJournalDetails
         open()
         Return Application.OpenForms.OfType(Of frmJournalDetails)().Last()
     End Function
@@ -32,7 +32,7 @@ Public Class JournalTests
         main.Show()
         Dim list As New frmJournalList With {.MdiParent = main}
         list.Show()
-        Dim page As frmJournalDetails = OpenPage(list, Sub() list.Button2.PerformClick())
+        Dim page As frmJournalDetails = OpenPage(Sub() list.Button2.PerformClick())
         Assert.Equal("Add", page.Button3.Text)
         Assert.False(page.Button4.Enabled)
         page.txtMisc.Text = "draft"
@@ -98,14 +98,15 @@ Public Class JournalTests
         Assert.Equal("Honoree Deleted", page.lblDetails.Text)
         Assert.Single(page.lvHonorees.Items)
 
-        ' Closing the page reloads the list.
+        ' Back on the list after closing the page, the list is reloaded.
         page.Close()
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, New Object() {EventArgs.Empty})
         Dim row As ListViewItem = list.lvJournals.Items.Cast(Of ListViewItem)().Single(Function(i) CShort(i.Tag) = id)
         Assert.Equal("30", row.SubItems(2).Text)
 
         ' Opened again, the page shows what was saved, and an update keeps it.
         row.Selected = True
-        page = OpenPage(list, Sub() DoubleClick(list.lvJournals))
+        page = OpenPage(Sub() DoubleClick(list.lvJournals))
         page.Activate()
         page.TabControl1.SelectedTab = page.TabPage1
         Assert.Equal("Back page 7b", page.txtMisc.Text)

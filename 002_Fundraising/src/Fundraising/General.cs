@@ -19,23 +19,6 @@ namespace Fundraising
 
         public static void OpenFreeWindow(Form form)
         {
-            OpenFreeWindow(form, false);
-        }
-
-        /// <summary>Modal windows block until closed, so the caller can refresh its lists after.</summary>
-        public static void OpenFreeWindow(Form form, bool modal)
-        {
-            if (modal)
-                form.ShowDialog();
-            else
-                form.Show();
-        }
-
-        /// <summary>The list forms don't load themselves: their RefreshList fills them before they show.</summary>
-        public static void OpenListWindow(Form form)
-        {
-            var refresh = form.GetType().GetMethod("RefreshList");
-            refresh?.Invoke(form, refresh.GetParameters().Length == 1 ? new object[] { true } : null);
             form.Show();
         }
 

@@ -16,8 +16,8 @@ Public Class frmDatabaseSetup
     End Sub
 
     ''' <summary>
-    ''' The choice is saved with the other extended options; the program connects with it once it
-    ''' is started again.
+    ''' The choice is saved with the other extended options. The next query already uses it, so a
+    ''' change of database asks for a restart, where the sign-in runs against the new one.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If rbSqlServer.Checked And (txtServer.Text = "" Or txtDatabase.Text = "") Then

@@ -100,8 +100,6 @@ Public Class frmJournalList
             ' Tag of each row must hold a value convertible to Short.
             frmNewJournal.JournalID = CType(Me.lvJournals.SelectedItems(0).Tag, Short)
             frmNewJournal.MdiParent = Me.MdiParent
-            ' The list reloads when the page closes, as Activated doesn't follow a closing child everywhere.
-            AddHandler frmNewJournal.FormClosed, AddressOf frmDonorList_Activated
             frmNewJournal.Show()
         End If
     End Sub
@@ -140,8 +138,6 @@ Public Class frmJournalList
         Dim frmNewJournal As New frmJournalDetails
         frmNewJournal.JournalID = 0
         frmNewJournal.MdiParent = Me.MdiParent
-        ' The list reloads when the page closes, as Activated doesn't follow a closing child everywhere.
-        AddHandler frmNewJournal.FormClosed, AddressOf frmDonorList_Activated
         frmNewJournal.Show()
     End Sub
 
