@@ -81,7 +81,7 @@ Public Class DonationTests
         Select1(f, "10")
         Assert.Equal("Delete", f.Button4.Text)
 
-        usrRights(USR_DONATE_DELETE) = False
+        usrRights(7) = False
         f.Button4.PerformClick()
         Assert.Equal("You don't have permission!", f.lblDetails.Text)
         Assert.Equal("0", Db("SELECT Status FROM Payments WHERE DonorID = " & donor & " AND Value = 10"))

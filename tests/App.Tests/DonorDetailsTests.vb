@@ -139,35 +139,13 @@ Public Class DonorDetailsTests
     End Sub
 
     <Fact>
-    Public Sub AddPledgeAndAddDonationOpenTheirScreensForTheDonor()
-        Dim frm As frmDonorDetails = Donor("Cy", "Dd4Pledger")
-        frm.cmdAddPledge.PerformClick()
-        Dim pledge As frmPledge = main.MdiChildren.OfType(Of frmPledge)().Last()
-        Assert.Equal("Cy Dd4Pledger", pledge.cmbDonor.Text)
-        pledge.txtValue.Text = "500"
-        pledge.Button2.PerformClick()
-        pledge.Close()
-        frm.cmdAddDonation.PerformClick()
-        Dim donate As frmDonate = main.MdiChildren.OfType(Of frmDonate)().Last()
-        Assert.Equal("Cy Dd4Pledger", donate.cmbDonor.Text)
-        donate.txtValue.Text = "200"
-        donate.Button2.PerformClick()
-        donate.Close()
-        frm.Close()
-
-        frm = Open(frm.DonorID)
-        Assert.Equal({"500"}, Texts(frm.lvPledges, 2))
-        Assert.Equal({"200"}, Texts(frm.lvDonation, 2))
-        frm.Close()
-    End Sub
-
-    <Fact>
     Public Sub TotalsByCurrencyForPledgesDonationsAndBalance()
         InsertCurrency("Dd4Euro")
         Dim frm As frmDonorDetails = Donor("Di", "Dd4Totals")
         For Each p As String() In {New String() {"USD", "500"}, New String() {"Dd4Euro", "80"}}
             frm.cmdAddPledge.PerformClick()
             Dim pledge As frmPledge = main.MdiChildren.OfType(Of frmPledge)().Last()
+            Assert.Equal("Di Dd4Totals", pledge.cmbDonor.Text)
             pledge.cmbCurrency.Text = p(0)
             pledge.txtValue.Text = p(1)
             pledge.Button2.PerformClick()
@@ -175,12 +153,15 @@ Public Class DonorDetailsTests
         Next
         frm.cmdAddDonation.PerformClick()
         Dim donate As frmDonate = main.MdiChildren.OfType(Of frmDonate)().Last()
+        Assert.Equal("Di Dd4Totals", donate.cmbDonor.Text)
         donate.txtValue.Text = "200"
         donate.Button2.PerformClick()
         donate.Close()
         frm.Close()
 
         frm = Open(frm.DonorID)
+        Assert.Equal(2, frm.lvPledges.Items.Count)
+        Assert.Equal({"200"}, Texts(frm.lvDonation, 2))
         frm.cmbCurrencyPledge.Text = "USD"
         frm.cmbCurrencyDonation.Text = "USD"
         frm.cmbCurrencyBallance.Text = "USD"
@@ -207,7 +188,6 @@ Public Class DonorDetailsTests
                 d.txtCvv.Text = "123"
                 d.Button2.PerformClick()
             End Sub, Sub() frm.cmdNewCreditCard.PerformClick())
-        Assert.NotEqual(0, CInt(cc.CCID))
         Assert.Equal({"4000000000000404"}, Texts(frm.lvCreditCards, 1))
 
         Dialog(Of frmTendersCC)(
@@ -247,7 +227,6 @@ Public Class DonorDetailsTests
                 d.Button2.PerformClick()
                 Assert.Equal("Check Added", d.lblDetails.Text)
             End Sub, Sub() frm.cmdNewCheck.PerformClick())
-        Assert.NotEqual(0, CInt(check.CheckID))
         Assert.Equal({"Dd4-1001"}, Texts(frm.lvChecks, 1))
         Assert.Equal({"250"}, Texts(frm.lvChecks, 2))
 

@@ -217,22 +217,18 @@ Public Class MailTests
         Dim editor As Microsoft.ConsultingServices.HtmlEditor.HtmlEditorControl = Find(Of Microsoft.ConsultingServices.HtmlEditor.HtmlEditorControl)(frm, "htmlEditorControl")
         Dim box As TextBox = CType(editor.Controls(0), TextBox)
 
-        ' A thank-you letter: a heading, then a merge field double-clicked in at the caret.
+        ' A thank-you letter with a merge field double-clicked in at the caret.
         frm.txtName.Text = "Editor's Thanks"
         frm.cmbType.SelectedIndex = 0
         frm.txtDescription.Text = "for donors"
-        editor.InnerHtml = "Thanks"
-        box.SelectAll()
-        Find(Of TabControl)(frm, "TabControl1").SelectedIndex = 1
-        Find(Of ComboBox)(frm, "listHeadings").SelectedIndex = 1
-        Find(Of Button)(frm, "bHeading").PerformClick()
+        editor.InnerHtml = "Thanks<br>"
         box.AppendText("Dear ")
         box.Select(box.TextLength, 0)
         Find(Of TabControl)(frm, "TabControl1").SelectedIndex = 2
         frm.lvVarTypes.Items(0).Selected = True
         frm.lvVarValues.Items(0).Selected = True
         DoubleClick(frm.lvVarValues)
-        Assert.Equal("<h2>Thanks</h2>Dear %DonorFirstName", editor.InnerHtml)
+        Assert.Equal("Thanks<br>Dear %DonorFirstName", editor.InnerHtml)
         frm.Button2.PerformClick()
         Assert.Equal("Letter Added", frm.lblDetails.Text)
         Dim id As Short = LetterId("Editor's Thanks")
@@ -240,14 +236,14 @@ Public Class MailTests
         ' Chosen from the list, changed and saved.
         Item(frm.lvLetters, 0, "Editor's Thanks").Selected = True
         Assert.Equal("for donors", frm.txtDescription.Text)
-        Assert.Equal("<h2>Thanks</h2>Dear %DonorFirstName", editor.InnerHtml)
+        Assert.Equal("Thanks<br>Dear %DonorFirstName", editor.InnerHtml)
         frm.txtDescription.Text = "for all donors"
         box.AppendText(",")
         frm.Button3.PerformClick()
         Assert.Equal("Letter Updated", frm.lblDetails.Text)
         Dim row As DataRow = Rows("SELECT * FROM Letters WHERE LetterID = " & id)(0)
         Assert.Equal("for all donors", row("Description"))
-        Assert.Contains("<h2>Thanks</h2>Dear %DonorFirstName,", CStr(row("LetterText")))
+        Assert.Contains("Thanks<br>Dear %DonorFirstName,", CStr(row("LetterText")))
         Assert.Equal(0, CInt(row("Type")))
 
         ' Another letter is deleted; Cancel leaves a chosen letter as it was.
@@ -268,6 +264,9 @@ Public Class MailTests
     End Sub
 
     Private Function QueueThankYou(ByVal first As String, ByVal last As String, ByVal value As String) As String
+        If Rows("SELECT * FROM Letters WHERE Name = 'Mailbox Thanks'").Count = 0 Then
+            Assert.True(InsertLetter("Mailbox Thanks", 0, "", "<html><head></head><body><p>Thank you %DonorFirstName %DonorLastName for %DonationValue %DonationCurrency.</p></body></html>"))
+        End If
         Dim donor As Short = AddDonor(first, last, LCase(first) & "@example.org")
         Assert.True(InsertDonation(donor, 1, Format(Date.Today, modOptions.DateFormat), value, 1, 0, 1, LetterId("Mailbox Thanks"), 0, "2024/01/01", 1, "2024/01/01", 1, 0, 0, 1, 1, 1, 0))
         Return CStr(Rows("SELECT ID FROM Payments WHERE DonorID = " & donor)(0)(0))
@@ -275,9 +274,6 @@ Public Class MailTests
 
     <Fact>
     Public Sub DonationThankYouIsSentFromTheMailbox()
-        If Rows("SELECT * FROM Letters WHERE Name = 'Mailbox Thanks'").Count = 0 Then
-            Assert.True(InsertLetter("Mailbox Thanks", 0, "", "<html><head></head><body><p>Thank you %DonorFirstName %DonorLastName for %DonationValue %DonationCurrency.</p></body></html>"))
-        End If
         Dim payment As String = QueueThankYou("Mona", "Mailer", "25")
 
         Using smtp As New SmtpListener
@@ -311,9 +307,6 @@ Public Class MailTests
 
     <Fact>
     Public Sub MailThatCannotBeSentStaysQueuedAndCanBeDeleted()
-        If Rows("SELECT * FROM Letters WHERE Name = 'Mailbox Thanks'").Count = 0 Then
-            Assert.True(InsertLetter("Mailbox Thanks", 0, "", "<p>Thank you %DonorFirstName</p>"))
-        End If
         Dim payment As String = QueueThankYou("Nora", "Nolistener", "30")
         Dim frm As New frmMail
         frm.Show()

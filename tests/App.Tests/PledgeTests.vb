@@ -75,12 +75,12 @@ Public Class PledgeTests
         f.cmbFilterStatus.SelectedIndex = 0
         f.lvPledges.Items(0).Selected = True
 
-        usrRights(USR_PLEDGE_DELETE) = False
+        usrRights(9) = False
         f.Button4.PerformClick()
         Assert.Equal("You don't have permission!", f.lblDetails.Text)
         Assert.Equal("0", Db("SELECT Status FROM Pledges WHERE idDonor = " & donor))
 
-        usrRights(USR_PLEDGE_DELETE) = True
+        usrRights(9) = True
         f.Button4.PerformClick()
         Assert.Equal("Pledge Deleted", f.lblDetails.Text)
         Assert.Equal("4", Db("SELECT Status FROM Pledges WHERE idDonor = " & donor))

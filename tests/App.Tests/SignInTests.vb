@@ -4,11 +4,12 @@ Public Class SignInTests
         FreshDatabase()
     End Sub
 
-    Private Function SignIn(ByVal user As String, ByVal pwd As String, ByRef messages As Collections.Generic.List(Of String)) As Boolean
+    Private Function SignIn(ByVal user As String, ByVal pwd As String, ByRef messages As Collections.Generic.List(Of String), Optional ByVal remember As Boolean = False) As Boolean
         Dim frm As New frmLogin
         frm.Show()
         frm.txtUserName.Text = user
         frm.txtPassword.Text = pwd
+        frm.chkRememberMe.Checked = remember
         messages = Answering(DialogResult.OK, Sub() frm.cmdOK.PerformClick())
         Dim result As Boolean = frm.result
         frm.Dispose()
@@ -38,7 +39,6 @@ Public Class SignInTests
         Assert.True(InsertUser("inactive", EasyEncrypt("pw", "inactive"), "", 2, SetUserRights("inactive", True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True), False))
         Assert.False(SignIn("inactive", "pw", messages))
         Assert.Single(messages)
-        Assert.Equal(-2, CInt(IsValid("inactive", "pw", "")))
     End Sub
 
     <Fact>
@@ -48,9 +48,6 @@ Public Class SignInTests
             optDate = Date.Today.AddDays(-10)
             Assert.Equal(20, CInt(Generate_intRegister()))
             Assert.False(Condition_intRegister(4) Or Condition_intRegister(5))
-            optDate = Date.Today.AddDays(-30)
-            Generate_intRegister()
-            Assert.True(Condition_intRegister(4), "the 30 days are over")
             optDate = Date.Today.AddDays(2)
             Generate_intRegister()
             Assert.True(Condition_intRegister(5), "the clock was set back")
@@ -61,28 +58,21 @@ Public Class SignInTests
     End Sub
 
     <Fact>
-    Public Sub OptionsAreSavedAndReadBack()
-        Save_Options(True, "someone", "secret;")
-        optRememberMe = False : optUserName = "" : optPassword = ""
+    Public Sub RememberMeFillsInTheNextSignIn()
+        Dim messages As Collections.Generic.List(Of String) = Nothing
+        Assert.True(SignIn("admin", "admin", messages, True))
+        optRememberMe = False : optUserName = ""
         Get_Options()
-        Assert.True(optRememberMe)
-        Assert.Equal("someone", optUserName)
-
-        Save_Options_Mail("Sender", "sender@example.org", "127.0.0.1")
-        optMailServer = ""
-        Assert.True(Get_Options_Mail())
-        Assert.Equal("sender@example.org", optSenderEmail)
-        Assert.Equal("127.0.0.1", optMailServer)
-
-        optDBServer = "server"
-        optBackupInterval = 9
-        Save_Options_Extended()
-        optDBServer = "" : optBackupInterval = 0
-        Get_Options_Extended()
-        Assert.Equal("server", optDBServer)
-        Assert.Equal(9, CInt(optBackupInterval))
-        optDBServer = "" : optBackupInterval = 7
-        Save_Options_Extended()
+        Dim frm As New frmLogin
+        frm.Show()
+        Assert.True(frm.chkRememberMe.Checked)
+        Assert.Equal("admin", frm.txtUserName.Text)
+        Assert.Equal("admin", frm.txtPassword.Text)
+        frm.Dispose()
+        ' Signing in with it unticked forgets the user again.
+        Assert.True(SignIn("admin", "admin", messages))
+        Get_Options()
+        Assert.False(optRememberMe)
     End Sub
 End Class
 

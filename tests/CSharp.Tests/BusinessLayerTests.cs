@@ -1,7 +1,6 @@
 using System;
 using System.Drawing;
 using System.Globalization;
-using System.Windows.Forms;
 using Fundraising.BusinessLayer;
 using ImbaControls;
 using Xunit;
