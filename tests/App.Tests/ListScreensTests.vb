@@ -1,6 +1,7 @@
 ' The list-and-details screens: campaigns, organizations, accounts, batches, donor titles,
 ' occasion types, family relation types, donor groups and journal page types, driven as frmMain
-' opens them: list with Show Active, add, change, delete and restore, and the protected rows.
+' opens them: list with Show Active, add, change, delete and restore, and the protected rows. One
+' name on each screen holds a quote, which must be stored and listed as typed.
 
 Public Class ListScreensTests
     Public Sub New()
@@ -57,7 +58,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Gala 7b", "Drive 7b"}
+        For Each name As String In {"Gala 7b", "Kid's Drive 7b"}
             frm.txtName.Text = name
             frm.txtCID.Text = "C-" & name
             frm.Button2.PerformClick()
@@ -71,7 +72,7 @@ Public Class ListScreensTests
         frm.Button5.PerformClick()
         SelectRow(frm.lvCmp, "Gala 7b")
         Assert.Equal("In May", frm.txtText1.Text)
-        DeleteAndRestore(frm.lvCmp, frm.chkShowActive, frm.Button4, frm.lblDetails, "Drive 7b", "Campaign Deleted", "Campaign Restored")
+        DeleteAndRestore(frm.lvCmp, frm.chkShowActive, frm.Button4, frm.lblDetails, "Kid's Drive 7b", "Campaign Deleted", "Campaign Restored")
 
         SelectRow(frm.lvCmp, "Default Campaign")
         frm.Button4.PerformClick()
@@ -80,10 +81,10 @@ Public Class ListScreensTests
         frm.Button3.PerformClick()
         Assert.Equal("You can't delete the default campaign", frm.lblDetails.Text)
         usrRights(3) = False
-        SelectRow(frm.lvCmp, "Drive 7b")
+        SelectRow(frm.lvCmp, "Kid's Drive 7b")
         frm.Button4.PerformClick()
         Assert.Equal("You don't have permission!", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvCmp, "Drive 7b"))
+        Assert.True(Listed(frm.lvCmp, "Kid's Drive 7b"))
         frm.Dispose()
     End Sub
 
@@ -93,7 +94,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"North 7b", "South 7b"}
+        For Each name As String In {"North 7b", "St. Mary's 7b"}
             frm.txtName.Text = name
             frm.txtCity.Text = "Boston"
             frm.Button2.PerformClick()
@@ -106,7 +107,7 @@ Public Class ListScreensTests
         frm.Button5.PerformClick()
         SelectRow(frm.lvOrg, "North 7b")
         Assert.Equal("Cambridge", frm.txtCity.Text)
-        DeleteAndRestore(frm.lvOrg, frm.chkShowActive, frm.Button4, frm.lblDetails, "South 7b", "Organization Deleted", "Organization Restored")
+        DeleteAndRestore(frm.lvOrg, frm.chkShowActive, frm.Button4, frm.lblDetails, "St. Mary's 7b", "Organization Deleted", "Organization Restored")
 
         SelectRow(frm.lvOrg, "Default Organization")
         frm.Button4.PerformClick()
@@ -123,7 +124,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Checking 7b", "Savings 7b"}
+        For Each name As String In {"Checking 7b", "Children's Savings 7b"}
             frm.txtName.Text = name
             frm.txtAccountNumber.Text = "12345"
             frm.Button2.PerformClick()
@@ -137,7 +138,7 @@ Public Class ListScreensTests
         SelectRow(frm.lvAcc, "Checking 7b")
         Assert.Equal("First Bank", frm.txtBankName.Text)
         Assert.Equal("12345", frm.txtAccountNumber.Text)
-        DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Savings 7b", "Account Deleted", "Account Restored")
+        DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Children's Savings 7b", "Account Deleted", "Account Restored")
 
         SelectRow(frm.lvAcc, "Default Account")
         frm.Button4.PerformClick()
@@ -154,7 +155,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"May 7b", "June 7b"}
+        For Each name As String In {"May 7b", "Mother's Day Batch 7b"}
             frm.txtName.Text = name
             frm.cmbCampaign.SelectedIndex = 1
             frm.rb3.Checked = True
@@ -179,7 +180,7 @@ Public Class ListScreensTests
         Assert.Equal("May 7b", open.Text)
         Dim mayID As Short = CShort(open.Tag), juneID As Short = 0
         For Each item As ListViewItem In frm.lvBatches.Items
-            If item.Text = "June 7b" Then juneID = CShort(item.Tag)
+            If item.Text = "Mother's Day Batch 7b" Then juneID = CShort(item.Tag)
         Next
 
         Dim donor As Short = NewDonor("Batch", "Giver7b")
@@ -193,7 +194,7 @@ Public Class ListScreensTests
         donations.Dispose()
 
         frm.Button5.PerformClick()
-        DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "June 7b", "Batch Deleted", "Batch Restored")
+        DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "Mother's Day Batch 7b", "Batch Deleted", "Batch Restored")
         SelectRow(frm.lvBatches, "Default Batch")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
@@ -217,10 +218,10 @@ Public Class ListScreensTests
             Assert.Equal("Donor Title Added", frm.lblDetails.Text)
         Next
         SelectRow(frm.lvDonorTitles, "Dr. 7b")
-        frm.txtName.Text = "Dr 7b"
+        frm.txtName.Text = "Ma'am 7b"
         frm.Button3.PerformClick()
         Assert.Equal("Donor Title Updated", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvDonorTitles, "Dr 7b"))
+        Assert.True(Listed(frm.lvDonorTitles, "Ma'am 7b"))
         DeleteAndRestore(frm.lvDonorTitles, frm.chkDeleted, frm.Button4, frm.lblDetails, "Prof. 7b", "Donor Title Deleted", "Donor Title Restored")
 
         SelectRow(frm.lvDonorTitles, "-")
@@ -242,7 +243,7 @@ Public Class ListScreensTests
         frm.txtName.Text = "Anniversary 7b"
         frm.rb3.Checked = True
         frm.Button2.PerformClick()
-        frm.txtName.Text = "Call 7b"
+        frm.txtName.Text = "Mother's Day 7b"
         frm.rb2.Checked = True
         frm.Button2.PerformClick()
         Assert.Equal("Occasion Type Added", frm.lblDetails.Text)
@@ -255,8 +256,8 @@ Public Class ListScreensTests
         frm.Button5.PerformClick()
         SelectRow(frm.lvOccasionTypes, "Wedding 7b")
         Assert.True(frm.rb1.Checked)
-        DeleteAndRestore(frm.lvOccasionTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Call 7b", "Occasion Type Deleted", "Occasion Type Restored")
-        SelectRow(frm.lvOccasionTypes, "Call 7b")
+        DeleteAndRestore(frm.lvOccasionTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Mother's Day 7b", "Occasion Type Deleted", "Occasion Type Restored")
+        SelectRow(frm.lvOccasionTypes, "Mother's Day 7b")
         Assert.True(frm.rb2.Checked)
         frm.Dispose()
     End Sub
@@ -267,7 +268,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Sibling 7b", "Cousin 7b"}
+        For Each name As String In {"Sibling 7b", "Wife's Cousin 7b"}
             frm.txtName.Text = name
             frm.Button2.PerformClick()
             Assert.Equal("Family Relation Type Added", frm.lblDetails.Text)
@@ -277,7 +278,7 @@ Public Class ListScreensTests
         frm.Button3.PerformClick()
         Assert.Equal("Family Relation Type Updated", frm.lblDetails.Text)
         Assert.True(Listed(frm.lvFamilyRelations, "Brother 7b"))
-        DeleteAndRestore(frm.lvFamilyRelations, frm.chkDeleted, frm.Button4, frm.lblDetails, "Cousin 7b", "Family Relation Type Deleted", "Family Relation Type Restored")
+        DeleteAndRestore(frm.lvFamilyRelations, frm.chkDeleted, frm.Button4, frm.lblDetails, "Wife's Cousin 7b", "Family Relation Type Deleted", "Family Relation Type Restored")
         frm.Dispose()
     End Sub
 
@@ -290,7 +291,7 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Board 7b", "Helpers 7b"}
+        For Each name As String In {"Board 7b", "Friends' Club 7b"}
             frm.txtName.Text = name
             frm.Button2.PerformClick()
             Assert.Equal("Donor Group Added", frm.lblDetails.Text)
@@ -314,7 +315,7 @@ Public Class ListScreensTests
         frm.txtDetails.Text = "Members of the board"
         frm.Button3.PerformClick()
         Assert.Equal("Donor Group Updated", frm.lblDetails.Text)
-        DeleteAndRestore(frm.lvDonorGroups, frm.chkDeleted, frm.Button4, frm.lblDetails, "Helpers 7b", "Donor Group Deleted", "Donor Group Restored")
+        DeleteAndRestore(frm.lvDonorGroups, frm.chkDeleted, frm.Button4, frm.lblDetails, "Friends' Club 7b", "Donor Group Deleted", "Donor Group Restored")
         SelectRow(frm.lvDonorGroups, "Board 7b")
         Assert.Equal("Members of the board", frm.txtDetails.Text)
         Assert.Equal(1, frm.lvDonors.Items.Count)
@@ -334,7 +335,7 @@ Public Class ListScreensTests
         frm.txtPrice.Text = "250"
         frm.Button2.PerformClick()
         Assert.Equal("Journal Page Type Added", frm.lblDetails.Text)
-        frm.txtName.Text = "Quarter 7b"
+        frm.txtName.Text = "Founder's Page 7b"
         frm.txtPrice.Text = "125.5"
         frm.Button2.PerformClick()
         SelectRow(frm.lvTypes, "Half 7b")
@@ -344,7 +345,7 @@ Public Class ListScreensTests
         frm.Button5.PerformClick()
         SelectRow(frm.lvTypes, "Half 7b")
         Assert.Equal(300.0, CDbl(frm.txtPrice.Text))
-        DeleteAndRestore(frm.lvTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Quarter 7b", "Journal Page Type Deleted", "Journal Page Type Restored")
+        DeleteAndRestore(frm.lvTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Founder's Page 7b", "Journal Page Type Deleted", "Journal Page Type Restored")
 
         SelectRow(frm.lvTypes, "Full Page")
         frm.Button4.PerformClick()
