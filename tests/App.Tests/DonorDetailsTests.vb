@@ -362,6 +362,29 @@ Public Class DonorDetailsTests
     End Sub
 
     <Fact>
+    Public Sub FamilyNewMemberStaysOffTheDonorWithHerId()
+        Dim mary As frmDonorDetails = Donor("Mary", "Dd11Johnson")
+        Dim maryId As Short = mary.DonorID
+        mary.Close()
+        ' The next family member gets Mary's id.
+        Db("DELETE FROM sqlite_sequence WHERE name = 'Donors_Family_Members'; INSERT INTO sqlite_sequence VALUES ('Donors_Family_Members', " & maryId - 1 & ")")
+        Dim dave As frmDonorDetails = Donor("Dave", "Dd11Levi")
+        Dialog(Of frmFamilyRelationNew)(
+            Sub(d)
+                d.txtFirstName.Text = "Noa"
+                d.txtLastName.Text = "Dd11Levi"
+                d.Button2.PerformClick()
+            End Sub, Sub() dave.WithNewMemberToolStripMenuItem.PerformClick())
+        Assert.Equal({"Noa"}, Texts(dave.lvFamilyRelations, 2))
+        Assert.Equal(maryId, GetFamilyMemberId("Noa", "Dd11Levi", dave.DonorID))
+        dave.Close()
+
+        Assert.Empty(Answering(DialogResult.OK, Sub() mary = Open(maryId)))
+        Assert.Equal(0, mary.lvFamilyRelations.Items.Count)
+        mary.Close()
+    End Sub
+
+    <Fact>
     Public Sub GroupMembershipsAddRemoveAndGroupManagement()
         InsertDonorGroup("Dd4Volunteers", "", 1)
         Dim frm As frmDonorDetails = Donor("Lu", "Dd4Grouped")

@@ -299,6 +299,20 @@ Public Class DonorListTests
     End Sub
 
     <Fact>
+    Public Sub ImportTakesTheLineEndAfterTheLastLineForNoRecord()
+        Dim list As frmDonorList = OpenList()
+        list.Button5.PerformClick()
+        Dim import As frmDonorImport = Child(Of frmDonorImport)()
+        GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(import, "first;last" & vbCrLf & "Ann;Im11A" & vbCrLf & "Bob;Im11B" & vbCrLf & "Cy;Im11C" & vbCrLf)
+        import.cmbSeparator.SelectedIndex = 1
+        Map(import, 0, "FirstName")
+        Map(import, 1, "LastName")
+        Dim messages As List(Of String) = Answering(DialogResult.OK, Sub() import.Button2.PerformClick())
+        Assert.Contains("3 donors added" & vbCrLf & "0 donors failed!", messages.Single())
+        Assert.Equal(3, Rows("SELECT * FROM Donors WHERE LastName LIKE 'Im11%'").Count)
+    End Sub
+
+    <Fact>
     Public Sub OutlookContactsFromTheNamedFileBecomeDonors()
         Dim saved As String = Environment.GetEnvironmentVariable("FUNDRAISING_OUTLOOK_CONTACTS")
         Try

@@ -106,8 +106,8 @@ Public Class frmDonorImport
 
         Try
             ' Records are split on CR LF only. A file with bare LF line endings becomes a single
-            ' record.
-            Dim records As String() = Split(sFile, vbCrLf)
+            ' record. The CR LF after the last line ends that line and starts no record.
+            Dim records As String() = Split(If(sFile.EndsWith(vbCrLf), sFile.Substring(0, sFile.Length - 2), sFile), vbCrLf)
             ' row and col are Int16. Going past 32767 throws an OverflowException, which the Catch
             ' reports as "error!".
             Dim row As Int16

@@ -19,8 +19,8 @@ Partial Public Module modDatabase
 		Try
 			dfr = New DataSet
             ' A relation is stored once, with the donor in either Member1 or Member2, so both
-            ' columns are matched.
-            Dim strSQL As String = "SELECT * FROM [Donors_Family_Relations] WHERE (Member1 = " & DonorID & " OR Member2 = " & DonorID & ")"
+            ' columns are matched. Member2 holds a donor only when DD is 1.
+            Dim strSQL As String = "SELECT * FROM [Donors_Family_Relations] WHERE (Member1 = " & DonorID & " OR (Member2 = " & DonorID & " AND DD = 1))"
             dfr = QuerryDatabase(strSQL, "DFR") ' Family Relations
 
             lv.Items.Clear()

@@ -47,7 +47,7 @@ Failed:
         ' M1 and M2 can be inverted and it would still be invalid
         Dim ds As New DataSet
         Dim Query As String
-        Query = "SELECT * FROM [Donors_Family_Relations] WHERE ((Member1 = " & Member1 & " AND Member2 = " & Member2 & ") OR (Member1 = " & Member2 & " AND Member2 = " & Member1 & ")) AND DD = " & DD
+        Query = "SELECT * FROM [Donors_Family_Relations] WHERE ((Member1 = " & Member1 & " AND Member2 = " & Member2 & ") OR (Member1 = " & Member2 & " AND Member2 = " & Member1 & " AND DD = 1)) AND DD = " & DD
         ds = QuerryDatabase(Query, "DFR")
         If ds.Tables("DFR").Rows.Count > 0 Then
             Return True
@@ -71,7 +71,7 @@ Problem:
         ' M1 and M2 can be inverted and it would still be invalid
         Dim ds As New DataSet
         Dim Query As String
-        Query = "SELECT * FROM [Donors_Family_Relations] WHERE ((Member1 = " & Member1 & " AND Member2 = " & Member2 & ") OR (Member1 = " & Member2 & " AND Member2 = " & Member1 & ")) AND DD = " & DD
+        Query = "SELECT * FROM [Donors_Family_Relations] WHERE ((Member1 = " & Member1 & " AND Member2 = " & Member2 & ") OR (Member1 = " & Member2 & " AND Member2 = " & Member1 & " AND DD = 1)) AND DD = " & DD
         ds = QuerryDatabase(Query, "DFR")
         If ds.Tables("DFR").Rows.Count > 0 Then
             Return ds.Tables("DFR").Rows(ds.Tables("DFR").Rows.Count - 1).Item("idRelation")
