@@ -65,6 +65,9 @@ namespace Fundraising
             tab3.IsSelected = false;
             OccasionsKTAbButton.IsSelected = false;
             tab5.IsSelected = false;
+
+            textBoxSSN.MaskInputRejected -= textBoxSSN_MaskInputRejected;
+            textBoxSSN.TextChanged += (s, ev) => { if (!loading) changesMade = true; };
         }
 
         private void SetUpFormByRegistration()
@@ -98,7 +101,8 @@ namespace Fundraising
                         break;
                     case DialogResult.Yes:
                         Save(true,false);
-                        changesMade = false;
+                        if (changesMade)
+                            e.Cancel = true;
                         break;
                 }
             }
@@ -1012,7 +1016,8 @@ namespace Fundraising
         }
 
         /// <summary>
-        /// Subscribed to MaskInputRejected, so it fires when the SSN mask refuses a keystroke.
+        /// Matches the MaskInputRejected signature. SSN edits are tracked through TextChanged, so
+        /// keystrokes refused by the mask do not count as edits.
         /// </summary>
         private void textBoxSSN_MaskInputRejected(object sender, MaskInputRejectedEventArgs e)
         {
