@@ -73,7 +73,8 @@ namespace Fundraising
 				{
 					case DialogResult.Yes:
 						Save(true, false);
-						changesMade = false;
+						if (changesMade)
+							e.Cancel = true;
 						break;
 					case DialogResult.No:
 						break;

@@ -92,14 +92,12 @@ namespace Fundraising
                     MessageBox.Show("Do you want to save the changes", Settings.Default.ApplicationName,
                         MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation);
                 // Yes saves and closes, No falls through and lets the close go on without saving,
-                // and Cancel keeps the form open. Save calls Close again while this handler is
-                // still running, so changesMade is cleared after it returns.
+                // and Cancel keeps the form open, as does a save that fails.
                 if (dialogResult == DialogResult.Yes)
                 {
-                    // Even when the save fails, the original close still goes ahead, and the typed
-                    // values are lost.
                     this.Save(true, false);
-                    this.changesMade = false;
+                    if (this.changesMade)
+                        e.Cancel = true;
                     return;
                 }
                 if (dialogResult == DialogResult.Cancel)

@@ -47,9 +47,8 @@ namespace Fundraising
                 {
                     case DialogResult.Yes:
                         Save( true, false );
-                        // The flag is cleared even when Save didn't store anything, so the close
-                        // goes ahead without a second prompt.
-                        changesMade = false;
+                        if ( changesMade )
+                            e.Cancel = true;
                         break;
                     case DialogResult.Cancel:
                         e.Cancel = true;
