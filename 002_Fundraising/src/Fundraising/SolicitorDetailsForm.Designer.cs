@@ -498,7 +498,7 @@ namespace Fundraising
             SsnTextBox.Size = new Size(288, 21);
             SsnTextBox.TabIndex = 784;
             SsnTextBox.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals;
-            SsnTextBox.MaskInputRejected += SsnTextBox_MaskInputRejected;
+            SsnTextBox.TextChanged += SsnTextBox_TextChanged;
             // 
             // SolicitorDetailsForm
             // 

@@ -315,13 +315,7 @@ namespace Fundraising
             changesMade = true;
         }
 
-        /// <summary>
-        /// For the SSN box, an edit is recorded only when the mask rejects a keystroke. Accepted
-        /// input raises no handler here.
-        /// </summary>
-        private void SsnTextBox_MaskInputRejected( object sender,
-                                                   MaskInputRejectedEventArgs
-                                                           e )
+        private void SsnTextBox_TextChanged( object sender, EventArgs e )
         {
             if ( !loading )
             changesMade = true;
