@@ -32,7 +32,7 @@ Public Class BackupTests
 
     <Fact>
     Public Sub BackupCopiesTheDatabaseAndRestoreAsksFirst()
-        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "issue7-backup.bak")
+        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "test-backup.bak")
         If IO.File.Exists(copy) Then IO.File.Delete(copy)
         optBackupDate = Date.Today.AddDays(-20)
         Dim f As New frmDatabaseBackup
