@@ -38,10 +38,10 @@ Public Class DailyCheckTests
     <Fact>
     Public Sub ReminderAndOverdueLettersAreQueuedOnTheirDays()
         Dim donor As Short = NewDonor("Rita", "Reminded")
-        Assert.True(InsertLetter("Remind 7", 2, "", "<p>%PledgeDate</p>"))
-        Assert.True(InsertLetter("Overdue 7", 3, "", "<p>%PledgeDate</p>"))
-        Dim remind As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Remind 7'")
-        Dim late As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Overdue 7'")
+        Assert.True(InsertLetter("Remind Test", 2, "", "<p>%PledgeDate</p>"))
+        Assert.True(InsertLetter("Overdue Test", 3, "", "<p>%PledgeDate</p>"))
+        Dim remind As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Remind Test'")
+        Dim late As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Overdue Test'")
         Dim open As String = Pledge(donor, "2031/05/20", 80, 0, 0, 1, remind, late, 1)
         Dim paid As String = Pledge(donor, "2031/05/20", 60, 0, 3, 1, remind, late, 1)
         Dim mails As String = "SELECT COUNT(*) FROM Mail WHERE idLetter = {0} AND idLetterType = {1}"

@@ -171,18 +171,18 @@ Public Class DonationTests
     <Fact>
     Public Sub ThankYouLetterIsQueuedAndDroppedWithTheTick()
         Dim donor As Short = NewDonor("Tessa", "Thanks")
-        Assert.True(InsertLetter("Thanks 7", 0, "", "<p>Thank you %DonorFirstName</p>"))
+        Assert.True(InsertLetter("Thanks Test", 0, "", "<p>Thank you %DonorFirstName</p>"))
         Dim f As frmDonate = OpenWithDonor("Tessa Thanks")
         f.txtValue.Text = "15"
         f.chkThankYouLetter.Checked = True
-        Pick(f.cmbThankYouLetter, "Thanks 7")
+        Pick(f.cmbThankYouLetter, "Thanks Test")
         f.Button2.PerformClick()
         Dim paid As String = Db("SELECT ID FROM Payments WHERE DonorID = " & donor)
         Assert.Equal("1", Db("SELECT COUNT(*) FROM Mail WHERE idLetterType = 0 AND Sent = 0 AND idLetter = " & paid))
 
         f.txtFilterDonor.Text = "Tessa"
         f.lvDonation.Items(0).Selected = True
-        Assert.Equal("Thanks 7", f.cmbThankYouLetter.Text)
+        Assert.Equal("Thanks Test", f.cmbThankYouLetter.Text)
         f.chkThankYouLetter.Checked = False
         f.Button3.PerformClick()
         Assert.Equal("0", Db("SELECT COUNT(*) FROM Mail WHERE idLetterType = 0 AND idLetter = " & paid))

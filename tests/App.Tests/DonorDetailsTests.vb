@@ -60,7 +60,7 @@ Public Class DonorDetailsTests
         Dim frm As frmDonorDetails = Open(0)
         Assert.Equal("Add", frm.Button3.Text)
         frm.txtFirstName.Text = "Ada"
-        frm.txtLastName.Text = "Dd4Lovelace"
+        frm.txtLastName.Text = "DdxLovelace"
         frm.txtJob.Text = "Mathematician"
         frm.Button3.PerformClick()
         Assert.Equal("Donor Added", frm.lblDetails.Text)
@@ -70,7 +70,7 @@ Public Class DonorDetailsTests
         Assert.True(frm.IsDisposed)
 
         frm = Open(id)
-        Assert.Equal("Ada Dd4Lovelace - Donor Details", frm.Text)
+        Assert.Equal("Ada DdxLovelace - Donor Details", frm.Text)
         Assert.Equal("Mathematician", frm.txtJob.Text)
         Assert.Equal("admin", frm.lblAddedUser.Text)
         Assert.Equal("Update", frm.Button3.Text)
@@ -99,13 +99,13 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub DonorDetailsRefusesWhatItCannotSave()
-        Dim frm As frmDonorDetails = Donor("Bea", "Dd4Twice")
+        Dim frm As frmDonorDetails = Donor("Bea", "DdxTwice")
         frm.Close()
         frm = Open(0)
         frm.txtFirstName.Text = "Bea"
         frm.Button3.PerformClick()
         Assert.Equal("Please enter Last Name", frm.lblDetails.Text)
-        frm.txtLastName.Text = "Dd4Twice"
+        frm.txtLastName.Text = "DdxTwice"
         frm.Button3.PerformClick()
         Assert.Equal("The Donor already exists", frm.lblDetails.Text)
         Dim messages As List(Of String) = Answering(DialogResult.OK,
@@ -127,7 +127,7 @@ Public Class DonorDetailsTests
         Assert.Equal(8, messages.Where(Function(m) m.Contains("Add a donor first!")).Count())
         frm.Close()
 
-        frm = Open(GetDonorId("Bea", "Dd4Twice"))
+        frm = Open(GetDonorId("Bea", "DdxTwice"))
         usrRights(1) = False
         frm.Button4.PerformClick()
         Assert.Equal("You don't have permission!", frm.lblDetails.Text)
@@ -140,12 +140,12 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub TotalsByCurrencyForPledgesDonationsAndBalance()
-        InsertCurrency("Dd4Euro")
-        Dim frm As frmDonorDetails = Donor("Di", "Dd4Totals")
-        For Each p As String() In {New String() {"USD", "500"}, New String() {"Dd4Euro", "80"}}
+        InsertCurrency("DdxEuro")
+        Dim frm As frmDonorDetails = Donor("Di", "DdxTotals")
+        For Each p As String() In {New String() {"USD", "500"}, New String() {"DdxEuro", "80"}}
             frm.cmdAddPledge.PerformClick()
             Dim pledge As frmPledge = main.MdiChildren.OfType(Of frmPledge)().Last()
-            Assert.Equal("Di Dd4Totals", pledge.cmbDonor.Text)
+            Assert.Equal("Di DdxTotals", pledge.cmbDonor.Text)
             pledge.cmbCurrency.Text = p(0)
             pledge.txtValue.Text = p(1)
             pledge.Button2.PerformClick()
@@ -153,7 +153,7 @@ Public Class DonorDetailsTests
         Next
         frm.cmdAddDonation.PerformClick()
         Dim donate As frmDonate = main.MdiChildren.OfType(Of frmDonate)().Last()
-        Assert.Equal("Di Dd4Totals", donate.cmbDonor.Text)
+        Assert.Equal("Di DdxTotals", donate.cmbDonor.Text)
         donate.txtValue.Text = "200"
         donate.Button2.PerformClick()
         donate.Close()
@@ -168,9 +168,9 @@ Public Class DonorDetailsTests
         Assert.Equal("500", frm.txtTotalCurrencyPledge.Text)
         Assert.Equal("200", frm.txtTotalCurrencyDonation.Text)
         Assert.Equal("300", frm.txtCurrencyBallance.Text)
-        frm.cmbCurrencyPledge.Text = "Dd4Euro"
-        frm.cmbCurrencyDonation.Text = "Dd4Euro"
-        frm.cmbCurrencyBallance.Text = "Dd4Euro"
+        frm.cmbCurrencyPledge.Text = "DdxEuro"
+        frm.cmbCurrencyDonation.Text = "DdxEuro"
+        frm.cmbCurrencyBallance.Text = "DdxEuro"
         Assert.Equal("80", frm.txtTotalCurrencyPledge.Text)
         Assert.Equal("0", frm.txtTotalCurrencyDonation.Text)
         Assert.Equal("80", frm.txtCurrencyBallance.Text)
@@ -179,11 +179,11 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub CreditCardsNewChangeDeleteAndShowActive()
-        Dim frm As frmDonorDetails = Donor("Ed", "Dd4Cards")
+        Dim frm As frmDonorDetails = Donor("Ed", "DdxCards")
         frm.TabControl1.SelectedTab = frm.TabPage4
         Dim cc As frmTendersCC = Dialog(Of frmTendersCC)(
             Sub(d)
-                Assert.Equal("Ed Dd4Cards", d.txtHoldersName.Text)
+                Assert.Equal("Ed DdxCards", d.txtHoldersName.Text)
                 d.txtCCNo.Text = "4000000000000404"
                 d.txtCvv.Text = "123"
                 d.Button2.PerformClick()
@@ -214,12 +214,12 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub ChecksNewChangeDeleteAndShowActive()
-        Dim frm As frmDonorDetails = Donor("Flo", "Dd4Checks")
+        Dim frm As frmDonorDetails = Donor("Flo", "DdxChecks")
         frm.TabControl1.SelectedTab = frm.TabPage4
         Dim check As frmTendersChecks = Dialog(Of frmTendersChecks)(
             Sub(d)
-                Assert.Equal("Flo Dd4Checks", d.txtHoldersName.Text)
-                d.txtNumber.Text = "Dd4-1001"
+                Assert.Equal("Flo DdxChecks", d.txtHoldersName.Text)
+                d.txtNumber.Text = "Ddx-1001"
                 d.txtValue.Text = "abc"
                 d.Button2.PerformClick()
                 Assert.Equal("Please enter Check value", d.lblDetails.Text)
@@ -227,7 +227,7 @@ Public Class DonorDetailsTests
                 d.Button2.PerformClick()
                 Assert.Equal("Check Added", d.lblDetails.Text)
             End Sub, Sub() frm.cmdNewCheck.PerformClick())
-        Assert.Equal({"Dd4-1001"}, Texts(frm.lvChecks, 1))
+        Assert.Equal({"Ddx-1001"}, Texts(frm.lvChecks, 1))
         Assert.Equal({"250"}, Texts(frm.lvChecks, 2))
 
         Dialog(Of frmTendersChecks)(
@@ -242,7 +242,7 @@ Public Class DonorDetailsTests
 
         Dialog(Of frmTendersChecks)(
             Sub(d)
-                d.txtNumber.Text = "Dd4-1001"
+                d.txtNumber.Text = "Ddx-1001"
                 d.txtValue.Text = "1"
                 d.Button2.PerformClick()
                 Assert.Equal("Check already entered!", d.lblDetails.Text)
@@ -253,13 +253,13 @@ Public Class DonorDetailsTests
         Assert.Empty(frm.lvChecks.Items)
         frm.chkShowActiveChecks.Checked = False
         Assert.Equal("Restore Check", frm.cmdDeleteCheck.Text)
-        Assert.Equal({"Dd4-1001"}, Texts(frm.lvChecks, 1))
+        Assert.Equal({"Ddx-1001"}, Texts(frm.lvChecks, 1))
         frm.Close()
     End Sub
 
     <Fact>
     Public Sub CommunicationsNewChangeDelete()
-        Dim frm As frmDonorDetails = Donor("Gus", "Dd4Talks")
+        Dim frm As frmDonorDetails = Donor("Gus", "DdxTalks")
         frm.TabControl1.SelectedTab = frm.TabPage3
         Dialog(Of frmCommunications)(
             Sub(d)
@@ -289,7 +289,7 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub OccasionsNewChangeDeleteAndSetTypes()
-        Dim frm As frmDonorDetails = Donor("Hal", "Dd4Parties")
+        Dim frm As frmDonorDetails = Donor("Hal", "DdxParties")
         frm.TabControl1.SelectedTab = frm.TabPage5
         Dim birthday As Integer = frm.lvOccasions.Items.Count
         Dialog(Of frmOccasions)(
@@ -320,21 +320,21 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub FamilyRelationsExistingNewChangeDeleteAndSetRelations()
-        Donor("Ida", "Dd4Cousin").Close()
-        Dim frm As frmDonorDetails = Donor("Jo", "Dd4Family")
+        Donor("Ida", "DdxCousin").Close()
+        Dim frm As frmDonorDetails = Donor("Jo", "DdxFamily")
         frm.TabControl1.SelectedTab = frm.TabPage6
         frm.cmdNewRelation.PerformClick()
         Assert.True(frm.cms.Visible)
         frm.cms.Close()
         Dialog(Of frmFamilyRelationExisting)(
             Sub(d)
-                d.cmbDonors.Text = "Ida Dd4Cousin"
+                d.cmbDonors.Text = "Ida DdxCousin"
                 d.Button2.PerformClick()
             End Sub, Sub() frm.WithExistingDonorToolStripMenuItem.PerformClick())
         Dialog(Of frmFamilyRelationNew)(
             Sub(d)
                 d.txtFirstName.Text = "Kit"
-                d.txtLastName.Text = "Dd4Family"
+                d.txtLastName.Text = "DdxFamily"
                 d.Button2.PerformClick()
             End Sub, Sub() frm.WithNewMemberToolStripMenuItem.PerformClick())
         Assert.Equal({"Yes", "NO"}, Texts(frm.lvFamilyRelations, 1))
@@ -348,7 +348,7 @@ Public Class DonorDetailsTests
             End Sub, Sub() DoubleClick(frm.lvFamilyRelations, 1))
         Assert.NotNull(relative)
         Assert.NotNull(Dialog(Of frmFamilyRelationExisting)(
-            Sub(d) Assert.Equal("Ida Dd4Cousin", d.cmbDonors.Text),
+            Sub(d) Assert.Equal("Ida DdxCousin", d.cmbDonors.Text),
             Sub() DoubleClick(frm.lvFamilyRelations, 0)))
 
         frm.lvFamilyRelations.Items(1).Selected = True
@@ -363,20 +363,20 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub FamilyNewMemberStaysOffTheDonorWithHerId()
-        Dim mary As frmDonorDetails = Donor("Mary", "Dd11Johnson")
+        Dim mary As frmDonorDetails = Donor("Mary", "DdfJohnson")
         Dim maryId As Short = mary.DonorID
         mary.Close()
         ' The next family member gets Mary's id.
         Db("DELETE FROM sqlite_sequence WHERE name = 'Donors_Family_Members'; INSERT INTO sqlite_sequence VALUES ('Donors_Family_Members', " & maryId - 1 & ")")
-        Dim dave As frmDonorDetails = Donor("Dave", "Dd11Levi")
+        Dim dave As frmDonorDetails = Donor("Dave", "DdfLevi")
         Dialog(Of frmFamilyRelationNew)(
             Sub(d)
                 d.txtFirstName.Text = "Noa"
-                d.txtLastName.Text = "Dd11Levi"
+                d.txtLastName.Text = "DdfLevi"
                 d.Button2.PerformClick()
             End Sub, Sub() dave.WithNewMemberToolStripMenuItem.PerformClick())
         Assert.Equal({"Noa"}, Texts(dave.lvFamilyRelations, 2))
-        Assert.Equal(maryId, GetFamilyMemberId("Noa", "Dd11Levi", dave.DonorID))
+        Assert.Equal(maryId, GetFamilyMemberId("Noa", "DdfLevi", dave.DonorID))
         dave.Close()
 
         Assert.Empty(Answering(DialogResult.OK, Sub() mary = Open(maryId)))
@@ -386,13 +386,13 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub GroupMembershipsAddRemoveAndGroupManagement()
-        InsertDonorGroup("Dd4Volunteers", "", 1)
-        Dim frm As frmDonorDetails = Donor("Lu", "Dd4Grouped")
+        InsertDonorGroup("DdxVolunteers", "", 1)
+        Dim frm As frmDonorDetails = Donor("Lu", "DdxGrouped")
         frm.TabControl1.SelectedTab = frm.TabPage7
-        frm.cbGroups.Text = "Dd4Volunteers"
+        frm.cbGroups.Text = "DdxVolunteers"
         frm.cmdAddMembership.PerformClick()
         Assert.Equal("Membership Added!", frm.lblDetails.Text)
-        Assert.Equal({"Dd4Volunteers"}, Texts(frm.lvGroups, 0))
+        Assert.Equal({"DdxVolunteers"}, Texts(frm.lvGroups, 0))
 
         frm.lvGroups.Items(0).Selected = True
         frm.cmdDeleteMembership.PerformClick()
@@ -406,7 +406,7 @@ Public Class DonorDetailsTests
 
     <Fact>
     Public Sub AddressesNewChangeDelete()
-        Dim frm As frmDonorDetails = Donor("Mo", "Dd4Moves")
+        Dim frm As frmDonorDetails = Donor("Mo", "DdxMoves")
         frm.TabControl1.SelectedTab = frm.TabPage8
         Dialog(Of frmDonorAddresses)(
             Sub(d)

@@ -110,52 +110,52 @@ Public Class DonorListTests
 
     <Fact>
     Public Sub ListFiltersSortsHidesSpecialDonorsAndRefreshesOnReturn()
-        AddDonor("Walt", "Lf5Moss", "Oslo", 1, 0)
-        AddDonor("Anna", "Lf5Kerr", "Bergen", 2, 1)
-        AddDonor("Mia", "Lf5O'Dell", "Oslo", 1, 1)
-        AddDonor("Sid", "Lf5Secret", "Oslo", 1, 0, 1)
+        AddDonor("Walt", "LfxMoss", "Oslo", 1, 0)
+        AddDonor("Anna", "LfxKerr", "Bergen", 2, 1)
+        AddDonor("Mia", "LfxO'Dell", "Oslo", 1, 1)
+        AddDonor("Sid", "LfxSecret", "Oslo", 1, 0, 1)
         Dim list As frmDonorList = OpenList()
-        list.txtFilter.Text = "Lf5"
-        Assert.Equal(New String() {"Anna Lf5Kerr", "Walt Lf5Moss", "Mia Lf5O'Dell", "Sid Lf5Secret"}, Shown(list.lvDonors))
+        list.txtFilter.Text = "Lfx"
+        Assert.Equal(New String() {"Anna LfxKerr", "Walt LfxMoss", "Mia LfxO'Dell", "Sid LfxSecret"}, Shown(list.lvDonors))
         Assert.Equal(Drawing.Color.Yellow, list.lvDonors.Items(3).BackColor)
 
-        list.txtFilter.Text = "Lf5O'*"
-        Assert.Equal(New String() {"Mia Lf5O'Dell"}, Shown(list.lvDonors))
+        list.txtFilter.Text = "LfxO'*"
+        Assert.Equal(New String() {"Mia LfxO'Dell"}, Shown(list.lvDonors))
 
         ' The filter applies to the column sorted by.
         list.txtFilter.Text = ""
         list.cmbFilterTitle.SelectedIndex = 2 ' Individual
         list.cmbOrderBy.SelectedIndex = 1 ' First Name
         Assert.Equal("First Name", list.lblSort.Text)
-        Assert.Equal(New String() {"Mia Lf5O'Dell", "Sid Lf5Secret", "Walt Lf5Moss"}, Shown(list.lvDonors).Where(Function(n) n.Contains("Lf5")).ToList())
+        Assert.Equal(New String() {"Mia LfxO'Dell", "Sid LfxSecret", "Walt LfxMoss"}, Shown(list.lvDonors).Where(Function(n) n.Contains("Lfx")).ToList())
 
         list.cmbFilterTitle.SelectedIndex = 0
         list.cmbOrderBy.SelectedIndex = 10 ' City
         list.txtFilter.Text = "Berg"
-        Assert.Equal(New String() {"Anna Lf5Kerr"}, Shown(list.lvDonors))
+        Assert.Equal(New String() {"Anna LfxKerr"}, Shown(list.lvDonors))
 
         list.cmbOrderBy.SelectedIndex = 2 ' M/F
         list.txtFilter.Text = "f"
-        Assert.Contains("Mia Lf5O'Dell", Shown(list.lvDonors))
-        Assert.DoesNotContain("Walt Lf5Moss", Shown(list.lvDonors))
+        Assert.Contains("Mia LfxO'Dell", Shown(list.lvDonors))
+        Assert.DoesNotContain("Walt LfxMoss", Shown(list.lvDonors))
 
         list.cmbOrderBy.SelectedIndex = 0
-        list.txtFilter.Text = "Lf5"
+        list.txtFilter.Text = "Lfx"
         SeeSpecialDonors = False
-        AddDonor("Lena", "Lf5Late")
+        AddDonor("Lena", "LfxLate")
         Raise(list, "OnActivated", EventArgs.Empty)
-        Assert.Equal(New String() {"Anna Lf5Kerr", "Lena Lf5Late", "Walt Lf5Moss", "Mia Lf5O'Dell"}, Shown(list.lvDonors))
+        Assert.Equal(New String() {"Anna LfxKerr", "Lena LfxLate", "Walt LfxMoss", "Mia LfxO'Dell"}, Shown(list.lvDonors))
     End Sub
 
     <Fact>
     Public Sub DeleteAndRestoreNeedTheDonorDeleteRight()
-        AddDonor("Dan", "Dr5Gone")
+        AddDonor("Dan", "DrxGone")
         Dim list As frmDonorList = OpenList()
-        list.txtFilter.Text = "Dr5"
+        list.txtFilter.Text = "Drx"
         Dim id As Integer = CInt(list.lvDonors.Items(0).Tag)
 
         usrRights(1) = False
-        SelectRows(list.lvDonors, "Dr5Gone")
+        SelectRows(list.lvDonors, "DrxGone")
         list.Button3.PerformClick()
         Assert.Equal("You don't have permission!", list.lblDetails.Text)
         Assert.Single(list.lvDonors.Items)
@@ -168,7 +168,7 @@ Public Class DonorListTests
 
         list.chkShowActive.Checked = False
         Assert.Equal("Restore", list.Button3.Text)
-        SelectRows(list.lvDonors, "Dr5Gone")
+        SelectRows(list.lvDonors, "DrxGone")
         list.Button3.PerformClick()
         Assert.Equal("Donor Restored", list.lblDetails.Text)
         Assert.True(CBool(Rows("SELECT Active FROM Donors WHERE DonorID = " & id)(0)(0)))
@@ -176,16 +176,16 @@ Public Class DonorListTests
 
     <Fact>
     Public Sub AddAndDoubleClickOpenDonorDetails()
-        AddDonor("Olga", "Od5Open")
+        AddDonor("Olga", "OdxOpen")
         Dim list As frmDonorList = OpenList()
-        list.txtFilter.Text = "Od5"
+        list.txtFilter.Text = "Odx"
         Answering(DialogResult.OK, Sub() list.Button2.PerformClick())
         Dim details As frmDonorDetails = Child(Of frmDonorDetails)()
         Assert.Equal(0, CInt(details.DonorID))
         Assert.True(details.TopMost)
         details.Dispose()
 
-        SelectRows(list.lvDonors, "Od5Open")
+        SelectRows(list.lvDonors, "OdxOpen")
         Answering(DialogResult.OK, Sub() Raise(list.lvDonors, "OnDoubleClick", EventArgs.Empty))
         details = Child(Of frmDonorDetails)()
         Assert.Equal(CInt(list.lvDonors.Items(0).Tag), CInt(details.DonorID))
@@ -193,14 +193,14 @@ Public Class DonorListTests
 
     <Fact>
     Public Sub ExportWritesTheChosenDonorsAndColumnsAsTextCsvAndXml()
-        AddDonor("Eva", "Ex5Alpha", "Rome")
-        AddDonor("Eli", "Ex5Beta", "Oslo, N")
-        AddDonor("Emma", "Ex5Gamma", "Lima")
+        AddDonor("Eva", "ExxAlpha", "Rome")
+        AddDonor("Eli", "ExxBeta", "Oslo, N")
+        AddDonor("Emma", "ExxGamma", "Lima")
         Dim list As frmDonorList = OpenList()
-        list.txtFilter.Text = "Ex5"
+        list.txtFilter.Text = "Exx"
         list.Button4.PerformClick()
         Assert.Equal("Select the donors to export", list.lblDetails.Text)
-        SelectRows(list.lvDonors, "Ex5Alpha", "Ex5Beta")
+        SelectRows(list.lvDonors, "ExxAlpha", "ExxBeta")
         list.Button4.PerformClick()
         Dim export As frmDonorExport = Child(Of frmDonorExport)()
         Assert.Equal(2, CInt(export.DonorsNo))
@@ -258,17 +258,17 @@ Public Class DonorListTests
 
     <Fact>
     Public Sub ImportMapsFileColumnsToDonorsAndSkipsTheOnesThere()
-        AddDonor("Ian", "Im5There")
+        AddDonor("Ian", "ImxThere")
         Dim list As frmDonorList = OpenList()
         list.Button5.PerformClick()
         Dim import As frmDonorImport = Child(Of frmDonorImport)()
         Dim sFile As FieldInfo = GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance)
 
         ' A file read by Browse; changing an option parses it again.
-        sFile.SetValue(import, "city;first;last" & vbCrLf & "Rome;Ivo;Im5O'Hara" & vbCrLf & "Oslo;Ian;Im5There" & vbCrLf & "Lima;Ida;Im5New;extra")
+        sFile.SetValue(import, "city;first;last" & vbCrLf & "Rome;Ivo;ImxO'Hara" & vbCrLf & "Oslo;Ian;ImxThere" & vbCrLf & "Lima;Ida;ImxNew;extra")
         import.cmbSeparator.SelectedIndex = 1
         Assert.Equal("error!", import.lblDetails.Text)
-        sFile.SetValue(import, "city;first;last" & vbCrLf & "Rome;Ivo;Im5O'Hara" & vbCrLf & "Oslo;Ian;Im5There" & vbCrLf & "Lima;Ida;Im5New")
+        sFile.SetValue(import, "city;first;last" & vbCrLf & "Rome;Ivo;ImxO'Hara" & vbCrLf & "Oslo;Ian;ImxThere" & vbCrLf & "Lima;Ida;ImxNew")
         import.chkFirstLine.Checked = False
         import.chkFirstLine.Checked = True
         Assert.Equal(3, import.lvColumnNo.Items.Count)
@@ -279,12 +279,12 @@ Public Class DonorListTests
 
         Dim messages As List(Of String) = Answering(DialogResult.OK, Sub() import.Button2.PerformClick())
         Assert.Contains("2 donors added" & vbCrLf & "1 donors failed!", messages.Single())
-        Assert.Equal("Rome", Rows("SELECT City FROM Donors WHERE LastName = 'Im5O''Hara'")(0)(0))
-        Assert.Equal(1, Rows("SELECT * FROM Donors WHERE LastName = 'Im5There'").Count)
+        Assert.Equal("Rome", Rows("SELECT City FROM Donors WHERE LastName = 'ImxO''Hara'")(0)(0))
+        Assert.Equal(1, Rows("SELECT * FROM Donors WHERE LastName = 'ImxThere'").Count)
 
         ' The same donors again, from an XML file: all are there already.
         Dim xml As String = Path.Combine(folder, "donors.xml")
-        File.WriteAllText(xml, "<Donors><Donor><F>Ivo</F><L>Im5O'Hara</L></Donor><Donor><F>Ida</F><L>Im5New</L></Donor><Donor><F>Ina</F><L>Im5Xml</L></Donor></Donors>")
+        File.WriteAllText(xml, "<Donors><Donor><F>Ivo</F><L>ImxO'Hara</L></Donor><Donor><F>Ida</F><L>ImxNew</L></Donor><Donor><F>Ina</F><L>ImxXml</L></Donor></Donors>")
         import.RadioButton2.Checked = True
         import.txtFile.Text = xml
         import.chkSchema.Checked = False
@@ -292,9 +292,9 @@ Public Class DonorListTests
         Map(import, 1, "LastName")
         messages = Answering(DialogResult.OK, Sub() import.Button2.PerformClick())
         Assert.Contains("1 donors added" & vbCrLf & "2 donors failed!", messages.Single())
-        Assert.Equal(1, Rows("SELECT * FROM Donors WHERE LastName = 'Im5O''Hara'").Count)
+        Assert.Equal(1, Rows("SELECT * FROM Donors WHERE LastName = 'ImxO''Hara'").Count)
         Raise(list, "OnActivated", EventArgs.Empty)
-        list.txtFilter.Text = "Im5"
+        list.txtFilter.Text = "Imx"
         Assert.Equal(4, list.lvDonors.Items.Count)
     End Sub
 
@@ -303,13 +303,13 @@ Public Class DonorListTests
         Dim list As frmDonorList = OpenList()
         list.Button5.PerformClick()
         Dim import As frmDonorImport = Child(Of frmDonorImport)()
-        GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(import, "first;last" & vbCrLf & "Ann;Im11A" & vbCrLf & "Bob;Im11B" & vbCrLf & "Cy;Im11C" & vbCrLf)
+        GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(import, "first;last" & vbCrLf & "Ann;ImeA" & vbCrLf & "Bob;ImeB" & vbCrLf & "Cy;ImeC" & vbCrLf)
         import.cmbSeparator.SelectedIndex = 1
         Map(import, 0, "FirstName")
         Map(import, 1, "LastName")
         Dim messages As List(Of String) = Answering(DialogResult.OK, Sub() import.Button2.PerformClick())
         Assert.Contains("3 donors added" & vbCrLf & "0 donors failed!", messages.Single())
-        Assert.Equal(3, Rows("SELECT * FROM Donors WHERE LastName LIKE 'Im11%'").Count)
+        Assert.Equal(3, Rows("SELECT * FROM Donors WHERE LastName LIKE 'Ime%'").Count)
     End Sub
 
     <Fact>
@@ -323,7 +323,7 @@ Public Class DonorListTests
             Child(Of frmOutlook)().Dispose()
 
             Dim contacts As String = Path.Combine(folder, "contacts.csv")
-            File.WriteAllText(contacts, "FirstName,LastName,Email1Address,HomeAddressCity" & vbCrLf & "Otto,Ol5D'Arcy,otto@example.org,""Graz, AT""" & vbCrLf & vbCrLf & "Olaf,Ol5Berg,,Linz" & vbCrLf & "Oda,Ol5Skip,," & vbCrLf)
+            File.WriteAllText(contacts, "FirstName,LastName,Email1Address,HomeAddressCity" & vbCrLf & "Otto,OlxD'Arcy,otto@example.org,""Graz, AT""" & vbCrLf & vbCrLf & "Olaf,OlxBerg,,Linz" & vbCrLf & "Oda,OlxSkip,," & vbCrLf)
             Environment.SetEnvironmentVariable("FUNDRAISING_OUTLOOK_CONTACTS", contacts)
             list.Button6.PerformClick()
             Dim outlook As frmOutlook = Child(Of frmOutlook)()
@@ -333,11 +333,11 @@ Public Class DonorListTests
             outlook.Button2.PerformClick()
             Assert.Equal("2 donors added succesfully!", outlook.lblDetails.Text)
 
-            Dim row As DataRow = Rows("SELECT FirstName, Email, City FROM Donors WHERE LastName = 'Ol5D''Arcy'")(0)
+            Dim row As DataRow = Rows("SELECT FirstName, Email, City FROM Donors WHERE LastName = 'OlxD''Arcy'")(0)
             Assert.Equal(New Object() {"Otto", "otto@example.org", "Graz, AT"}, row.ItemArray)
             Raise(list, "OnActivated", EventArgs.Empty)
-            list.txtFilter.Text = "Ol5"
-            Assert.Equal(New String() {"Olaf Ol5Berg", "Otto Ol5D'Arcy"}, Shown(list.lvDonors))
+            list.txtFilter.Text = "Olx"
+            Assert.Equal(New String() {"Olaf OlxBerg", "Otto OlxD'Arcy"}, Shown(list.lvDonors))
         Finally
             Environment.SetEnvironmentVariable("FUNDRAISING_OUTLOOK_CONTACTS", saved)
         End Try

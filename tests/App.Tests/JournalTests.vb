@@ -26,8 +26,8 @@ Public Class JournalTests
 
     <Fact>
     Public Sub APageWithDonorsAndHonoreesIsAddedChangedDeletedAndRestored()
-        ListScreensTests.NewDonor("Anna", "Journal7b")
-        ListScreensTests.NewDonor("Carl", "Journal7b")
+        ListScreensTests.NewDonor("Anna", "JournalTest")
+        ListScreensTests.NewDonor("Carl", "JournalTest")
         Dim main As New Form With {.IsMdiContainer = True}
         main.Show()
         Dim list As New frmJournalList With {.MdiParent = main}
@@ -47,14 +47,14 @@ Public Class JournalTests
         Assert.Contains("Add a journal first!", seen(0))
 
         page.cmbCampaign.SelectedIndex = page.cmbCampaign.Items.IndexOf("Default Campaign")
-        page.txtMisc.Text = "Back page 7b"
+        page.txtMisc.Text = "Back page Test"
         page.Button3.PerformClick()
         Assert.Equal("Journal Added", page.lblDetails.Text)
         Assert.Equal("Update", page.Button3.Text)
         Dim id As Short = page.JournalID
 
         ' Each donor's amount becomes a pledge on the page's campaign and currency.
-        page.cmbDonors.SelectedIndex = page.cmbDonors.Items.IndexOf("Carl Journal7b")
+        page.cmbDonors.SelectedIndex = page.cmbDonors.Items.IndexOf("Carl JournalTest")
         page.txtAmount.Text = ""
         page.cmdAddDonor.PerformClick()
         Assert.Equal("Please add the amount", page.lblDetails.Text)
@@ -62,7 +62,7 @@ Public Class JournalTests
         page.cmdAddDonor.PerformClick()
         Assert.Equal("Donor added!", page.lblDetails.Text)
         Dim carlPledge As Short = GetPledgeLastID()
-        page.cmbDonors.SelectedIndex = page.cmbDonors.Items.IndexOf("Anna Journal7b")
+        page.cmbDonors.SelectedIndex = page.cmbDonors.Items.IndexOf("Anna JournalTest")
         page.txtAmount.Text = "30"
         page.cmdAddDonor.PerformClick()
         Dim annaPledge As Short = GetPledgeLastID()
@@ -70,7 +70,7 @@ Public Class JournalTests
         Assert.Equal(2, page.lvDonors.Items.Count)
         Assert.Equal(30.0, CDbl(Pledge(annaPledge).Item("Value")))
         Assert.Equal(CInt(id), CInt(Pledge(annaPledge).Item("idJournal")))
-        Assert.Equal("Journal7b", CStr(Pledge(annaPledge).Item("LastName")))
+        Assert.Equal("JournalTest", CStr(Pledge(annaPledge).Item("LastName")))
         Assert.Equal(12.5, CDbl(Pledge(carlPledge).Item("Value")))
 
         ' Delete Donor takes the amount off the page and deletes the donor's pledge.
@@ -89,7 +89,7 @@ Public Class JournalTests
         Assert.Equal("Please enter Honoree First Name!", page.lblDetails.Text)
         For Each name As String In {"Ruth", "Sam"}
             page.txtHonoreeFirstName.Text = name
-            page.txtHonoreeLastName.Text = "Honor7b"
+            page.txtHonoreeLastName.Text = "HonorTest"
             page.cmbAddHonoree.PerformClick()
         Next
         Assert.Equal("Honoree Added!", page.lblDetails.Text)
@@ -109,17 +109,17 @@ Public Class JournalTests
         page = OpenPage(Sub() DoubleClick(list.lvJournals))
         page.Activate()
         page.TabControl1.SelectedTab = page.TabPage1
-        Assert.Equal("Back page 7b", page.txtMisc.Text)
+        Assert.Equal("Back page Test", page.txtMisc.Text)
         Assert.True(page.chkActive.Checked)
         page.txtMisc.Text = "not saved"
         page.Button5.PerformClick()
-        Assert.Equal("Back page 7b", page.txtMisc.Text)
-        page.txtMisc.Text = "Back page, color 7b"
+        Assert.Equal("Back page Test", page.txtMisc.Text)
+        page.txtMisc.Text = "Back page, color Test"
         page.Button3.PerformClick()
         Assert.Equal("Journal Updated", page.lblDetails.Text)
         Dim ds As New DataSet
         Assert.True(GetJournalInfo(ds, id))
-        Assert.Equal("Back page, color 7b", CStr(ds.Tables(0).Rows(0).Item("JournalDetails")))
+        Assert.Equal("Back page, color Test", CStr(ds.Tables(0).Rows(0).Item("JournalDetails")))
         Assert.Equal(Format(Date.Today, modOptions.DateFormat), CStr(ds.Tables(0).Rows(0).Item("JournalDate")))
 
         ' The page's Delete and Restore.
@@ -148,7 +148,7 @@ Public Class JournalTests
 
     <Fact>
     Public Sub ALetterForAJournalPledgeNamesThePage()
-        Dim donor As Short = ListScreensTests.NewDonor("Letter", "Journal7b")
+        Dim donor As Short = ListScreensTests.NewDonor("Letter", "JournalTest")
         Dim today As String = Format(Date.Today, modOptions.DateFormat)
         Assert.True(InsertJournal(1, 1, 1, 75, today, 0, 1, "Inside cover"))
         Dim id As Short = GetJournalId()
@@ -159,9 +159,9 @@ Public Class JournalTests
     End Sub
     <Fact>
     Public Sub ThePageKeepsCommunicationsWithTheSelectedDonor()
-        Dim donor As Short = ListScreensTests.NewDonor("Talk", "Journal7b")
+        Dim donor As Short = ListScreensTests.NewDonor("Talk", "JournalTest")
         Dim today As String = Format(Date.Today, modOptions.DateFormat)
-        Assert.True(InsertJournal(1, 1, 1, 0, today, 0, 1, "Talks 7b"))
+        Assert.True(InsertJournal(1, 1, 1, 0, today, 0, 1, "Talks Test"))
         Dim id As Short = GetJournalId()
         Assert.True(InsertPledges(1, donor, today, 20, 1, 1, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, id))
         Assert.True(JournalAddDonor(donor, id, 20, GetPledgeLastID(), 20))

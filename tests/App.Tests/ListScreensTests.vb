@@ -58,21 +58,21 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Gala 7b", "Kid's Drive 7b"}
+        For Each name As String In {"Gala Test", "Kid's Drive Test"}
             frm.txtName.Text = name
             frm.txtCID.Text = "C-" & name
             frm.Button2.PerformClick()
             Assert.Equal("Campaign Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvCmp, "Gala 7b")
-        Assert.Equal("C-Gala 7b", frm.txtCID.Text)
+        SelectRow(frm.lvCmp, "Gala Test")
+        Assert.Equal("C-Gala Test", frm.txtCID.Text)
         frm.txtText1.Text = "In May"
         frm.Button3.PerformClick()
         Assert.Equal("Campaign Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvCmp, "Gala 7b")
+        SelectRow(frm.lvCmp, "Gala Test")
         Assert.Equal("In May", frm.txtText1.Text)
-        DeleteAndRestore(frm.lvCmp, frm.chkShowActive, frm.Button4, frm.lblDetails, "Kid's Drive 7b", "Campaign Deleted", "Campaign Restored")
+        DeleteAndRestore(frm.lvCmp, frm.chkShowActive, frm.Button4, frm.lblDetails, "Kid's Drive Test", "Campaign Deleted", "Campaign Restored")
 
         SelectRow(frm.lvCmp, "Default Campaign")
         frm.Button4.PerformClick()
@@ -81,10 +81,10 @@ Public Class ListScreensTests
         frm.Button3.PerformClick()
         Assert.Equal("You can't delete the default campaign", frm.lblDetails.Text)
         usrRights(3) = False
-        SelectRow(frm.lvCmp, "Kid's Drive 7b")
+        SelectRow(frm.lvCmp, "Kid's Drive Test")
         frm.Button4.PerformClick()
         Assert.Equal("You don't have permission!", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvCmp, "Kid's Drive 7b"))
+        Assert.True(Listed(frm.lvCmp, "Kid's Drive Test"))
         frm.Dispose()
     End Sub
 
@@ -94,20 +94,20 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"North 7b", "St. Mary's 7b"}
+        For Each name As String In {"North Test", "St. Mary's Test"}
             frm.txtName.Text = name
             frm.txtCity.Text = "Boston"
             frm.Button2.PerformClick()
             Assert.Equal("Organization Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvOrg, "North 7b")
+        SelectRow(frm.lvOrg, "North Test")
         frm.txtCity.Text = "Cambridge"
         frm.Button3.PerformClick()
         Assert.Equal("Organization Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvOrg, "North 7b")
+        SelectRow(frm.lvOrg, "North Test")
         Assert.Equal("Cambridge", frm.txtCity.Text)
-        DeleteAndRestore(frm.lvOrg, frm.chkShowActive, frm.Button4, frm.lblDetails, "St. Mary's 7b", "Organization Deleted", "Organization Restored")
+        DeleteAndRestore(frm.lvOrg, frm.chkShowActive, frm.Button4, frm.lblDetails, "St. Mary's Test", "Organization Deleted", "Organization Restored")
 
         SelectRow(frm.lvOrg, "Default Organization")
         frm.Button4.PerformClick()
@@ -124,21 +124,21 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Checking 7b", "Children's Savings 7b"}
+        For Each name As String In {"Checking Test", "Children's Savings Test"}
             frm.txtName.Text = name
             frm.txtAccountNumber.Text = "12345"
             frm.Button2.PerformClick()
             Assert.Equal("Account Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvAcc, "Checking 7b")
+        SelectRow(frm.lvAcc, "Checking Test")
         frm.txtBankName.Text = "First Bank"
         frm.Button3.PerformClick()
         Assert.Equal("Account Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvAcc, "Checking 7b")
+        SelectRow(frm.lvAcc, "Checking Test")
         Assert.Equal("First Bank", frm.txtBankName.Text)
         Assert.Equal("12345", frm.txtAccountNumber.Text)
-        DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Children's Savings 7b", "Account Deleted", "Account Restored")
+        DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Children's Savings Test", "Account Deleted", "Account Restored")
 
         SelectRow(frm.lvAcc, "Default Account")
         frm.Button4.PerformClick()
@@ -155,35 +155,35 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"May 7b", "Mother's Day Batch 7b"}
+        For Each name As String In {"May Test", "Mother's Day Batch Test"}
             frm.txtName.Text = name
             frm.cmbCampaign.SelectedIndex = 1
             frm.rb3.Checked = True
             frm.Button2.PerformClick()
             Assert.Equal("Batch Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvBatches, "May 7b")
+        SelectRow(frm.lvBatches, "May Test")
         Assert.True(frm.rb3.Checked)
         Assert.Equal("Default Campaign", frm.cmbCampaign.Text)
-        frm.txtName.Text = "May 7b"
+        frm.txtName.Text = "May Test"
         frm.rb2.Checked = True
         frm.Button3.PerformClick()
         Assert.Equal("Batch Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvBatches, "May 7b")
+        SelectRow(frm.lvBatches, "May Test")
         Assert.True(frm.rb2.Checked)
 
         frm.cmbOpen.PerformClick()
-        Assert.True(Listed(frm.lvBatches, "*May 7b"))
+        Assert.True(Listed(frm.lvBatches, "*May Test"))
         Dim open As New Label
         GetOpenBatch(open)
-        Assert.Equal("May 7b", open.Text)
+        Assert.Equal("May Test", open.Text)
         Dim mayID As Short = CShort(open.Tag), juneID As Short = 0
         For Each item As ListViewItem In frm.lvBatches.Items
-            If item.Text = "Mother's Day Batch 7b" Then juneID = CShort(item.Tag)
+            If item.Text = "Mother's Day Batch Test" Then juneID = CShort(item.Tag)
         Next
 
-        Dim donor As Short = NewDonor("Batch", "Giver7b")
+        Dim donor As Short = NewDonor("Batch", "GiverTest")
         Dim today As String = Format(Date.Today, modOptions.DateFormat)
         Assert.True(InsertDonation(donor, 1, today, 21, 1, 0, 0, 0, 0, today, 1, today, 1, 2, 0, 1, 1, mayID, 0))
         Assert.True(InsertDonation(donor, 1, today, 34, 1, 0, 0, 0, 0, today, 1, today, 1, 2, 0, 1, 1, juneID, 0))
@@ -194,7 +194,7 @@ Public Class ListScreensTests
         donations.Dispose()
 
         frm.Button5.PerformClick()
-        DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "Mother's Day Batch 7b", "Batch Deleted", "Batch Restored")
+        DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "Mother's Day Batch Test", "Batch Deleted", "Batch Restored")
         SelectRow(frm.lvBatches, "Default Batch")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
@@ -202,7 +202,7 @@ Public Class ListScreensTests
         frm.Button3.PerformClick()
         Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)
         frm.Dispose()
-        ' The database is shared: later donations must not take May 7b's defaults.
+        ' The database is shared: later donations must not take May Test's defaults.
         Db("UPDATE Batches SET BatchOpen = 0")
     End Sub
 
@@ -212,17 +212,17 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Dr. 7b", "Prof. 7b"}
+        For Each name As String In {"Dr. Test", "Prof. Test"}
             frm.txtName.Text = name
             frm.Button2.PerformClick()
             Assert.Equal("Donor Title Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvDonorTitles, "Dr. 7b")
-        frm.txtName.Text = "Ma'am 7b"
+        SelectRow(frm.lvDonorTitles, "Dr. Test")
+        frm.txtName.Text = "Ma'am Test"
         frm.Button3.PerformClick()
         Assert.Equal("Donor Title Updated", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvDonorTitles, "Ma'am 7b"))
-        DeleteAndRestore(frm.lvDonorTitles, frm.chkDeleted, frm.Button4, frm.lblDetails, "Prof. 7b", "Donor Title Deleted", "Donor Title Restored")
+        Assert.True(Listed(frm.lvDonorTitles, "Ma'am Test"))
+        DeleteAndRestore(frm.lvDonorTitles, frm.chkDeleted, frm.Button4, frm.lblDetails, "Prof. Test", "Donor Title Deleted", "Donor Title Restored")
 
         SelectRow(frm.lvDonorTitles, "-")
         frm.Button4.PerformClick()
@@ -240,24 +240,24 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        frm.txtName.Text = "Anniversary 7b"
+        frm.txtName.Text = "Anniversary Test"
         frm.rb3.Checked = True
         frm.Button2.PerformClick()
-        frm.txtName.Text = "Mother's Day 7b"
+        frm.txtName.Text = "Mother's Day Test"
         frm.rb2.Checked = True
         frm.Button2.PerformClick()
         Assert.Equal("Occasion Type Added", frm.lblDetails.Text)
-        SelectRow(frm.lvOccasionTypes, "Anniversary 7b")
+        SelectRow(frm.lvOccasionTypes, "Anniversary Test")
         Assert.True(frm.rb3.Checked)
-        frm.txtName.Text = "Wedding 7b"
+        frm.txtName.Text = "Wedding Test"
         frm.rb1.Checked = True
         frm.Button3.PerformClick()
         Assert.Equal("Occasion Type Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvOccasionTypes, "Wedding 7b")
+        SelectRow(frm.lvOccasionTypes, "Wedding Test")
         Assert.True(frm.rb1.Checked)
-        DeleteAndRestore(frm.lvOccasionTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Mother's Day 7b", "Occasion Type Deleted", "Occasion Type Restored")
-        SelectRow(frm.lvOccasionTypes, "Mother's Day 7b")
+        DeleteAndRestore(frm.lvOccasionTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Mother's Day Test", "Occasion Type Deleted", "Occasion Type Restored")
+        SelectRow(frm.lvOccasionTypes, "Mother's Day Test")
         Assert.True(frm.rb2.Checked)
         frm.Dispose()
     End Sub
@@ -268,35 +268,35 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Sibling 7b", "Wife's Cousin 7b"}
+        For Each name As String In {"Sibling Test", "Wife's Cousin Test"}
             frm.txtName.Text = name
             frm.Button2.PerformClick()
             Assert.Equal("Family Relation Type Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvFamilyRelations, "Sibling 7b")
-        frm.txtName.Text = "Brother 7b"
+        SelectRow(frm.lvFamilyRelations, "Sibling Test")
+        frm.txtName.Text = "Brother Test"
         frm.Button3.PerformClick()
         Assert.Equal("Family Relation Type Updated", frm.lblDetails.Text)
-        Assert.True(Listed(frm.lvFamilyRelations, "Brother 7b"))
-        DeleteAndRestore(frm.lvFamilyRelations, frm.chkDeleted, frm.Button4, frm.lblDetails, "Wife's Cousin 7b", "Family Relation Type Deleted", "Family Relation Type Restored")
+        Assert.True(Listed(frm.lvFamilyRelations, "Brother Test"))
+        DeleteAndRestore(frm.lvFamilyRelations, frm.chkDeleted, frm.Button4, frm.lblDetails, "Wife's Cousin Test", "Family Relation Type Deleted", "Family Relation Type Restored")
         frm.Dispose()
     End Sub
 
     <Fact>
     Public Sub DonorGroupsTakeDonorsAndDropTheTickedOnes()
-        Dim anna As String = "Anna Group7b", carl As String = "Carl Group7b"
-        NewDonor("Anna", "Group7b")
-        NewDonor("Carl", "Group7b")
+        Dim anna As String = "Anna GroupTest", carl As String = "Carl GroupTest"
+        NewDonor("Anna", "GroupTest")
+        NewDonor("Carl", "GroupTest")
         Dim frm As New frmDonorGroups
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        For Each name As String In {"Board 7b", "Friends' Club 7b"}
+        For Each name As String In {"Board Test", "Friends' Club Test"}
             frm.txtName.Text = name
             frm.Button2.PerformClick()
             Assert.Equal("Donor Group Added", frm.lblDetails.Text)
         Next
-        SelectRow(frm.lvDonorGroups, "Board 7b")
+        SelectRow(frm.lvDonorGroups, "Board Test")
         Assert.True(frm.grDonors.Enabled)
         For Each donor As String In {anna, carl, anna}
             frm.cmbDonors.SelectedIndex = frm.cmbDonors.Items.IndexOf(donor)
@@ -315,8 +315,8 @@ Public Class ListScreensTests
         frm.txtDetails.Text = "Members of the board"
         frm.Button3.PerformClick()
         Assert.Equal("Donor Group Updated", frm.lblDetails.Text)
-        DeleteAndRestore(frm.lvDonorGroups, frm.chkDeleted, frm.Button4, frm.lblDetails, "Friends' Club 7b", "Donor Group Deleted", "Donor Group Restored")
-        SelectRow(frm.lvDonorGroups, "Board 7b")
+        DeleteAndRestore(frm.lvDonorGroups, frm.chkDeleted, frm.Button4, frm.lblDetails, "Friends' Club Test", "Donor Group Deleted", "Donor Group Restored")
+        SelectRow(frm.lvDonorGroups, "Board Test")
         Assert.Equal("Members of the board", frm.txtDetails.Text)
         Assert.Equal(1, frm.lvDonors.Items.Count)
         frm.Dispose()
@@ -328,24 +328,24 @@ Public Class ListScreensTests
         frm.Show()
         frm.Button2.PerformClick()
         Assert.Equal("Name error!", frm.lblDetails.Text)
-        frm.txtName.Text = "Half 7b"
+        frm.txtName.Text = "Half Test"
         frm.txtPrice.Text = "abc"
         frm.Button2.PerformClick()
         Assert.Equal("Default Price incorrect!", frm.lblDetails.Text)
         frm.txtPrice.Text = "250"
         frm.Button2.PerformClick()
         Assert.Equal("Journal Page Type Added", frm.lblDetails.Text)
-        frm.txtName.Text = "Founder's Page 7b"
+        frm.txtName.Text = "Founder's Page Test"
         frm.txtPrice.Text = "125.5"
         frm.Button2.PerformClick()
-        SelectRow(frm.lvTypes, "Half 7b")
+        SelectRow(frm.lvTypes, "Half Test")
         frm.txtPrice.Text = "300"
         frm.Button3.PerformClick()
         Assert.Equal("Journal Page Type Updated", frm.lblDetails.Text)
         frm.Button5.PerformClick()
-        SelectRow(frm.lvTypes, "Half 7b")
+        SelectRow(frm.lvTypes, "Half Test")
         Assert.Equal(300.0, CDbl(frm.txtPrice.Text))
-        DeleteAndRestore(frm.lvTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Founder's Page 7b", "Journal Page Type Deleted", "Journal Page Type Restored")
+        DeleteAndRestore(frm.lvTypes, frm.chkDeleted, frm.Button4, frm.lblDetails, "Founder's Page Test", "Journal Page Type Deleted", "Journal Page Type Restored")
 
         SelectRow(frm.lvTypes, "Full Page")
         frm.Button4.PerformClick()

@@ -17,7 +17,7 @@ Public Class PledgeTests
     <Fact>
     Public Sub PledgesAreAddedListedViewedAndChanged()
         Dim donor As Short = NewDonor("Penny", "Pledge")
-        Assert.True(InsertLetter("Reminder 7", 2, "", "<p>%PledgeValue</p>"))
+        Assert.True(InsertLetter("Reminder Test", 2, "", "<p>%PledgeValue</p>"))
         Dim f As frmPledge = OpenWithDonor("Penny Pledge")
         f.rb3.Checked = True
         f.txtValue.Text = "120"
@@ -28,7 +28,7 @@ Public Class PledgeTests
         f.txtPayments.Text = "12"
         f.cmbDate.Value = New Date(2027, 1, 15)
         f.chkPledgeReminder.Checked = True
-        f.cbPledgeReminder.SelectedIndex = f.cbPledgeReminder.FindStringExact("Reminder 7")
+        f.cbPledgeReminder.SelectedIndex = f.cbPledgeReminder.FindStringExact("Reminder Test")
         f.txtPledgeReminder.Text = "5"
         f.Button2.PerformClick()
         Assert.Equal("Pledge Added", f.lblDetails.Text)
@@ -40,7 +40,7 @@ Public Class PledgeTests
         Assert.Equal("2027/01/01|30.0|0|1|0|0|2027/01/15|120.0|12|3|1|5|1", _
                      Db("SELECT aDate, Value, Payments, Frequency, Renew, Status FROM Pledges WHERE idDonor = " & donor & " ORDER BY aDate LIMIT 1") & "|" & _
                      Db("SELECT aDate, Value, Payments, Frequency, Renew, ReminderDays, ReminderSend FROM Pledges WHERE idDonor = " & donor & " ORDER BY aDate DESC LIMIT 1"))
-        Dim reminder As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Reminder 7'")
+        Dim reminder As String = Db("SELECT LetterID FROM Letters WHERE Name = 'Reminder Test'")
         Assert.Equal(reminder, Db("SELECT ReminderID FROM Pledges WHERE idDonor = " & donor & " AND Value = 120"))
 
         ' Active pledges, by date, coloured by status once one is due.
@@ -51,7 +51,7 @@ Public Class PledgeTests
         Assert.Equal("Details - Pledge " & Db("SELECT PledgeID FROM Pledges WHERE idDonor = " & donor & " AND Value = 120"), f.grbDetails.Text)
         Assert.True(f.rb3.Checked)
         Assert.Equal("12", f.txtPayments.Text)
-        Assert.Equal("Reminder 7", f.cbPledgeReminder.Text)
+        Assert.Equal("Reminder Test", f.cbPledgeReminder.Text)
         Assert.Equal("Delete", f.Button4.Text)
         f.cmbStatus.SelectedIndex = 1
         f.txtValue.Text = "125"

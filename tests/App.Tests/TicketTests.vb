@@ -23,8 +23,8 @@ Public Class TicketTests
 
     <Fact>
     Public Sub MailReachesTheOtherUserAfterSignInAndIsAnswered()
-        If Db("SELECT COUNT(*) FROM Users WHERE Username = 'tara7'") = "0" Then Assert.True(InsertUser("tara7", EasyEncrypt("pw7", "tara7"), "", 2, SetUserRights("tara7", True, False, True, False, True, False, True, False, True, False, True, False, True, False, False, False), True))
-        Dim tara As String = Db("SELECT UserID FROM Users WHERE Username = 'tara7'")
+        If Db("SELECT COUNT(*) FROM Users WHERE Username = 'tara'") = "0" Then Assert.True(InsertUser("tara", EasyEncrypt("pw", "tara"), "", 2, SetUserRights("tara", True, False, True, False, True, False, True, False, True, False, True, False, True, False, False, False), True))
+        Dim tara As String = Db("SELECT UserID FROM Users WHERE Username = 'tara'")
         SignInAs("admin", "admin")
         Dim f As New frmTickets
         f.Show()
@@ -33,14 +33,14 @@ Public Class TicketTests
         f.txtMailBody.Text = "Call O'Brien."
         f.Button2.PerformClick()
         Assert.Equal("User error!", f.lblDetails.Text)
-        f.cmbMailUsers.SelectedIndex = f.cmbMailUsers.FindStringExact("tara7")
+        f.cmbMailUsers.SelectedIndex = f.cmbMailUsers.FindStringExact("tara")
         f.Button2.PerformClick()
         Assert.Equal("Ticket Added", f.lblDetails.Text)
         Assert.Equal("0|1|O'Brien's gift|Call O'Brien.", Db("SELECT Type, aFrom, Subject, Body FROM Tickets WHERE aTo = " & tara))
         Assert.Null(Mine(f, "O'Brien's gift"))
         f.Close()
 
-        SignInAs("tara7", "pw7")
+        SignInAs("tara", "pw")
         f = New frmTickets
         f.Show()
         Mine(f, "O'Brien's gift").Selected = True
@@ -66,25 +66,25 @@ Public Class TicketTests
         f.Show()
         f.rb2.Checked = True
         Assert.Equal("Add", f.Button2.Text)
-        f.txtNotesTitle.Text = "Note 7"
+        f.txtNotesTitle.Text = "Test note"
         f.txtNotesBody.Text = "Don't forget"
         f.Button2.PerformClick()
         Assert.Equal("Ticket Added", f.lblDetails.Text)
 
         f.cmbFilterType.SelectedIndex = 2
-        Mine(f, "Note 7").Selected = True
+        Mine(f, "Test note").Selected = True
         Assert.True(f.rb2.Checked)
         Assert.Equal("Don't forget", f.txtNotesBody.Text)
         f.txtNotesBody.Text = "Don't forget Monday"
         f.Button3.PerformClick()
         Assert.Equal("Ticket Updated", f.lblDetails.Text)
-        Assert.Equal("1|1|1|Don't forget Monday", Db("SELECT Type, aTo, aFrom, Body FROM Tickets WHERE Subject = 'Note 7'"))
+        Assert.Equal("1|1|1|Don't forget Monday", Db("SELECT Type, aTo, aFrom, Body FROM Tickets WHERE Subject = 'Test note'"))
 
-        Mine(f, "Note 7").Selected = True
+        Mine(f, "Test note").Selected = True
         f.Button4.PerformClick()
         Assert.Equal("Ticket Deleted", f.lblDetails.Text)
-        Assert.Equal("0", Db("SELECT COUNT(*) FROM Tickets WHERE Subject = 'Note 7'"))
-        Assert.Null(Mine(f, "Note 7"))
+        Assert.Equal("0", Db("SELECT COUNT(*) FROM Tickets WHERE Subject = 'Test note'"))
+        Assert.Null(Mine(f, "Test note"))
         f.Close()
     End Sub
 End Class
