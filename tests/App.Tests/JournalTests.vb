@@ -81,8 +81,8 @@ Public Class JournalTests
         Assert.Equal("30", page.txtValue.Text)
         Assert.Single(page.lvDonors.Items)
         Assert.Equal("Anna", page.lvDonors.Items(0).Text)
-        Assert.Equal("Deleted", GetPledgeType(CShort(Pledge(carlPledge).Item("Status"))))
-        Assert.Equal("Active", GetPledgeType(CShort(Pledge(annaPledge).Item("Status"))))
+        Assert.Equal("Deleted", GetPledgeStatus(CShort(Pledge(carlPledge).Item("Status"))))
+        Assert.Equal("Active", GetPledgeStatus(CShort(Pledge(annaPledge).Item("Status"))))
 
         page.TabControl1.SelectedTab = page.TabPage3
         page.cmbAddHonoree.PerformClick()

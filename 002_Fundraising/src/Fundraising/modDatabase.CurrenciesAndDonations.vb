@@ -208,7 +208,7 @@ bye:
                 item.SubItems.Add(ds.Tables("Payment").Rows(i)("Value"))
                 item.SubItems.Add(ds.Tables("Payment").Rows(i)("CurrencyName"))
                 item.SubItems.Add(Format(CDate(ds.Tables("Payment").Rows(i)("aDate")), DateFormat))
-                item.SubItems.Add(GetPaymentType(ds.Tables("Payment").Rows(i)("Status")))
+                item.SubItems.Add(GetPaymentStatus(ds.Tables("Payment").Rows(i)("Status")))
                 item.Tag = ds.Tables("Payment").Rows(i)("ID")
                 If (SelectID = item.Tag) Then
                     item.Selected = True
@@ -228,8 +228,8 @@ bye:
 
     End Sub
 
-    Public Function GetPaymentType(ByVal type As Short) As String
-        Select Case type
+    Public Function GetPaymentStatus(ByVal status As Short) As String
+        Select Case status
             Case PaymentStatus.Successful
                 Return "Successful"
             Case PaymentStatus.Pending

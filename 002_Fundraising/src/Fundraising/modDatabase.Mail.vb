@@ -108,7 +108,7 @@ Partial Public Module modDatabase
             Body = Replace(Body, "%PledgeValue", s.Tables("Pledges").Rows(0).Item("Value"))
             Body = Replace(Body, "%PledgeCurrency", s.Tables("Pledges").Rows(0).Item("CurrencyName"))
             Body = Replace(Body, "%PledgeDate", Format(CDate(s.Tables("Pledges").Rows(0).Item("aDate")), DateFormat))
-            Body = Replace(Body, "%PledgeStatus", GetPledgeType(CShort(s.Tables("Pledges").Rows(0).Item("Status"))))
+            Body = Replace(Body, "%PledgeStatus", GetPledgeStatus(CShort(s.Tables("Pledges").Rows(0).Item("Status"))))
             ' A journal is looked up only when idJournal is nonzero.
             If s.Tables("Pledges").Rows(0).Item("idJournal") <> 0 Then
                 Dim jnr As New DataSet

@@ -359,9 +359,9 @@ l_hell:
                 lvItem.SubItems.Add(ds.Tables("Pledge").Rows(ctr).Item("Value"))
                 lvItem.SubItems.Add(ds.Tables("Pledge").Rows(ctr).Item("CurrencyName"))
                 lvItem.SubItems.Add(Format(CDate(ds.Tables("Pledge").Rows(ctr).Item("aDate")), DateFormat))
-                lvItem.SubItems.Add(GetPledgeType(ds.Tables("Pledge").Rows(ctr).Item("Status")))
+                lvItem.SubItems.Add(GetPledgeStatus(ds.Tables("Pledge").Rows(ctr).Item("Status")))
                 If optColorPledges = True Then
-                    ' Colours follow the GetPledgeType codes: Due is yellow, Overdue is red, and
+                    ' Colours follow the GetPledgeStatus codes: Due is yellow, Overdue is red, and
                     ' Paid is black with white text. Active and any other code keep the default
                     ' colours.
                     Select Case CInt(ds.Tables("Pledge").Rows(ctr).Item("Status"))
@@ -390,8 +390,8 @@ l_hell:
         End Try
     End Sub
 
-    Function GetPledgeType(ByVal type As Short) As String
-        Select Case type
+    Function GetPledgeStatus(ByVal status As Short) As String
+        Select Case status
             Case 0
                 Return "Active"
             Case 1
@@ -440,7 +440,7 @@ l_hell:
                 ' status 1 give "50 USD - <date> - Due".
                 str = ds.Tables("Pledge").Rows(ctr).Item("Value") & " " & ds.Tables("Pledge").Rows(ctr).Item("CurrencyName") & " - " & _
                 Format(CDate(ds.Tables("Pledge").Rows(ctr).Item("aDate")), DateFormat) & " - " & _
-                GetPledgeType(ds.Tables("Pledge").Rows(ctr).Item("Status"))
+                GetPledgeStatus(ds.Tables("Pledge").Rows(ctr).Item("Status"))
                 cb.Items.Add(str)
 
                 iValue(ctr + 1) = ds.Tables("Pledge").Rows(ctr).Item("Value")
