@@ -354,16 +354,16 @@ Public Class MailTests
             Assert.Contains(got, Function(m) m.Contains("RCPT TO: sue@example.org") And m.Contains("Hello Sue Spamtester, come"))
 
             ' Printed on the printer of the print dialog, one letter a donor.
-            Dim dialog As New System.Windows.Forms.Timer()
-            dialog.Interval = 100
-            AddHandler dialog.Tick, Sub()
+            Dim confirmPrint As New System.Windows.Forms.Timer()
+            confirmPrint.Interval = 100
+            AddHandler confirmPrint.Tick, Sub()
                                         For Each f As Form In Application.OpenForms
                                             If f.Text = "Print" AndAlso f.Visible Then f.DialogResult = DialogResult.OK : Exit For
                                         Next
                                     End Sub
-            dialog.Start()
+            confirmPrint.Start()
             frm.Button4.PerformClick()
-            dialog.Stop()
+            confirmPrint.Stop()
             Dim printed As List(Of String) = printer.Printed(2)
             Assert.Equal(2, printed.Count)
             Assert.Contains(printed, Function(t) t.Contains("Hello Sam Spamtester, come to our gala."))

@@ -25,8 +25,8 @@ namespace Fundraising
 		private DataColumn[] dataColumnsArray;
 		private DataTable dataTable;
 		private bool loading = true;
-		private bool listOne;
-		private bool listTwo;
+		private bool fileColumnSelected;
+		private bool databaseColumnSelected;
 		private bool alreadyModifiedTable;
 		/// <summary>
 		/// The value '+' never splits a data line here. It marks "no separator found" and makes
@@ -438,17 +438,17 @@ namespace Fundraising
 			if (FileListView.SelectedItems.Count == 1)
 			{
 				FileColumnTextBox.Text = FileListView.SelectedItems[0].Text;
-				listOne = true;
+				fileColumnSelected = true;
 			}
 			else
 			{
 				FileColumnTextBox.Text = "";
 				RelationshipColumnTextBox.Text = "";
-				listOne = false;
+				fileColumnSelected = false;
 			}
 			// A link can be added only when exactly one file column and one database column are
 			// selected.
-			if (listOne && listTwo)
+			if (fileColumnSelected && databaseColumnSelected)
 			{
 				ImportButton.Enabled = true;
 				AddLinkButton.Enabled = true;
@@ -467,15 +467,15 @@ namespace Fundraising
 			if (DatabaseListView.SelectedItems.Count == 1)
 			{
 				DatabaseColumnTextBox.Text = DatabaseListView.SelectedItems[0].Text;
-				listTwo = true;
+				databaseColumnSelected = true;
 			}
 			else
 			{
 				DatabaseColumnTextBox.Text = "";
 				RelationshipColumnTextBox.Text = "";
-				listTwo = false;
+				databaseColumnSelected = false;
 			}
-			if (listOne && listTwo)
+			if (fileColumnSelected && databaseColumnSelected)
 			{
 				ImportButton.Enabled = true;
 				AddLinkButton.Enabled = true;

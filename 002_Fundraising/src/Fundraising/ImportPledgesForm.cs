@@ -96,9 +96,9 @@ namespace Fundraising
         /// </summary>
         private DataTable ParseXmlFile()
         {
-            System.Data.DataSet nwbsDataSet = new System.Data.DataSet();
-            nwbsDataSet.Locale = CultureInfo.CurrentCulture;
-            foreach (DataTable t in nwbsDataSet.Tables)
+            System.Data.DataSet xmlDataSet = new System.Data.DataSet();
+            xmlDataSet.Locale = CultureInfo.CurrentCulture;
+            foreach (DataTable t in xmlDataSet.Tables)
             {
                 t.BeginLoadData();
             }
@@ -109,7 +109,7 @@ namespace Fundraising
                 settings.XmlResolver = null;
                 using (System.Xml.XmlReader reader = System.Xml.XmlReader.Create(file.FullName, settings))
                 {
-                    nwbsDataSet.ReadXml(reader);
+                    xmlDataSet.ReadXml(reader);
                 }
             }
             catch (System.Xml.XmlException)
@@ -117,13 +117,13 @@ namespace Fundraising
                 DetailsLabel.Text = "File error! Xml file empty, not recognized or corrupted!";
                 return null;
             }
-            foreach (DataTable t in nwbsDataSet.Tables)
+            foreach (DataTable t in xmlDataSet.Tables)
             {
                 t.EndLoadData();
             }
-            if (nwbsDataSet.Tables.Count == 1)
+            if (xmlDataSet.Tables.Count == 1)
             {
-                return (System.Data.DataTable)nwbsDataSet.Tables[0];
+                return xmlDataSet.Tables[0];
             }
             else
             {
@@ -292,10 +292,10 @@ namespace Fundraising
         {
             DatabaseListView.Items.Clear();
             DatabaseListView.BeginUpdate();
-            string testt = "select [Column_Name], [data_type] from information_schema.columns where [Table_name]='Pledges'";
+            string columnsQuery = "select [Column_Name], [data_type] from information_schema.columns where [Table_name]='Pledges'";
             System.Data.DataSet PledgesStructure = new System.Data.DataSet();
             PledgesStructure.Locale = CultureInfo.CurrentCulture;
-            PledgesStructure = Fundraising.DataLayer.Database.QueryDatabase(testt, "PledgesStructure");
+            PledgesStructure = Fundraising.DataLayer.Database.QueryDatabase(columnsQuery, "PledgesStructure");
             if (PledgesStructure.Tables["PledgesStructure"].Rows.Count > 0)
             {
                 for (int i = 0; i < PledgesStructure.Tables["PledgesStructure"].Rows.Count - 1; i++)

@@ -305,9 +305,9 @@ Public Class frmMain
     End Sub
 
     Private Sub itmLogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles itmLogOut.Click
-        Dim lgActiveUser As MsgBoxResult
-        lgActiveUser = MsgBox("Are you sure you want to sign out?", MsgBoxStyle.YesNo, "Sign-Out!")
-        If lgActiveUser = MsgBoxResult.Yes Then
+        Dim answer As MsgBoxResult
+        answer = MsgBox("Are you sure you want to sign out?", MsgBoxStyle.YesNo, "Sign-Out!")
+        If answer = MsgBoxResult.Yes Then
 
             ' Every child screen is disposed before the login dialog opens, so nothing from the
             ' previous user's session is left open for the next one.

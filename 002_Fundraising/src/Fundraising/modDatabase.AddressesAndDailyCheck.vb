@@ -270,7 +270,7 @@ ErrorHandler:
 
         pledgesDS = QuerryDatabase("SELECT * FROM Pledges WHERE OverdueSend = 1 AND OverdueID <> 0 AND [Status] < 3", "Pledges")
         For i = 0 To pledgesDS.Tables("Pledges").Rows.Count - 1
-            Dim OverdueDate As Boolean = False
+            Dim IsOverdueDay As Boolean = False
 
             pledgeReminder = pledgesDS.Tables("Pledges").Rows(i)("aDate")
             ' The first overdue notice falls OverdueDays after aDate, for example 1 March plus 10
@@ -278,31 +278,31 @@ ErrorHandler:
             ' ignored.
             pledgeReminder = pledgeReminder.AddDays(CInt(pledgesDS.Tables("Pledges").Rows(i)("OverdueDays")))
 
-            If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OverdueDate = True
+            If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOverdueDay = True
 
             ' Repeats are stepped from aDate itself, not from the first notice. Weekly from 1
             ' March gives 8, 15, 22 March. The loop stops once the step reaches or passes
             ' checkDay.
-            If Not OverdueDate Then
+            If Not IsOverdueDay Then
                 pledgeReminder = pledgesDS.Tables("Pledges").Rows(i)("aDate")
                 If pledgesDS.Tables("Pledges").Rows(i)("OverdueReminder") = 1 Then
                     ' Saptamanala
-                    Do While pledgeReminder < checkDay And Not OverdueDate
+                    Do While pledgeReminder < checkDay And Not IsOverdueDay
                         pledgeReminder = pledgeReminder.AddDays(7)
-                        If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OverdueDate = True
+                        If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOverdueDay = True
                     Loop
                 ElseIf pledgesDS.Tables("Pledges").Rows(i)("OverdueReminder") = 2 Then
                     ' Lunara
-                    Do While pledgeReminder < checkDay And Not OverdueDate
+                    Do While pledgeReminder < checkDay And Not IsOverdueDay
                         pledgeReminder = pledgeReminder.AddMonths(1)
-                        If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OverdueDate = True
+                        If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOverdueDay = True
                     Loop
                 End If
             End If
 
-            ' When OverdueDate is set, pledgeReminder equals checkDay, so the mail is dated the
+            ' When IsOverdueDay is set, pledgeReminder equals checkDay, so the mail is dated the
             ' day of the check.
-            If OverdueDate Then InsertMail(pledgesDS.Tables("Pledges").Rows(i)("PledgeID"), 3, Format(pledgeReminder, DateFormat), "", "", "")
+            If IsOverdueDay Then InsertMail(pledgesDS.Tables("Pledges").Rows(i)("PledgeID"), 3, Format(pledgeReminder, DateFormat), "", "", "")
         Next
 
         ' Se trimit mail-uri ocazii
@@ -322,7 +322,7 @@ ErrorHandler:
 
                 For k = 0 To occasions_ds.Tables("do").Rows.Count - 1
 
-                    Dim OccasionDate As Boolean = False
+                    Dim IsOccasionDay As Boolean = False
 
                     ' The first match is tested one period after aDate for monthly and yearly
                     ' types. After that, the loops below step again from aDate.
@@ -336,9 +336,9 @@ ErrorHandler:
                         pledgeReminder = tmpDate.AddYears(1)
                     End If
 
-                    If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OccasionDate = True
+                    If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOccasionDay = True
 
-                    If Not OccasionDate Then
+                    If Not IsOccasionDay Then
                         pledgeReminder = occasions_ds.Tables("do").Rows(k)("aDate")
 
                         If j = 1 Then
@@ -347,23 +347,23 @@ ErrorHandler:
                             End If
                         ElseIf j = 2 Then
                             ' Lunara
-                            Do While pledgeReminder < checkDay And Not OccasionDate
+                            Do While pledgeReminder < checkDay And Not IsOccasionDay
                                 ' AddMonths clamps to the month's last day, so 31 January steps to
                                 ' 28 or 29 February. Later steps continue from that day, giving 28
                                 ' or 29 March rather than 31 March.
                                 pledgeReminder = pledgeReminder.AddMonths(1)
-                                If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OccasionDate = True
+                                If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOccasionDay = True
                             Loop
                         ElseIf j = 3 Then
-                            Do While pledgeReminder < checkDay And Not OccasionDate
+                            Do While pledgeReminder < checkDay And Not IsOccasionDay
                                 ' AddYears moves 29 February to 28 February in a non-leap year.
                                 pledgeReminder = pledgeReminder.AddYears(1)
-                                If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then OccasionDate = True
+                                If pledgeReminder.Year = checkDay.Year And pledgeReminder.Month = checkDay.Month And pledgeReminder.Day = checkDay.Day Then IsOccasionDay = True
                             Loop
                         End If
                     End If
 
-                    If OccasionDate Then
+                    If IsOccasionDay Then
                         ' This check keeps a second run of CheckDB on the same day from recording
                         ' the same occasion twice for a donor.
                         If OccasionExists(occasions_ds.Tables("do").Rows(k)("idDonor"), checkDay, occasions_types_ds.Tables("dot").Rows(i)("idOccasionType")) = False Then

@@ -10,10 +10,10 @@ Partial Public Module modDatabase
 
     Private Function ConnexString() As String
     If optUseLocalDatabase Then
-      Dim sSparseFileName As New System.Text.StringBuilder()
-      sSparseFileName.AppendFormat("{0}\{1}", _
+      Dim folderPath As New System.Text.StringBuilder()
+      folderPath.AppendFormat("{0}\{1}", _
       System.IO.Path.GetDirectoryName(Application.ExecutablePath), "")
-      Dim dbSqLiteFileName As String = sSparseFileName.ToString()
+      Dim dbSqLiteFileName As String = folderPath.ToString()
       dbSqLiteFileName &= "db1.db"
       Return "Data Source=" & dbSqLiteFileName & ";New=False;Version=3"
     Else

@@ -180,11 +180,11 @@ namespace Fundraising
 			string sqlQuery = "SELECT PaymentID, Value FROM Payments WHERE BatchID = " + batchId;
             ds = Database.QueryDatabase(sqlQuery,"Payments");
 
-			decimal swap = (decimal)0;
+			decimal total = 0;
 
 			foreach(DataRow dr in ds.Tables["Payments"].Rows)
 			{
-				swap = swap + decimal.Parse(dr["Value"].ToString(),CultureInfo.CurrentCulture);
+				total = total + decimal.Parse(dr["Value"].ToString(),CultureInfo.CurrentCulture);
 				// One extra query runs per payment, so the cost grows with the number of payments
 				// in the batch.
 				ds2 = Database.QueryDatabase("SELECT SUM(Value) FROM PledgesPayments WHERE PaymentID = " + dr["PaymentID"].ToString(),"PledgePayments");
@@ -192,10 +192,10 @@ namespace Fundraising
 				// payment's own value is counted.
 				if (ds2.Tables["PledgePayments"].Rows[0][0]!=DBNull.Value)
 					if (General.IsDecimal(ds2.Tables["PledgePayments"].Rows[0][0]))
-						swap = swap + decimal.Parse(ds2.Tables["PledgePayments"].Rows[0][0].ToString(),CultureInfo.CurrentCulture);
+						total = total + decimal.Parse(ds2.Tables["PledgePayments"].Rows[0][0].ToString(),CultureInfo.CurrentCulture);
 			}
 
-			return swap;
+			return total;
 		}
 
 		
