@@ -64,8 +64,7 @@ Public Module EncryptDecrypt
         Dim baCipherTextBytes As Byte() = memStream.ToArray()
         memStream.Close()
         cryptoStream.Close()
-        Dim sCipherText As String = Convert.ToBase64String(baCipherTextBytes)
-        Return sCipherText
+        Return Convert.ToBase64String(baCipherTextBytes)
     End Function
     Public Function Decrypt(ByVal sCipherText As String, _
     ByVal sPasswordPhrase As String, ByVal sSaltValue As String, _

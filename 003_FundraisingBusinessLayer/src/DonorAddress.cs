@@ -45,42 +45,42 @@ namespace Fundraising.BusinessLayer
                 // after loading.
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Address"] != DBNull.Value)
 
-                    this.address = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Address"].ToString();
+                    this.address = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Address"].ToString();
 
                 else
                     this.address = "";
 
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["City"] != DBNull.Value)
 
-                    this.city = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["City"].ToString();
+                    this.city = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["City"].ToString();
 
                 else
                     this.city = "";
 
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["State"] != DBNull.Value)
 
-                    this.state = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["State"].ToString();
+                    this.state = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["State"].ToString();
 
                 else
                     this.state = "";
 
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Zip"] != DBNull.Value)
 
-                    this.zip = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Zip"].ToString();
+                    this.zip = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Zip"].ToString();
 
                 else
                     this.zip = "";
 
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Country"] != DBNull.Value)
 
-                    this.country = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Country"].ToString();
+                    this.country = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Country"].ToString();
 
                 else
                     this.country = "";
 
                 if (existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Details"] != DBNull.Value)
 
-                    this.details = (string)existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Details"].ToString();
+                    this.details = existingDonorAddress.Tables["DonorsAddresses"].Rows[0]["Details"].ToString();
 
                 else
                     this.details = "";

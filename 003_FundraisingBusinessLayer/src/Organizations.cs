@@ -578,7 +578,7 @@ namespace Fundraising.BusinessLayer
             data.Locale = CultureInfo.CurrentCulture;
             if (data.Tables["Organizations"].Rows.Count > 0)
             {
-                return (int)Int32.Parse(data.Tables["Organizations"].Rows[0][0].ToString(), CultureInfo.CurrentCulture);
+                return Int32.Parse(data.Tables["Organizations"].Rows[0][0].ToString(), CultureInfo.CurrentCulture);
             }
             else
             {

@@ -324,10 +324,10 @@ namespace Fundraising.BusinessLayer
 			{
 				// The raw column values are passed through as objects. Converting them is left to
 				// the PledgePayment constructor.
-				ppToAdd = new PledgePayment((object)DR["PledgePaymentID"], 
-					(object)DR["PaymentID"], 
-					(object)DR["PledgeID"], 
-					(object)DR["Value"]);
+				ppToAdd = new PledgePayment(DR["PledgePaymentID"], 
+					DR["PaymentID"], 
+					DR["PledgeID"], 
+					DR["Value"]);
 
 				this.pledgesPayments.Add(ppToAdd);
 			}

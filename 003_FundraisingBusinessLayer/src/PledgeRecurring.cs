@@ -72,7 +72,7 @@ namespace Fundraising.BusinessLayer
                 this.nextPayment = DateTime.Parse(existingPledgeRecurring.Tables[0].Rows[0]["NextPayment"].ToString(), DateTimeFormatInfo.CurrentInfo);
                 this.isFinite = Boolean.Parse(existingPledgeRecurring.Tables[0].Rows[0]["IsFinite"].ToString());
                 this.numberOfIntervals = int.Parse(existingPledgeRecurring.Tables[0].Rows[0]["NumberOfIntervals"].ToString(), System.Globalization.CultureInfo.CurrentCulture);
-                this.intervalType = PledgesRecurring.GetIntervalType((string)existingPledgeRecurring.Tables[0].Rows[0]["IntervalType"].ToString());
+                this.intervalType = PledgesRecurring.GetIntervalType(existingPledgeRecurring.Tables[0].Rows[0]["IntervalType"].ToString());
                 this.onceEvery = int.Parse(existingPledgeRecurring.Tables[0].Rows[0]["OnceEvery"].ToString(), System.Globalization.CultureInfo.CurrentCulture);
                 this.autoGeneratePayment = Boolean.Parse(existingPledgeRecurring.Tables[0].Rows[0]["AutoGeneratePayment"].ToString());
 
@@ -92,7 +92,7 @@ namespace Fundraising.BusinessLayer
                 // A null note leaves pledgeNote null, not empty, and that null is copied into each
                 // generated pledge.
                 if (existingPledgeRecurring.Tables[0].Rows[0]["PledgeNote"] != DBNull.Value)
-                    this.pledgeNote = (string)existingPledgeRecurring.Tables[0].Rows[0]["PledgeNote"].ToString();
+                    this.pledgeNote = existingPledgeRecurring.Tables[0].Rows[0]["PledgeNote"].ToString();
 
                 this.addDate = DateTime.Parse(existingPledgeRecurring.Tables[0].Rows[0]["AddDate"].ToString(), DateTimeFormatInfo.CurrentInfo);
                 this.addUserID = int.Parse(existingPledgeRecurring.Tables[0].Rows[0]["AddUserID"].ToString(), System.Globalization.CultureInfo.CurrentCulture);

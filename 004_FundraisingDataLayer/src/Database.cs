@@ -168,8 +168,7 @@ namespace Fundraising.DataLayer
             builder.InitialCatalog = database ?? string.Empty;
             builder.UserID = username ?? string.Empty;
             builder.Password = password ?? string.Empty;
-            string sqlConnection = builder.ConnectionString;
-            SqlConnection conn = new SqlConnection(sqlConnection);
+            SqlConnection conn = new SqlConnection(builder.ConnectionString);
             try
             {
                 conn.Open();
@@ -222,8 +221,7 @@ namespace Fundraising.DataLayer
             builder.DataSource = server ?? string.Empty;
             builder.UserID = username ?? string.Empty;
             builder.Password = password ?? string.Empty;
-            string sqlConnection = builder.ConnectionString;
-            SqlConnection conn = new SqlConnection(sqlConnection);
+            SqlConnection conn = new SqlConnection(builder.ConnectionString);
             try
             {
                 conn.Open();

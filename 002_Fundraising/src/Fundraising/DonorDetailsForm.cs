@@ -407,32 +407,32 @@ namespace Fundraising
             if (GoodToGo())
             {
 
-                donor.DTitle = comboBoxTitle.Text.ToString();
-                donor.FirstName = textBoxFirstName.Text.ToString();
-                donor.MiddleInitial = textBoxMI.Text.ToString();
-                donor.LastName = textBoxLastName.Text.ToString();
-                donor.Nickname = textBoxNickname.Text.ToString();
+                donor.DTitle = comboBoxTitle.Text;
+                donor.FirstName = textBoxFirstName.Text;
+                donor.MiddleInitial = textBoxMI.Text;
+                donor.LastName = textBoxLastName.Text;
+                donor.Nickname = textBoxNickname.Text;
 
-                donor.HDTitle = comboBoxHebrewTitle.Text.ToString();
-                donor.HFirstName = textBoxHebrewFirstName.Text.ToString();
-                donor.Hmi = textBoxHebrewMI.Text.ToString();
-                donor.HLastName = textBoxHebrewLastName.Text.ToString();
-                donor.HNickName = textBoxHebrewNickname.Text.ToString();
+                donor.HDTitle = comboBoxHebrewTitle.Text;
+                donor.HFirstName = textBoxHebrewFirstName.Text;
+                donor.Hmi = textBoxHebrewMI.Text;
+                donor.HLastName = textBoxHebrewLastName.Text;
+                donor.HNickName = textBoxHebrewNickname.Text;
 
                 donor.DType = Donors.GetDonorType(comboBoxType.SelectedIndex.ToString(CultureInfo.CurrentCulture));
                 donor.DMaritalStatus = Donors.GetMaritalSatus(comboBoxMaritalStatus.SelectedIndex.ToString(CultureInfo.CurrentCulture));
-                donor.Spouse = textBoxSpouse.Text.ToString();
-                donor.JobTitle = textBoxJobTitle.Text.ToString();
-                donor.Company = textBoxCompany.Text.ToString();
+                donor.Spouse = textBoxSpouse.Text;
+                donor.JobTitle = textBoxJobTitle.Text;
+                donor.Company = textBoxCompany.Text;
 
-                donor.Ssn = textBoxSSN.Text.ToString();
+                donor.Ssn = textBoxSSN.Text;
                 donor.Gender = radioButtonGenderM.Checked;
                 donor.Deceased = checkBoxDeceased.Checked;
                 donor.Active = checkBoxActive.Checked;
                 donor.SpecialDonor = checkBoxSpecialDonor.Checked;
 
-                donor.Misc = textBoxNote.Text.ToString();
-                donor.UDonorId = textBoxUDonorID.Text.ToString();
+                donor.Misc = textBoxNote.Text;
+                donor.UDonorId = textBoxUDonorID.Text;
               
 
                 // The creation stamp is written only for a donor not yet stored, while the

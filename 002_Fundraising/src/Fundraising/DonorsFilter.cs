@@ -562,27 +562,27 @@ this.PerformLayout();
 			if (chkActive.CheckState == CheckState.Unchecked)
 				_sql += " AND Active = 0";
 
-			_sql += GenerateSqlForCmb(cmb1, txt1.Text.ToString());
-			_sql += GenerateSqlForCmb(cmb2, txt2.Text.ToString());
+			_sql += GenerateSqlForCmb(cmb1, txt1.Text);
+			_sql += GenerateSqlForCmb(cmb2, txt2.Text);
 
-			if (txtSpouse.Text.ToString().Length > 0)
+			if (txtSpouse.Text.Length > 0)
 			{
-				_txt = txtSpouse.Text.ToString().Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
+				_txt = txtSpouse.Text.Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
 				_sql += " AND Spouse LIKE '" + _txt + "'";
 			}
-			if (txtCompany.Text.ToString().Length > 0)
+			if (txtCompany.Text.Length > 0)
 			{
-				_txt = txtCompany.Text.ToString().Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
+				_txt = txtCompany.Text.Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
 				_sql += " AND Company LIKE '" + _txt + "'";
 			}
-			if (txtJobtitle.Text.ToString().Length > 0)
+			if (txtJobtitle.Text.Length > 0)
 			{
-				_txt = txtJobtitle.Text.ToString().Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
+				_txt = txtJobtitle.Text.Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
 				_sql += " AND JobTitle LIKE '" + _txt + "'";
 			}
-			if (txtSSN.Text.ToString().Length > 0)
+			if (txtSSN.Text.Length > 0)
 			{
-				_txt = txtSSN.Text.ToString().Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
+				_txt = txtSSN.Text.Replace("'", "''").Replace("?", "_"); _txt = _txt.Replace("*", "%") + "%";
 				_sql += " AND SSN LIKE '" + _txt + "'";
 			}
 

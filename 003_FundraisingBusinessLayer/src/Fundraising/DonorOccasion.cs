@@ -33,20 +33,20 @@ namespace Fundraising
             existingDonorOccasion = Database.QueryDatabase("SELECT * FROM DonorsOccasions WHERE DonorOccasionID = " + existingDonorOccasionId, "DonorsOccasions");
 
                 this.donorOccasionID = existingDonorOccasionId;
-                this.name = (string)existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Name"].ToString();
+                this.name = existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Name"].ToString();
 
                 // The date is read back from its string form in the current culture, so the stored
                 // value must round-trip through that culture's format.
                 this.date = DateTime.Parse(existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Date"].ToString(), System.Globalization.CultureInfo.CurrentCulture);
 
 
-                this.type = (string)existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Type"].ToString();
+                this.type = existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Type"].ToString();
                 
                 // Only Description may be null in the table; Name and Type are copied as text, so
                 // DBNull would become an empty string there too.
                 if (existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Description"] != DBNull.Value)
 
-                    this.description = (string)existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Description"].ToString();
+                    this.description = existingDonorOccasion.Tables["DonorsOccasions"].Rows[0]["Description"].ToString();
                 
                 else
                     this.description = "";
