@@ -396,8 +396,7 @@ namespace Fundraising.BusinessLayer
             if (!includeSentLetters)
                 sql += " AND Payments.PaymentID NOT IN (SELECT FromID FROM Letters WHERE [Type] = 0)";
 
-            DataTable dt = Database.QueryDataTable(sql);
-            return dt;
+            return Database.QueryDataTable(sql);
         }
 
         //////////////////////////////////////////////////////////////////////
@@ -413,7 +412,7 @@ namespace Fundraising.BusinessLayer
             // that already has one, so pass includeSentLetters false when finding rows.
             foreach (DataRow dr in dt.Rows)
             {
-                Letter l = new Letter(group, 0, dr["PaymentID"], DateTime.Now, description);
+                Letter l = new Letter(group, (int)LetterType.ThankYou, dr["PaymentID"], DateTime.Now, description);
                 l.Add();
             }
         }
@@ -460,8 +459,7 @@ namespace Fundraising.BusinessLayer
             if (!includeSentLetters)
                 sql += " AND Pledges.PledgeID NOT IN (SELECT FromID FROM Letters WHERE [Type] = 1)";
 
-            DataTable dt = Database.QueryDataTable(sql);
-            return dt;
+            return Database.QueryDataTable(sql);
         }
 
         //////////////////////////////////////////////////////////////////////
@@ -477,7 +475,7 @@ namespace Fundraising.BusinessLayer
             {
                 // The column is read as "PledgeId"; DataRow column lookup ignores case, so it
                 // matches PledgeID.
-                Letter l = new Letter(group, 1, dr["PledgeId"], DateTime.Now, description);
+                Letter l = new Letter(group, (int)LetterType.PledgeReminder, dr["PledgeId"], DateTime.Now, description);
                 l.Add();
             }
         }
@@ -522,8 +520,7 @@ namespace Fundraising.BusinessLayer
             if (!includeSentLetters)
                 sql += " AND Pledges.PledgeID NOT IN (SELECT FromID FROM Letters WHERE [Type] = 2)";
 
-            DataTable dt = Database.QueryDataTable(sql);
-            return dt;
+            return Database.QueryDataTable(sql);
         }
 
         //////////////////////////////////////////////////////////////////////
@@ -537,7 +534,7 @@ namespace Fundraising.BusinessLayer
         {
             foreach (DataRow dr in dt.Rows)
             {
-                Letter l = new Letter(group, 2, dr["PledgeID"], DateTime.Now, description);
+                Letter l = new Letter(group, (int)LetterType.PledgeOverdue, dr["PledgeID"], DateTime.Now, description);
                 l.Add();
             }
         }

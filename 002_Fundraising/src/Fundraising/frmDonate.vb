@@ -232,7 +232,7 @@ Public Class frmDonate
 
         cmbDate.ResetText()
         txtValue.Text = ""
-        cmbStatus.SelectedIndex = 0
+        cmbStatus.SelectedIndex = PaymentStatus.Successful
         ' Pledges reload only when the donor or campaign changes. Until then "-" stands for no
         ' pledge.
         cmbPledge.Items.Clear()
