@@ -1,4 +1,4 @@
-// The screens' own helpers and types that the code uses and no file held; written for this build.
+// The screens' own helpers and types.
 using System.Drawing;
 using System.Windows.Forms;
 using Fundraising.BusinessLayer;

@@ -1,4 +1,4 @@
-// The screens' settings, which the code reads and no file held; written for this build.
+// The screens' settings.
 using System.Configuration;
 
 namespace Fundraising.Properties
