@@ -89,6 +89,7 @@ namespace Fundraising
 			this.loading = true;
 			this.cmbOrderBy.SelectedIndex = 0;
 			this.loading = false;
+			this.RefreshList(true);
 		}
 
 		public void RefreshList(bool setUp)
@@ -134,12 +135,15 @@ namespace Fundraising
 		#region Control events
 
 		/// <summary>
-		/// The list is first filled when the pager gets its parent, which happens inside
-		/// InitializeComponent while loading is still true, so it does not check loading.
+		/// The pager gets its parent inside InitializeComponent while loading is still true, so
+		/// the first fill is left to the constructor once the sort index is set.
 		/// </summary>
 		private void paginareBatches_ParentChanged(object sender, EventArgs e)
 		{
-			this.RefreshList(false);
+			if (!this.loading)
+			{
+				this.RefreshList(false);
+			}
 		}
 
 		private void lvBatches_ColumnClick(object sender, ColumnClickEventArgs e)
