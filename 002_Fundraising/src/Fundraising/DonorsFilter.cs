@@ -637,58 +637,58 @@ this.PerformLayout();
 
 		private void paginare_PageChanged(object sender, EventArgs e)
 		{
-			if (!Loading) PageChanged(sender, e);
+			if (!Loading && PageChanged != null) PageChanged(sender, e);
 		}
 
 		private void cmb1_SelectedIndexChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); cmb1.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); cmb1.Focus(); }
 		}
 
 		private void txt1_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txt1.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txt1.Focus(); }
 
 		}
 
 		private void cmb2_SelectedIndexChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); cmb2.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); cmb2.Focus(); }
 		}
 
 		private void txt2_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txt2.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txt2.Focus(); }
 		}
 
 		private void cmbSort_SelectedIndexChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); cmbSort.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); cmbSort.Focus(); }
 		}
 
 		private void txtSpouse_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txtSpouse.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txtSpouse.Focus(); }
 		}
 
 		private void txtCompany_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txtCompany.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txtCompany.Focus(); }
 		}
 
 		private void txtJobtitle_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txtJobtitle.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txtJobtitle.Focus(); }
 		}
 
 		private void txtSSN_TextChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); txtSSN.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); txtSSN.Focus(); }
 		}
 
 		private void chkActive_CheckStateChanged(object sender, EventArgs e)
 		{
-			if (!Loading) { FilterChanged(sender, e); chkActive.Focus(); }
+			if (!Loading) { if (FilterChanged != null) FilterChanged(sender, e); chkActive.Focus(); }
 		}
 
 		private bool hebrewFirst = false;
