@@ -327,7 +327,7 @@ namespace Fundraising
 			dataSet = Database.QueryDatabase(query, "PledgesStructure");
 			if (dataSet.Tables["PledgesStructure"].Rows.Count > 0)
 			{
-				for (var i = 0; i < dataSet.Tables["PledgesStructure"].Rows.Count-1; i++)
+				for (var i = 0; i < dataSet.Tables["PledgesStructure"].Rows.Count; i++)
 				{
 					var temp = Convert.ToString(dataSet.Tables["PledgesStructure"].Rows[i].ItemArray[0], CultureInfo.CurrentCulture);
 					var listViewItem = new ListViewItem(temp);
@@ -650,8 +650,8 @@ namespace Fundraising
 						payment.ModifyUserId = General.user.UserId;
 						if (dataTable.Columns.Contains("AccountID"))
 						{
-							// A cell that will not convert throws FormatException or
-							// InvalidCastException. Only FormatException is caught as a row
+							// A cell that will not convert throws FormatException,
+							// InvalidCastException or OverflowException. Each is caught as a row
 							// failure below.
 							payment.AccountId = Convert.ToInt32(dataTable.Rows[index]["AccountID"], CultureInfo.CurrentCulture);
 							if (payment.AccountId < 1)
@@ -793,7 +793,7 @@ namespace Fundraising
 							continue;
 						}
 					}
-					catch (FormatException exceptionx)
+					catch (Exception exceptionx) when (exceptionx is FormatException || exceptionx is InvalidCastException || exceptionx is OverflowException)
 					{
 						failed += 1;
 						n += 1;
