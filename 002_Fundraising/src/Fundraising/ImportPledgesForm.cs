@@ -285,8 +285,8 @@ namespace Fundraising
             FileListView.EndUpdate();
         }
         /// <summary>
-        /// Fills the database list from the Pledges column names in information_schema; the loop
-        /// stops at Count - 1, so the last returned row is not listed.
+        /// Fills the database list from the Pledges column names in information_schema; every
+        /// returned row is listed.
         /// </summary>
         private void SetUpDatabaseListView()
         {
@@ -298,7 +298,7 @@ namespace Fundraising
             PledgesStructure = Fundraising.DataLayer.Database.QueryDatabase(columnsQuery, "PledgesStructure");
             if (PledgesStructure.Tables["PledgesStructure"].Rows.Count > 0)
             {
-                for (int i = 0; i < PledgesStructure.Tables["PledgesStructure"].Rows.Count - 1; i++)
+                for (int i = 0; i < PledgesStructure.Tables["PledgesStructure"].Rows.Count; i++)
                 {
                     string temp = Convert.ToString(PledgesStructure.Tables["PledgesStructure"].Rows[i].ItemArray[0], CultureInfo.CurrentCulture);
                     ListViewItem temp2 = new ListViewItem(temp);
@@ -782,7 +782,7 @@ namespace Fundraising
                             else
                                 pledge.Value = 0;
                         }
-                        catch (System.FormatException fe)
+                        catch (System.Exception fe) when (fe is System.FormatException || fe is System.InvalidCastException || fe is System.OverflowException)
                         {
                             all++;
                             failed++;
