@@ -846,8 +846,8 @@ namespace Fundraising.BusinessLayer
                 return false;
             }
 
-            // The flag is toggled, so deleting an inactive account reactivates it.
-            this.active = !this.active;
+            // The account is marked inactive, so deleting an inactive account leaves it inactive.
+            this.active = false;
             return this.Update();
         }
     }
