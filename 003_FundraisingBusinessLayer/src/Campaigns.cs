@@ -36,7 +36,7 @@ namespace Fundraising.BusinessLayer
             {
                 comboBox.SelectedValue = selectedId;
             }
-            else
+            else if (comboBox.Items.Count > 0)
             {
                 comboBox.SelectedIndex = 0;
             }
