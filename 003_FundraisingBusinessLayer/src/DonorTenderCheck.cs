@@ -764,15 +764,15 @@ namespace Fundraising.BusinessLayer
         /// </returns>
         public bool Delete()
         {
-            // Deleting only flips the Active flag and saves, so the row stays in the table.
+            // Deleting only clears the Active flag and saves, so the row stays in the table.
             if (this.donorTenderCheckId == 0)
             {
                 return false;
             }
 
-            // The flag is toggled, not cleared, so calling Delete on an inactive check reactivates
-            // it.
-            this.active = !this.active;
+            // The flag is cleared, not toggled, so calling Delete on an inactive check leaves it
+            // inactive.
+            this.active = false;
             return this.Update();
         }
     }

@@ -149,7 +149,7 @@ namespace Fundraising.BusinessLayer
                 return false;
             }
 
-            this.active = !this.active;
+            this.active = false;
 
             return (this.Update());
         }
