@@ -89,7 +89,7 @@ namespace Fundraising.BusinessLayer
                 if (TableName.ToLower() == dt.Rows[i][1].ToString().ToLower())
                 {
                     select.Add(dt.Rows[i][0]);
-                    if (((i + 1) < dt.Rows.Count) && TableName != dt.Rows[i + 1][1].ToString())
+                    if (((i + 1) < dt.Rows.Count) && TableName.ToLower() != dt.Rows[i + 1][1].ToString().ToLower())
                         break;
                 }
 
@@ -183,6 +183,7 @@ namespace Fundraising.BusinessLayer
             }
             sqlCommand += "(TABLE_name = '" + Convert.ToString(tables[tables.Count - 1], CultureInfo.CurrentCulture).Replace("'", "''") + "')";
 
+            sqlCommand += " ORDER BY TABLE_NAME";
             return Database.QueryDataTable(sqlCommand);
 
         }
