@@ -16,9 +16,8 @@ namespace Fundraising.BusinessLayer
         public const string DateFormat = "yyyy/MM/dd";
 
         /// <summary>
-        /// Checks that the text parses as an Int32 in the current culture. Only FormatException is
-        /// caught, so text outside the Int32 range, such as "3000000000", throws OverflowException
-        /// instead of returning false.
+        /// Checks that the text parses as an Int32 in the current culture. Text that is not a number,
+        /// or is outside the Int32 range, such as "3000000000", returns false.
         /// </summary>
         public static bool IsNumeric(object value)
         {
@@ -32,6 +31,10 @@ namespace Fundraising.BusinessLayer
                 return true;
             }
             catch (FormatException)
+            {
+                return false;
+            }
+            catch (OverflowException)
             {
                 return false;
             }
