@@ -285,9 +285,9 @@ namespace Fundraising.BusinessLayer
             
             // A donor's letters are found through their payments with TYSend set and their pledges
             // with either reminder or overdue flag set. A letter whose source no longer has its
-            // flag set is left out, and because FromID is not matched to type, a payment id that
-            // equals one of the donor's pledge ids can pull in another letter.
-            String sql = "SELECT * FROM Letters WHERE (FromID IN (SELECT PaymentID FROM Payments WHERE DonorID = " + donorId + " AND TYSend = 1)) OR (FromID IN (SELECT PledgeID FROM Pledges WHERE DonorID = " + donorId + " AND (ReminderSend = 1 OR OverdueSend = 1)))";
+            // flag set is left out, and FromID is matched together with the letter type so
+            // payment ids and pledge ids stay apart.
+            String sql = "SELECT * FROM Letters WHERE ([Type] = 0 AND FromID IN (SELECT PaymentID FROM Payments WHERE DonorID = " + donorId + " AND TYSend = 1)) OR (([Type] = 1 OR [Type] = 2) AND FromID IN (SELECT PledgeID FROM Pledges WHERE DonorID = " + donorId + " AND (ReminderSend = 1 OR OverdueSend = 1)))";
 
             DataSet dt = Database.QueryDatabase(sql, "Letters");
             dt.Locale = CultureInfo.CurrentCulture;
