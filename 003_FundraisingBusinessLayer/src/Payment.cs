@@ -207,11 +207,12 @@ namespace Fundraising.BusinessLayer
 			{
 				// The payment has been successfully updated
 				// now update the allocation to different pledges
+				new Payment(paymentId).DeletePledgePayments();
 				AddPledgePayments();
 
 				// AddPledgePayments calls Add on every allocation in the list, including ones
-				// loaded from the database. Calling Update repeatedly without first calling
-				// DeletePledgePayments therefore writes the same allocations again.
+				// loaded from the database. The stored allocations are removed first, so calling
+				// Update repeatedly does not write the same allocations again.
 				return true;
 			}
 			return false;
