@@ -44,6 +44,10 @@ namespace Fundraising.DataLayer
                 // Using "throw e" resets the stack trace to this line.
                 throw e;
             }
+            finally
+            {
+                conn.Close();
+            }
 
             return ds;
         }
@@ -77,6 +81,10 @@ namespace Fundraising.DataLayer
                 // instead.
                 Console.WriteLine(e.Message);
             }
+            finally
+            {
+                conn.Close();
+            }
 
             return dt;
         }
@@ -108,6 +116,10 @@ namespace Fundraising.DataLayer
             {
                 Console.WriteLine(e.Message);
                 throw e;
+            }
+            finally
+            {
+                conn.Close();
             }
 
             return dt;
@@ -143,6 +155,11 @@ namespace Fundraising.DataLayer
                 // Errors are written to the console and swallowed, so the caller cannot tell
                 // whether the command ran.
                 Console.WriteLine(e.Message);
+            }
+            finally
+            {
+                command.Dispose();
+                conn.Close();
             }
         }
         #endregion
@@ -255,6 +272,10 @@ namespace Fundraising.DataLayer
                 Console.WriteLine(e.Message);
                 return false;
             }
+            finally
+            {
+                conn.Close();
+            }
         }
         #endregion
 
@@ -277,39 +298,46 @@ namespace Fundraising.DataLayer
                 conn.Open();
             }
 
-            SqlDataAdapter dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName, conn);
-            // Only the schema is loaded, not the rows, so the DataTable holds just the one new row
-            // and Update sends a single INSERT.
-            dataAdapter.FillSchema(ds, SchemaType.Source, tableName);
-
-            // The values are matched to the table's columns by position, in schema order. An
-            // identity column normally comes out of FillSchema with AutoIncrement set, so a null
-            // in its position lets the server assign the value.
-            ds.Tables[0].Rows.Add(parameters);
-
-            SqlCommandBuilder cb = new SqlCommandBuilder(dataAdapter);
-            // Update can only issue UPDATE, INSERT or DELETE if SqlCommandBuilder can build them
-            // from a SELECT on a single table that has a primary key or unique column.
-            dataAdapter.UpdateCommand = cb.GetUpdateCommand();
-
-            dataAdapter.Update(ds, tableName);
-
-            ds.Tables.Clear();
-            // The new id is taken as the highest value in the id column, not the id of the row
-            // just written. If another insert happens between these two queries, that other row's
-            // id is returned.
-            dataAdapter = new SqlDataAdapter("SELECT TOP 1 " + id + " FROM " + tableName + " ORDER BY " + id + " DESC", conn);
-            dataAdapter.Fill(ds, tableName);
-
-            if (ds.Tables[tableName].Rows.Count == 1)
+            try
             {
-                // The id value is parsed from its string form, so it must fit in an int. On an
-                // empty table after the insert, 0 is returned instead.
-                return int.Parse(ds.Tables[tableName].Rows[0][id].ToString(), CultureInfo.CurrentCulture);
+                SqlDataAdapter dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName, conn);
+                // Only the schema is loaded, not the rows, so the DataTable holds just the one new row
+                // and Update sends a single INSERT.
+                dataAdapter.FillSchema(ds, SchemaType.Source, tableName);
+
+                // The values are matched to the table's columns by position, in schema order. An
+                // identity column normally comes out of FillSchema with AutoIncrement set, so a null
+                // in its position lets the server assign the value.
+                ds.Tables[0].Rows.Add(parameters);
+
+                SqlCommandBuilder cb = new SqlCommandBuilder(dataAdapter);
+                // Update can only issue UPDATE, INSERT or DELETE if SqlCommandBuilder can build them
+                // from a SELECT on a single table that has a primary key or unique column.
+                dataAdapter.UpdateCommand = cb.GetUpdateCommand();
+
+                dataAdapter.Update(ds, tableName);
+
+                ds.Tables.Clear();
+                // The new id is taken as the highest value in the id column, not the id of the row
+                // just written. If another insert happens between these two queries, that other row's
+                // id is returned.
+                dataAdapter = new SqlDataAdapter("SELECT TOP 1 " + id + " FROM " + tableName + " ORDER BY " + id + " DESC", conn);
+                dataAdapter.Fill(ds, tableName);
+
+                if (ds.Tables[tableName].Rows.Count == 1)
+                {
+                    // The id value is parsed from its string form, so it must fit in an int. On an
+                    // empty table after the insert, 0 is returned instead.
+                    return int.Parse(ds.Tables[tableName].Rows[0][id].ToString(), CultureInfo.CurrentCulture);
+                }
+                else
+                {
+                    return 0;
+                }
             }
-            else
+            finally
             {
-                return 0;
+                conn.Close();
             }
         }
         #endregion
@@ -340,21 +368,28 @@ namespace Fundraising.DataLayer
                 conn.Open();
             }
 
-            SqlDataAdapter dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName + " WHERE " + id + " = @id", conn);
-            // parameters[0] is used both as the key value for the lookup and as the first column
-            // of the new row data, so the id column must be the first column in the table.
-            dataAdapter.SelectCommand.Parameters.AddWithValue("@id", parameters[0] ?? DBNull.Value);
-            dataAdapter.Fill(ds, tableName);
-            // Rows[0] throws if no row matches the id. Assigning ItemArray replaces the values
-            // column by column, in order, and marks the row as modified.
-            ds.Tables[0].Rows[0].ItemArray = parameters;
+            try
+            {
+                SqlDataAdapter dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName + " WHERE " + id + " = @id", conn);
+                // parameters[0] is used both as the key value for the lookup and as the first column
+                // of the new row data, so the id column must be the first column in the table.
+                dataAdapter.SelectCommand.Parameters.AddWithValue("@id", parameters[0] ?? DBNull.Value);
+                dataAdapter.Fill(ds, tableName);
+                // Rows[0] throws if no row matches the id. Assigning ItemArray replaces the values
+                // column by column, in order, and marks the row as modified.
+                ds.Tables[0].Rows[0].ItemArray = parameters;
 
-            SqlCommandBuilder cb = new SqlCommandBuilder(dataAdapter);
-            dataAdapter.UpdateCommand = cb.GetUpdateCommand();
-            dataAdapter.Update(ds, tableName);
+                SqlCommandBuilder cb = new SqlCommandBuilder(dataAdapter);
+                dataAdapter.UpdateCommand = cb.GetUpdateCommand();
+                dataAdapter.Update(ds, tableName);
 
-            ds.Tables.Clear();
-            return true;
+                ds.Tables.Clear();
+                return true;
+            }
+            finally
+            {
+                conn.Close();
+            }
         }
         #endregion
 
@@ -377,22 +412,29 @@ namespace Fundraising.DataLayer
                 conn.Open();
             }
 
-            SqlDataAdapter dataAdapter;
-            SqlCommandBuilder cb;
-            // idValue is an int, so it cannot change the shape of the query. tableName and idName
-            // are inserted into the SQL text as they are.
-            dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName + " WHERE " + idName + " = " + idValue, conn);
-            dataAdapter.Fill(ds, tableName);
-            // Rows[0] throws when no row has this id. Delete only marks the row; the DELETE is
-            // sent by the Update call below.
-            ds.Tables[0].Rows[0].Delete();
+            try
+            {
+                SqlDataAdapter dataAdapter;
+                SqlCommandBuilder cb;
+                // idValue is an int, so it cannot change the shape of the query. tableName and idName
+                // are inserted into the SQL text as they are.
+                dataAdapter = new SqlDataAdapter("SELECT * FROM " + tableName + " WHERE " + idName + " = " + idValue, conn);
+                dataAdapter.Fill(ds, tableName);
+                // Rows[0] throws when no row has this id. Delete only marks the row; the DELETE is
+                // sent by the Update call below.
+                ds.Tables[0].Rows[0].Delete();
 
-            cb = new SqlCommandBuilder(dataAdapter);
-            dataAdapter.UpdateCommand = cb.GetUpdateCommand();
-            dataAdapter.Update(ds, tableName);
+                cb = new SqlCommandBuilder(dataAdapter);
+                dataAdapter.UpdateCommand = cb.GetUpdateCommand();
+                dataAdapter.Update(ds, tableName);
 
-            ds.Tables.Clear();
-            return true;
+                ds.Tables.Clear();
+                return true;
+            }
+            finally
+            {
+                conn.Close();
+            }
         }
         #endregion
 
