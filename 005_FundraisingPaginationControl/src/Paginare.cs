@@ -222,9 +222,11 @@ namespace Fundraising.PaginationControl
             if (!loading)
             {
                 this.iPage = 1;
+                this.loading = true;
                 this.txtPage.Text = this.iPage.ToString();
-                // Setting the text above already raised PageChanged through TextChanged when not
-                // loading, so this raises it a second time for the same move.
+                this.loading = false;
+                // Loading is set around the text change so TextChanged does not raise PageChanged;
+                // it is raised once here for the move.
                 Fire_PageChanged(sender, e);
                 this.pFirst.Focus();
             }
@@ -236,7 +238,9 @@ namespace Fundraising.PaginationControl
             if (!loading && iPage > 1)
             {
                 this.iPage--;
+                this.loading = true;
                 this.txtPage.Text = this.iPage.ToString();
+                this.loading = false;
                 Fire_PageChanged(sender, e);
                 this.pBack.Focus();
             }
@@ -246,7 +250,9 @@ namespace Fundraising.PaginationControl
             if (!loading && iPage < iPages)
             {
                 this.iPage++;
+                this.loading = true;
                 this.txtPage.Text = this.iPage.ToString();
+                this.loading = false;
                 Fire_PageChanged(sender, e);
                 this.pNext.Focus();
             }
@@ -256,7 +262,9 @@ namespace Fundraising.PaginationControl
             if (!loading)
             {
                 this.iPage = iPages;
+                this.loading = true;
                 this.txtPage.Text = this.iPage.ToString();
+                this.loading = false;
                 Fire_PageChanged(sender, e);
                 this.pLast.Focus();
             }

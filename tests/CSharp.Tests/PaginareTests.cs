@@ -74,5 +74,6 @@ public class PaginareTests : IDisposable
         Assert.Equal(1, pager.iPage);
         Assert.Equal(1, pagesRaised.Last());
         Assert.False(Part("pFirst").Enabled || Part("pBack").Enabled);
+        Assert.Equal(new[] { 2, 3, 2, 1 }, pagesRaised);
     }
 }
