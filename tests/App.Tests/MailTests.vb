@@ -60,6 +60,7 @@ Public Class SmtpListener
                 End Using
             Loop
         Catch ex As SocketException
+        Catch ex As IO.IOException
         Catch ex As ObjectDisposedException
         End Try
     End Sub
@@ -332,7 +333,8 @@ Public Class MailTests
 
     <Fact>
     Public Sub AdvertisementIsMailedAndPrintedForTwoChosenDonors()
-        Assert.True(InsertLetter("Spam Gala", 1, "", "<html><head></head><body><p>Hello %DonorFirstName %DonorLastName, come to our gala.</p></body></html>"))
+        ' A line of a single period in the body is sent doubled, so it does not end the mail.
+        Assert.True(InsertLetter("Spam Gala", 1, "", "<html><head></head><body><p>Hello %DonorFirstName %DonorLastName, come to our gala.</p>" & vbCrLf & "." & vbCrLf & "<p>Bring a friend.</p></body></html>"))
         AddDonor("Sam", "Spamtester", "sam@example.org")
         AddDonor("Sue", "Spamtester", "sue@example.org")
         AddDonor("Sid", "Spamtester", "sid@example.org")
@@ -352,6 +354,7 @@ Public Class MailTests
             Assert.Equal(2, got.Count)
             Assert.Contains(got, Function(m) m.Contains("RCPT TO: sam@example.org") And m.Contains("To:Sam Spamtester <sam@example.org>") And m.Contains("Hello Sam Spamtester, come to our gala."))
             Assert.Contains(got, Function(m) m.Contains("RCPT TO: sue@example.org") And m.Contains("Hello Sue Spamtester, come"))
+            Assert.All(got, Sub(m) Assert.Contains(vbLf & ".." & vbLf & "<p>Bring a friend.</p></body></html>" & vbLf & vbLf & "." & vbLf & "QUIT", m))
 
             ' Printed on the printer of the print dialog, one letter a donor.
             Dim confirmPrint As New System.Windows.Forms.Timer()

@@ -183,9 +183,9 @@ Public Class clsSMTP
         Dim result(tcpClient.ReceiveBufferSize) As Byte
         Dim s As String
 
-        timeStarted = Now().TimeOfDay.TotalSeconds
+        timeStarted = Now().Ticks / TimeSpan.TicksPerSecond
         Do Until networkStream.DataAvailable
-            timeStopped = Now().TimeOfDay.TotalSeconds
+            timeStopped = Now().Ticks / TimeSpan.TicksPerSecond
             timeElapsed = timeStopped - timeStarted
 
             Application.DoEvents()
@@ -195,8 +195,7 @@ Public Class clsSMTP
         Loop
 
         If networkStream.DataAvailable Then
-            networkStream.Read(result, 0, tcpClient.ReceiveBufferSize)
-            s = System.Text.ASCIIEncoding.ASCII.GetString(result)
+            s = System.Text.ASCIIEncoding.ASCII.GetString(result, 0, networkStream.Read(result, 0, tcpClient.ReceiveBufferSize))
             Return s
         Else
             Return "TIMEOUT!"
@@ -247,8 +246,8 @@ Public Class clsSMTP
 
         Dim s As String = ""
 
-        s = s & "--Message_Content" & vbLf
-        s = s & "MIME-Version: 1.0"
+        s = s & "--Message_Content" & vbCrLf
+        s = s & "MIME-Version: 1.0" & vbCrLf
 
         s = s & "Content-Type: text/html; charset=iso-8859-1; name=""" & FileDesc & """" & vbCrLf
         s = s & "Content-Description: """ & "MIME Encoded User Files: contact " & Me.Sender & " """ & vbCrLf
@@ -269,11 +268,28 @@ Public Class clsSMTP
 
         msBinary = System.IO.File.OpenRead(s)
 
-        ReDim a_byte(CInt(msBinary.Length) - 1)
-        msBinary.Read(a_byte, 0, CInt(msBinary.Length))
-        msBinary.Close()
+        Try
+            ReDim a_byte(CInt(msBinary.Length) - 1)
+            msBinary.Read(a_byte, 0, CInt(msBinary.Length))
+        Finally
+            msBinary.Close()
+        End Try
 
         fBase64 = Convert.ToBase64String(a_byte)
+
+    End Function
+
+    Private Function RfcDate() As String
+
+        Dim dNow As Date = Now()
+        Return dNow.ToString("ddd, dd MMM yyyy HH:mm:ss ", System.Globalization.CultureInfo.InvariantCulture) & dNow.ToString("zzz", System.Globalization.CultureInfo.InvariantCulture).Replace(":", "")
+
+    End Function
+
+    Private Function DotStuff(ByVal strText As String) As String
+
+        If Left$(strText, 1) = "." Then strText = "." & strText
+        Return Replace(strText, vbLf & ".", vbLf & "..")
 
     End Function
 
@@ -467,19 +483,19 @@ Public Class clsSMTP
                 Exit Function
             End If
 
-            SendText("Date:" & Now & vbLf)
-            SendText("Sent:" & Now & vbLf)
+            SendText("Date:" & RfcDate() & vbCrLf)
+            SendText("Sent:" & RfcDate() & vbCrLf)
 
             If m_sSenderName <> "" Then
-                SendText("From:" & m_sSenderName & " <" & m_sSender & ">" & vbLf)
+                SendText("From:" & m_sSenderName & " <" & m_sSender & ">" & vbCrLf)
             Else
-                SendText("From:" & m_sSender & vbLf)
+                SendText("From:" & m_sSender & vbCrLf)
             End If
 
             If m_sRecipientName <> "" Then
-                SendText("To:" & m_sRecipientName & " <" & m_sRecipient & ">" & vbLf)
+                SendText("To:" & m_sRecipientName & " <" & m_sRecipient & ">" & vbCrLf)
             Else
-                SendText("To:" & m_sRecipient & vbLf)
+                SendText("To:" & m_sRecipient & vbCrLf)
             End If
 
             For Each rEmail In m_colCC_OK
@@ -487,34 +503,45 @@ Public Class clsSMTP
                 If (rEmail.bBlind <> True) Then
 
                     If rEmail.strName <> "" Then
-                        SendText("Cc:" & rEmail.strName & " <" & rEmail.strEMail & ">" & vbLf)
+                        SendText("Cc:" & rEmail.strName & " <" & rEmail.strEMail & ">" & vbCrLf)
                     Else
-                        SendText("Cc:" & rEmail.strEMail & vbLf)
+                        SendText("Cc:" & rEmail.strEMail & vbCrLf)
                     End If
                 End If
 
             Next
 
-            SendText("Subject:" & m_sSubject & vbLf)
+            SendText("Subject:" & m_sSubject & vbCrLf)
 
-            SendText("MIME-Version: 1.0" & vbLf)
-            SendText("Content-type: text/html; charset=iso-8859-1; Boundary=""" & "Message_Content" & """" & vbLf)
+            SendText("MIME-Version: 1.0" & vbCrLf)
+            If m_colAttach.Count > 0 Then
+                SendText("Content-type: multipart/mixed; Boundary=""" & "Message_Content" & """" & vbCrLf & vbCrLf)
+                SendText("--Message_Content" & vbCrLf)
+                SendText("Content-type: text/html; charset=iso-8859-1" & vbCrLf)
+            Else
+                SendText("Content-type: text/html; charset=iso-8859-1; Boundary=""" & "Message_Content" & """" & vbCrLf)
+            End If
 
-            SendText("Content-Disposition: inline" & vbLf & vbCrLf)
+            SendText("Content-Disposition: inline" & vbCrLf & vbCrLf)
 
             If intRegister <> -1 Then
                 m_sBody = "NOT REGISTERED VERSION!" & vbCrLf & m_sBody
             End If
 
-            SendText(vbCrLf & m_sBody & vbCrLf)
+            SendText(vbCrLf & DotStuff(m_sBody) & vbCrLf)
 
             For Each fileEntry In m_colAttach
                 SendText(MIME_Encode(fileEntry.FileName, FileNameFromPath(fileEntry.FileName)))
             Next
 
+            If m_colAttach.Count > 0 Then SendText("--Message_Content--" & vbCrLf)
+
             SendText(vbCrLf & "." & vbCrLf)
 
             Msg = GetResponse()
+
+            ResponseCode = Left$(Msg, 3)
+            If ResponseCode <> "250" Then f_OK = Msg
 
             SendText("QUIT" & vbCrLf)
 
@@ -522,6 +549,7 @@ Public Class clsSMTP
 
         Catch ex As Exception
             f_OK = ex.ToString
+            CloseCon()
         End Try
 
 Leave:
