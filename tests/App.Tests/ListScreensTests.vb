@@ -139,6 +139,12 @@ Public Class ListScreensTests
         Assert.Equal("First Bank", frm.txtBankName.Text)
         Assert.Equal("12345", frm.txtAccountNumber.Text)
         DeleteAndRestore(frm.lvAcc, frm.chkShowActive, frm.Button4, frm.lblDetails, "Children's Savings Test", "Account Deleted", "Account Restored")
+        ' Delete follows the list shown, not the row's Active box.
+        SelectRow(frm.lvAcc, "Children's Savings Test")
+        frm.chkActive.Checked = False
+        frm.Button4.PerformClick()
+        Assert.Equal("Account Deleted", frm.lblDetails.Text)
+        Assert.False(Listed(frm.lvAcc, "Children's Savings Test"))
 
         SelectRow(frm.lvAcc, "Default Account")
         frm.Button4.PerformClick()
@@ -195,6 +201,11 @@ Public Class ListScreensTests
 
         frm.Button5.PerformClick()
         DeleteAndRestore(frm.lvBatches, frm.chkShowActive, frm.Button4, frm.lblDetails, "Mother's Day Batch Test", "Batch Deleted", "Batch Restored")
+        SelectRow(frm.lvBatches, "Mother's Day Batch Test")
+        frm.chkActive.Checked = False
+        frm.Button4.PerformClick()
+        Assert.Equal("Batch Deleted", frm.lblDetails.Text)
+        Assert.False(Listed(frm.lvBatches, "Mother's Day Batch Test"))
         SelectRow(frm.lvBatches, "Default Batch")
         frm.Button4.PerformClick()
         Assert.Equal("You can't delete the default Batch", frm.lblDetails.Text)

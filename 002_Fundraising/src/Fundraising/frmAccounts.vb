@@ -161,9 +161,9 @@ Public Class frmAccounts
             T(7) = txtBankAddress2.Text
             T(8) = txtBankCSZ.Text
             T(9) = txtNote.Text
-            ' The flag saved is the opposite of the checkbox: an active account (1) is saved as 0
-            ' and an inactive one as 1. The other fields are saved as they stand in the boxes.
-            T(10) = -CInt(Not chkActive.Checked)
+            ' The flag saved is the opposite of the list shown: deleting from the active list saves 0
+            ' and restoring from the inactive list saves 1. The other fields are saved as they stand in the boxes.
+            T(10) = -CInt(Not chkShowActive.Checked)
 
             If UpdateAccount(AccID, T) Then
                 SetMode(1)

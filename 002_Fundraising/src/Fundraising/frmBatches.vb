@@ -168,10 +168,10 @@ Public Class frmBatches
                 eInfo(5) = iOrganizations(cmbOrganization.SelectedIndex)
                 eInfo(6) = -CInt(chkThankYouLetter.Checked)
                 eInfo(7) = iThankYou(cmbThankYouLetter.SelectedIndex)
-                ' Delete and Restore make the same UpdateBatch call and only invert the active
-                ' flag: a checked box stores 0 and an unchecked one stores 1. The form's other
-                ' field values are saved along with it.
-                eInfo(8) = -CInt(chkActive.Checked = False)
+                ' Delete and Restore make the same UpdateBatch call, with the flag opposite to the
+                ' list shown: deleting from the active list stores 0 and restoring from the inactive
+                ' list stores 1. The form's other field values are saved along with it.
+                eInfo(8) = -CInt(chkShowActive.Checked = False)
                 If (modDatabase.UpdateBatch(BatchID, eInfo)) Then
                     ' Reloading in mode 1 removes the toggled batch from the list, because its new
                     ' state no longer matches the Show Active filter.
