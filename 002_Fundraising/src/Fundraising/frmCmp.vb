@@ -91,7 +91,7 @@ Public Class frmCmp
                                  txtText1.Text, _
                                  txtText2.Text, _
                                  txtCID.Text, -CShort(chkActive.Checked)) = True Then
-                GetListOfCmp(lvCmp, -CShort(chkActive.Checked), CmpID)
+                GetListOfCmp(lvCmp, -CShort(chkShowActive.Checked), CmpID)
                 SetMode(2)
                 lblDetails.Text = "Campaign Updated"
             Else
