@@ -12,7 +12,8 @@ Partial Public Class frmDonorExport
 		If cmb.Text <> "-" Then
 			' The range check below calls CInt, which would throw on non-numeric text, so this
 			' test must come first.
-			If IsNumeric(cmb.Text) = False Then
+			Dim n As Integer
+			If Integer.TryParse(cmb.Text, n) = False Then
 				cmb.Text = "-"
 				Exit Sub
 			End If
