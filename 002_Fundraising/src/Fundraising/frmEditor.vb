@@ -250,7 +250,7 @@ L0:
             If strFilterName <> "" Then
                 strTmpFilterName = Replace(strFilterName, "?", "_")
                 strTmpFilterName = Replace(strTmpFilterName, "*", "%")
-                If Not InStr(strTmpFilterName, "%") Then
+                If InStr(strTmpFilterName, "%") = 0 Then
                     strTmpFilterName = "%" + strTmpFilterName + "%"
                 End If
                 strSQL = strSQL + " AND Name LIKE '" + strTmpFilterName + "'"
@@ -259,7 +259,7 @@ L0:
             If strFilterName <> "" Then
                 strTmpFilterName = Replace(strFilterName, "?", "_")
                 strTmpFilterName = Replace(strTmpFilterName, "*", "%")
-                If Not InStr(strTmpFilterName, "%") Then
+                If InStr(strTmpFilterName, "%") = 0 Then
                     strTmpFilterName = strTmpFilterName + "%"
                 End If
                 strSQL = strSQL + " WHERE Name LIKE '" + strTmpFilterName + "'"
