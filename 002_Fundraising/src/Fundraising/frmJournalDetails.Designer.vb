@@ -580,7 +580,7 @@ Partial Class frmJournalDetails
         '
         Me.cmdNewCommunication.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.cmdNewCommunication.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdNewCommunication.Location = New System.Drawing.Point(353, 102)
+        Me.cmdNewCommunication.Location = New System.Drawing.Point(283, 156)
         Me.cmdNewCommunication.Name = "cmdNewCommunication"
         Me.cmdNewCommunication.Size = New System.Drawing.Size(118, 23)
         Me.cmdNewCommunication.TabIndex = 522
@@ -590,7 +590,7 @@ Partial Class frmJournalDetails
         '
         Me.cmdDeleteCommunication.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.cmdDeleteCommunication.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdDeleteCommunication.Location = New System.Drawing.Point(229, 102)
+        Me.cmdDeleteCommunication.Location = New System.Drawing.Point(159, 156)
         Me.cmdDeleteCommunication.Name = "cmdDeleteCommunication"
         Me.cmdDeleteCommunication.Size = New System.Drawing.Size(118, 23)
         Me.cmdDeleteCommunication.TabIndex = 521
@@ -603,10 +603,10 @@ Partial Class frmJournalDetails
         Me.lvCommunications.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lvCommunications.FullRowSelect = True
         Me.lvCommunications.GridLines = True
-        Me.lvCommunications.Location = New System.Drawing.Point(5, 3)
+        Me.lvCommunications.Location = New System.Drawing.Point(6, 6)
         Me.lvCommunications.MultiSelect = False
         Me.lvCommunications.Name = "lvCommunications"
-        Me.lvCommunications.Size = New System.Drawing.Size(536, 325)
+        Me.lvCommunications.Size = New System.Drawing.Size(395, 144)
         Me.lvCommunications.TabIndex = 520
         Me.lvCommunications.UseCompatibleStateImageBehavior = False
         Me.lvCommunications.View = System.Windows.Forms.View.Details
