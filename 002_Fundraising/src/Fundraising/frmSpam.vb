@@ -5,8 +5,8 @@ Public Class frmSpam
 	Inherits System.Windows.Forms.Form
 
 	''' <summary>
-	''' True while Load sets the combo boxes. This stops their change events, and Activated, from
-	''' reloading the list before Load does it once itself.
+	''' True while Load sets the combo boxes, and while sending or printing shows its dialogs. This
+	''' stops their change events, and Activated, from reloading the list.
 	''' </summary>
 	Dim blnLoading As Boolean = False
 	''' <summary>
@@ -80,7 +80,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND LastName LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY LastName"
@@ -89,7 +89,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND FirstName LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY FirstName"
@@ -110,7 +110,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Company LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Company"
@@ -119,7 +119,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Email LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Email"
@@ -128,7 +128,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND PhoneHome LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY PhoneHome"
@@ -137,7 +137,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND PhoneWork LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY PhoneWork"
@@ -146,7 +146,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND PhoneMobile LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY PhoneMobile"
@@ -155,7 +155,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Address1 LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Address1"
@@ -164,7 +164,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Address2 LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Address2"
@@ -173,7 +173,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND City LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY City"
@@ -182,7 +182,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND State LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY State"
@@ -191,7 +191,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Zip LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Zip"
@@ -200,7 +200,7 @@ Public Class frmSpam
                     tmpstr = Replace(strFilter, "?", "_")
                     tmpstr = Replace(tmpstr, "*", "%")
                     iOrder = InStr(tmpstr, "%")
-                    If Not iOrder Then tmpstr = tmpstr & "%"
+                    If iOrder = 0 Then tmpstr = tmpstr & "%"
                     strSQL = strSQL & " AND Country LIKE '" & tmpstr & "'"
                 End If
                 strSQL = strSQL & " ORDER BY Country"
@@ -298,6 +298,7 @@ Public Class frmSpam
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim strTMP As String = String.Empty
         Dim iTmp As Short = 0
+        blnLoading = True
         If lvDonors.Items.Count > 0 Then
             Dim item As ListViewItem
             For Each item In lvDonors.Items
@@ -328,18 +329,20 @@ Public Class frmSpam
         Else
             MsgBox(iTmp & " Emails Sent!", , )
         End If
+        blnLoading = False
         Exit Sub
 MessNotSent:
         MsgBox("Mail Not Sent!", , )
         Me.Cursor = Cursors.Arrow
+        blnLoading = False
     End Sub
 
     ''' <summary>
     ''' Returns True when Send reports "OK". Any exception returns False and resets the cursor.
     ''' </summary>
     Function SendMail(ByVal txtSubject As String, ByVal txtTo As String, ByVal txtToEmail As String, ByVal txtBody As String) As Boolean
+        Dim mySMTP As clsSMTP = Nothing
         Try
-            Dim mySMTP As clsSMTP
             Dim bRetVal As Boolean
             Dim strReturn As String
             Me.Cursor = Cursors.WaitCursor
@@ -368,6 +371,7 @@ MessNotSent:
             Me.Cursor = Cursors.Arrow
             Return strReturn = "OK"
         Catch ex As Exception
+            If Not mySMTP Is Nothing Then mySMTP.Dispose()
             Me.Cursor = Cursors.Arrow
             Return False
         End Try
@@ -378,18 +382,23 @@ MessNotSent:
     ''' PrintPage reads it, and it is replaced before each job.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
-        If PrintDialog1.ShowDialog = DialogResult.OK Then
-            If lvDonors.Items.Count > 0 Then
-                Dim item As ListViewItem
-                For Each item In lvDonors.Items
-                    If item.Checked = True Then
-                        strMailPrint = txtMail.Text
-                        BuildMail(strMailPrint, item.Tag, 0, 0, 0)
-                        PrintDocument1.Print()
-                    End If
-                Next
+        blnLoading = True
+        Try
+            If PrintDialog1.ShowDialog = DialogResult.OK Then
+                If lvDonors.Items.Count > 0 Then
+                    Dim item As ListViewItem
+                    For Each item In lvDonors.Items
+                        If item.Checked = True Then
+                            strMailPrint = txtMail.Text
+                            BuildMail(strMailPrint, item.Tag, 0, 0, 0)
+                            PrintDocument1.Print()
+                        End If
+                    Next
+                End If
             End If
-        End If
+        Finally
+            blnLoading = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -406,6 +415,7 @@ MessNotSent:
         oHTML.InnerHtml = strMailPrint
 
         Dim sPrintText As String = oHTML.InnerText
+        oHTML.Dispose()
         ' get font to use
         Dim myfont As New Font("Verdana", 14)
         ' two temporaries
@@ -454,6 +464,8 @@ MessNotSent:
             Brushes.Black, _
             layoutRectangle, _
             fmtDummy)
+        myfont.Dispose()
+        fmtDummy.Dispose()
 
         ' increase next character to print to one past what we printed 
         nPrintStart += nNumLines
