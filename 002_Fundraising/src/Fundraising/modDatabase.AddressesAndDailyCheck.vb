@@ -179,14 +179,14 @@ ErrorHandler:
     End Function
 
     ''' <summary>
-    ''' Returns the id of the last row the query hands back, or 0 when the table is empty or the
+    ''' Returns the highest id, or 0 when the table is empty or the
     ''' query fails.
     ''' </summary>
     Public Function GetDonorAddressId() As Short
         On Error GoTo ErrorHandler
 
         Dim LocalDs As New DataSet
-        Dim SQL As String = "SELECT * FROM [Donors_Addresses]"
+        Dim SQL As String = "SELECT * FROM [Donors_Addresses] ORDER BY id"
         LocalDs = QuerryDatabase(SQL, "DA")
         If LocalDs.Tables("DA").Rows.Count > 0 Then
             Return LocalDs.Tables("DA").Rows(LocalDs.Tables("DA").Rows.Count - 1)("id")

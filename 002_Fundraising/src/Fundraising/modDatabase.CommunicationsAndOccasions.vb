@@ -45,7 +45,7 @@ err_:
         Dim SQL As String
 
         ' query the db
-        SQL = "SELECT * FROM [Donors_Communications]"
+        SQL = "SELECT * FROM [Donors_Communications] ORDER BY id"
         ds = QuerryDatabase(SQL, "Comm")
 
         If ds.Tables("Comm").Rows.Count > 0 Then
@@ -99,6 +99,7 @@ err_:
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -118,7 +119,7 @@ err_:
 
         Catch ex As Exception
             dbError()
-            Return False
+            Return "error"
         End Try
     End Function
 
@@ -173,7 +174,7 @@ err_:
         Dim SQL As String
 
         ' query the db
-        SQL = "SELECT * FROM [Donors_Occasions]"
+        SQL = "SELECT * FROM [Donors_Occasions] ORDER BY id"
         ds = QuerryDatabase(SQL, "DO")
 
         If ds.Tables("DO").Rows.Count > 0 Then

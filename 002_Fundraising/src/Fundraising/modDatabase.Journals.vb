@@ -27,7 +27,7 @@ err_:
 	Public Function GetJournalId() As Short
 		On Error GoTo err_
 		Dim ds As New DataSet
-		Dim sql As String = "SELECT * FROM [Journal]"
+		Dim sql As String = "SELECT * FROM [Journal] ORDER BY JournalID"
 
 		ds = QuerryDatabase(sql, "DO")
 		If ds.Tables("DO").Rows.Count > 0 Then

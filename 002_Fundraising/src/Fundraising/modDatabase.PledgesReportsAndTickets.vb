@@ -158,7 +158,7 @@ hell:
         On Error GoTo hell
         Dim ds As New DataSet
         Dim sql As String
-        sql = "SELECT PledgeID FROM [Pledges]"
+        sql = "SELECT PledgeID FROM [Pledges] ORDER BY PledgeID"
         ds = QuerryDatabase(sql, "pledges")
         If ds.Tables("pledges").Rows.Count > 0 Then
             Return ds.Tables("pledges").Rows(ds.Tables("pledges").Rows.Count - 1)("PledgeID")
