@@ -16,6 +16,7 @@ Partial Public Module modDatabase
 		Dim donor, dfr As DataSet
 		Dim lvi As ListViewItem
 		Dim idMember As Int16
+		lv.BeginUpdate()
 		Try
 			dfr = New DataSet
             ' A relation is stored once, with the donor in either Member1 or Member2, so both
@@ -24,7 +25,6 @@ Partial Public Module modDatabase
             dfr = QuerryDatabase(strSQL, "DFR") ' Family Relations
 
             lv.Items.Clear()
-			lv.BeginUpdate()
 
             For x As Int16 = 0 To (dfr.Tables("DFR").Rows.Count - 1)
                 lvi = lv.Items.Add(GetFamilyRelationTypeString(dfr.Tables("DFR").Rows(x).Item("idType")))
@@ -192,12 +192,13 @@ Partial Public Module modDatabase
             ' Focusing the list lets the selected row show as highlighted.
             lv.Select()
             dfr.Dispose()
-            lv.EndUpdate()
 
 		Catch ex As Exception
 			' Every exception in this method, including a lookup that returns no row, ends here.
 			' The list keeps whatever rows were added before the failure.
 			dbError()
+		Finally
+			lv.EndUpdate()
 		End Try
 	End Sub
 End Module
