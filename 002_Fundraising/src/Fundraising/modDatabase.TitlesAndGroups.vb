@@ -47,13 +47,13 @@ Partial Public Module modDatabase
     Public Sub GetListOfDonorTitlesDrop(ByRef cb As System.Windows.Forms.ComboBox, ByRef iDonorTitles As Short(), Optional ByVal SelectedID As Short = -1)
         Dim strSql As String
         strSql = "SELECT * FROM [Donors_Title] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As Short
             ds = QuerryDatabase(strSql, "dt")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
             For i = 0 To ds.Tables("dt").Rows.Count - 1
                 cb.Items.Add(ds.Tables("dt").Rows(i)("TitleName"))
                 ' iDonorTitles must hold at least as many elements as there are active titles. Its
@@ -64,7 +64,6 @@ Partial Public Module modDatabase
             ' If there are no active titles, the combo is left empty and its text is not set.
             If SelectedID = -1 And cb.Items.Count > 0 Then cb.Text = cb.Items(0)
             ds.Dispose()
-            cb.EndUpdate()
         Catch ex As Exception
             ' The message shows the connection and the query before dbError runs, so the failing
             ' statement can be seen.
@@ -73,6 +72,8 @@ Partial Public Module modDatabase
                             "            query: " & strSql & vbCrLf & vbCrLf & vbCrLf & _
                             ex.ToString)
             dbError()
+        Finally
+            cb.EndUpdate()
         End Try
     End Sub
 
