@@ -88,7 +88,9 @@ db_handler:
         On Error GoTo db_handler
         ExecuteCommand("UPDATE Batches SET BatchOpen = 0 WHERE BatchOpen = 1")
         ExecuteCommand("UPDATE Batches SET BatchOpen = 1 WHERE BatchID = " & ID)
+        Exit Sub
 db_handler:
+        dbError()
     End Sub
 
     Public Sub GetOpenBatch(ByRef lbl As System.Windows.Forms.Label)
@@ -103,7 +105,11 @@ db_handler:
             lbl.Tag = ds.Tables(0).Rows(0).Item("BatchID")
             lbl.Text = ds.Tables(0).Rows(0).Item("BatchName")
         End If
+        Exit Sub
 db_handler:
+        lbl.Text = "N/A"
+        lbl.Tag = 0
+        dbError()
     End Sub
 
     Public Function GetBatchName(ByVal ID As Int16) As String
@@ -178,7 +184,7 @@ db_handler:
 
     Public Function InsertJournalPageType(ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
-        ExecuteCommand("INSERT INTO [Journal_PageTypes] (PageTypeName, DefaultPrice, cPageTypeID, PageTypeActive) VALUES ('" & SqlText(ParameterValues(0)) & "'," & ParameterValues(1) & ",'" & SqlText(ParameterValues(2)) & "'," & ParameterValues(3) & ")")
+        ExecuteCommand("INSERT INTO [Journal_PageTypes] (PageTypeName, DefaultPrice, cPageTypeID, PageTypeActive) VALUES ('" & SqlText(ParameterValues(0)) & "'," & CDec(ParameterValues(1)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlText(ParameterValues(2)) & "'," & ParameterValues(3) & ")")
         Return True
 db_handler:
         Return False
@@ -186,7 +192,7 @@ db_handler:
 
     Public Function UpdateJournalPageType(ByVal id As Int16, ByVal Name As String, ByVal DefaultPrice As String, ByVal cID As String, ByVal Active As Int16) As Boolean
         On Error GoTo db_handler
-        ExecuteCommand("UPDATE [Journal_PageTypes] SET [PageTypeName] = '" & SqlText(Name) & "', DefaultPrice = " & DefaultPrice & ", cPageTypeID = '" & SqlText(cID) & "', PageTypeActive = " & Active & " WHERE (PageTypeID = " & id & ")")
+        ExecuteCommand("UPDATE [Journal_PageTypes] SET [PageTypeName] = '" & SqlText(Name) & "', DefaultPrice = " & CDec(DefaultPrice).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", cPageTypeID = '" & SqlText(cID) & "', PageTypeActive = " & Active & " WHERE (PageTypeID = " & id & ")")
         Return True
 db_handler:
         Return False
