@@ -80,6 +80,7 @@ err_:
 err_:
 	End Function
 	Public Sub GetListOfJournalDonors(ByRef lv As ListView, ByVal idJournal As Short)
+		lv.BeginUpdate()
 		Try
 			Dim ds As New DataSet
 			Dim sql As String = "SELECT Journal_Donors.*, Donors.FirstName, Donors.LastName, " & _
@@ -91,7 +92,6 @@ err_:
 			ds = QuerryDatabase(sql, "Journal")
 			Dim i As Short
 			lv.Items.Clear()
-			lv.BeginUpdate()
 			Dim lvi As ListViewItem
 			For i = 0 To ds.Tables("Journal").Rows.Count - 1
 				lvi = lv.Items.Add(ds.Tables("Journal").Rows(i).Item("FirstName"))
@@ -107,9 +107,10 @@ err_:
             lv.Select()
             ds.Dispose()
 
-            lv.EndUpdate()
 		Catch err As Exception
 			dbError()
+		Finally
+			lv.EndUpdate()
 		End Try
 	End Sub
 	Public Sub GetListOfJournalHonorees(ByRef lv As ListView, ByVal idJournal As Short)
