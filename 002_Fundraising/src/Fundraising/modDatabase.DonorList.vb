@@ -14,13 +14,13 @@ Partial Public Module modDatabase
         Dim I As Short
         Dim lvitem As ListViewItem
 
+        lv.BeginUpdate()
         Try
             Dim Donors As New DataSet
 
             Donors = QuerryDatabase(strSQL, "Donor")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             If HebrewFirst Then
                 lv.Columns(1).Text = "Hebrew First Name"
                 lv.Columns(1).TextAlign = HorizontalAlignment.Right
@@ -156,11 +156,12 @@ Partial Public Module modDatabase
                 lvitem.Tag = Donors.Tables("Donor").Rows(I).Item("DonorID")
             Next I
             Donors.Dispose()
-            lv.EndUpdate()
 
         Catch ex As Exception
             ' Rows added before a failure stay in the list.
             dbError()
+        Finally
+            lv.EndUpdate()
         End Try
     End Sub
 
