@@ -9,13 +9,13 @@ Partial Public Module modDatabase
         Dim e As Exception
         Dim flagEmail As Boolean
 
+        lv.BeginUpdate()
         Try
             objDS = New DataSet
             objDS = QuerryDatabase(strSQL, "Donor")
 
             'clear the listview if something comes from the function
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             flagEmail = False
 
@@ -120,6 +120,7 @@ Partial Public Module modDatabase
             lv.EndUpdate()
 
         Catch e
+            lv.EndUpdate()
             dbError()
 
         End Try
@@ -138,12 +139,12 @@ Partial Public Module modDatabase
             strQuery = "SELECT DonorID, FirstName,LastName FROM Donors WHERE Active = 1 AND SpecialDonor = 0"
         End If
 
+        cb.BeginUpdate()
         Try
             objDS = QuerryDatabase(strQuery, "Donor")
 
             'clear the dropdown if something comes from the function
             cb.Items.Clear()
-            cb.BeginUpdate()
 
             For i = 0 To objDS.Tables("Donor").Rows.Count - 1
                 cb.Items.Add(objDS.Tables("Donor").Rows(i).Item("FirstName") & " " & objDS.Tables("Donor").Rows(i).Item("LastName"))
@@ -163,6 +164,7 @@ Partial Public Module modDatabase
             cb.EndUpdate()
 
         Catch e As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & Chr(10) & Chr(10) & _
                             "   connection: " & ConnexString() & vbCrLf & vbCrLf & _
                             "            query: " & strQuery & vbCrLf & vbCrLf & vbCrLf & e.ToString)
