@@ -105,11 +105,13 @@ Problem:
         End If
 
 Problem:
+        Dim existsError As Exception = Err.GetException()
         'Error message in debug mode
 #If DEBUG Then
         MessageBox.Show("Problem with DB access-" & vbCrLf & vbCrLf & "   connection: " & ConnexString & vbCrLf & vbCrLf & "            query: " & sSql & vbCrLf & vbCrLf & vbCrLf & Err.Description)
 #End If
         dbError()
+        Throw existsError
     End Function
     Public Function GetDonorId(ByVal FirstName As String, ByVal LastName As String) As Int16
         On Error GoTo Problem
@@ -129,11 +131,13 @@ Problem:
         End If
 
 Problem:
+        Dim lookupError As Exception = Err.GetException()
         'Error message in debug mode
 #If DEBUG Then
         MessageBox.Show("Problem with DB access-" & vbCrLf & vbCrLf & "   connection: " & ConnexString & vbCrLf & vbCrLf & "            query: " & sSql & vbCrLf & vbCrLf & vbCrLf & Err.Description)
 #End If
         dbError()
+        Throw lookupError
     End Function
     Function ExportDonorsInfo(ByRef ds As DataSet, ByVal sql As String) As Boolean
 
