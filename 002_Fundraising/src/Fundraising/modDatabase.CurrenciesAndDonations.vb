@@ -21,12 +21,12 @@ Partial Public Module modDatabase
             "FROM [Currency] " & _
             "WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             ds = QuerryDatabase(strSQL, "Cur")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
             If AddAll = True Then
                 cb.Items.Add("All")
             End If
@@ -45,7 +45,6 @@ Partial Public Module modDatabase
             End If
 
             ds.Dispose()
-            cb.EndUpdate()
         Catch myError As Exception
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
             "   connection: " & ConnexString() & _
@@ -53,6 +52,8 @@ Partial Public Module modDatabase
             vbCrLf & vbCrLf & vbCrLf & myError.ToString)
             'Error trapping in modDatabase.bas"
             dbError()
+        Finally
+            cb.EndUpdate()
         End Try
 
     End Sub
@@ -310,7 +311,8 @@ bye:
                 " AND CurrencyID = " & PaymentSqlNumber(ParameterValues(4)) & _
                 " AND AddUser = " & PaymentSqlNumber(ParameterValues(10)) & _
                 " AND ModifyUser = " & PaymentSqlNumber(ParameterValues(12)) & _
-                " AND PledgeID = " & PaymentSqlNumber(ParameterValues(5))
+                " AND PledgeID = " & PaymentSqlNumber(ParameterValues(5)) & _
+                " ORDER BY ID"
 
         Dim ds As New DataSet
         ds = QuerryDatabase(strSQL, "Payment")
