@@ -139,7 +139,7 @@ Err_:
         End If
 
 Err_:
-        Return False
+        Throw Err.GetException()
     End Function
 
     Public Function TendersCCId(ByVal no As String) As Short
@@ -346,7 +346,7 @@ Err_:
         End If
 
 Err_:
-        Return False
+        Throw Err.GetException()
     End Function
 
     Public Function TendersCheckId(ByVal number As String) As Short
