@@ -40,7 +40,7 @@ namespace Finisar.SQLite
         }
     }
 
-    public class SQLiteCommand
+    public class SQLiteCommand : IDisposable
     {
         public SQLiteConnection Connection { get; set; }
         public string CommandText { get; set; }
@@ -50,24 +50,32 @@ namespace Finisar.SQLite
             using (var cmd = new SqliteCommand(CommandText, Connection.Inner))
                 return cmd.ExecuteNonQuery();
         }
+
+        // Each call above opens and closes its own statement, so none is left to release.
+        public void Dispose()
+        {
+        }
     }
 
-    public class SQLiteDataAdapter
+    public class SQLiteDataAdapter : IDisposable
     {
-        private readonly string sql;
-        private readonly SQLiteConnection connection;
+        public SQLiteCommand SelectCommand { get; private set; }
 
         public SQLiteDataAdapter(string sql, SQLiteConnection connection)
         {
-            this.sql = sql;
-            this.connection = connection;
+            SelectCommand = new SQLiteCommand { CommandText = sql, Connection = connection };
         }
 
         public int Fill(DataSet dataSet, string srcTable)
         {
-            using (var cmd = new SqliteCommand(sql, connection.Inner))
+            using (var cmd = new SqliteCommand(SelectCommand.CommandText, SelectCommand.Connection.Inner))
             using (var adapter = new SqliteDataAdapter(cmd))
                 return adapter.Fill(dataSet, srcTable);
+        }
+
+        public void Dispose()
+        {
+            SelectCommand.Dispose();
         }
     }
 }

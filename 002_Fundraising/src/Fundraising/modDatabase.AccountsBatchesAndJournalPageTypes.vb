@@ -6,7 +6,7 @@ Partial Public Module modDatabase
     Public Function InsertAccount(ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("INSERT INTO [Accounts] (AccountName, [Description], AccType, AccountNumber, RoutingNumber, BankName, BankAddress1, BankAddress2, BankCSZ, [Note], Active) VALUES ('" & SqlText(ParameterValues(0)) & "','" & SqlText(ParameterValues(1)) & "'," & ParameterValues(2) & ",'" & SqlText(ParameterValues(3)) & "','" & SqlText(ParameterValues(4)) & "','" & SqlText(ParameterValues(5)) & "','" & SqlText(ParameterValues(6)) & "','" & SqlText(ParameterValues(7)) & "','" & SqlText(ParameterValues(8)) & "','" & SqlText(ParameterValues(9)) & "'," & ParameterValues(10) & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -14,7 +14,7 @@ db_handler:
     Public Function UpdateAccount(ByVal id As Int16, ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("UPDATE [Accounts] SET AccountName = '" & SqlText(ParameterValues(0)) & "', [Description] = '" & SqlText(ParameterValues(1)) & "', AccType = " & ParameterValues(2) & ", AccountNumber = '" & SqlText(ParameterValues(3)) & "', RoutingNumber = '" & SqlText(ParameterValues(4)) & "', BankName= '" & SqlText(ParameterValues(5)) & "', BankAddress1 = '" & SqlText(ParameterValues(6)) & "', BankAddress2 = '" & SqlText(ParameterValues(7)) & "', BankCSZ = '" & SqlText(ParameterValues(8)) & "', [Note] = '" & SqlText(ParameterValues(9)) & "', Active = " & ParameterValues(10) & " WHERE (AccID = " & id & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -62,7 +62,7 @@ db_handler:
     Public Function InsertBatch(ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("INSERT INTO [Batches] (BatchName, dCampaign, dCurrency, dPaymentType, dAccount, dOrganization, dLetterSend, dLetterID, Active, BatchOpen) VALUES ('" & SqlText(ParameterValues(0)) & "'," & ParameterValues(1) & "," & ParameterValues(2) & "," & ParameterValues(3) & "," & ParameterValues(4) & "," & ParameterValues(5) & "," & ParameterValues(6) & "," & ParameterValues(7) & "," & ParameterValues(8) & "," & ParameterValues(9) & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -70,7 +70,7 @@ db_handler:
     Public Function UpdateBatch(ByVal id As Int16, ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("UPDATE [Batches] SET BatchName = '" & SqlText(ParameterValues(0)) & "', dCampaign = " & ParameterValues(1) & ", dCurrency = " & ParameterValues(2) & ", dPaymentType = " & ParameterValues(3) & ", dAccount = " & ParameterValues(4) & ", dOrganization = " & ParameterValues(5) & ", dLetterSend = " & ParameterValues(6) & ", dLetterID = " & ParameterValues(7) & ", Active = " & ParameterValues(8) & " WHERE (BatchID = " & id & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -185,7 +185,7 @@ db_handler:
     Public Function InsertJournalPageType(ByVal ParamArray ParameterValues() As Object) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("INSERT INTO [Journal_PageTypes] (PageTypeName, DefaultPrice, cPageTypeID, PageTypeActive) VALUES ('" & SqlText(ParameterValues(0)) & "'," & CDec(ParameterValues(1)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlText(ParameterValues(2)) & "'," & ParameterValues(3) & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -193,7 +193,7 @@ db_handler:
     Public Function UpdateJournalPageType(ByVal id As Int16, ByVal Name As String, ByVal DefaultPrice As String, ByVal cID As String, ByVal Active As Int16) As Boolean
         On Error GoTo db_handler
         ExecuteCommand("UPDATE [Journal_PageTypes] SET [PageTypeName] = '" & SqlText(Name) & "', DefaultPrice = " & CDec(DefaultPrice).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", cPageTypeID = '" & SqlText(cID) & "', PageTypeActive = " & Active & " WHERE (PageTypeID = " & id & ")")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function
@@ -251,7 +251,7 @@ db_handler:
         On Error GoTo db_handler
         ExecuteCommand("INSERT INTO [Journal] (idCampaign, JournalTypeID, idCurrency, PageValue, JournalDate, PageText, Active, JournalDetails)" & _
          " VALUES (" & ParameterValues(0) & "," & ParameterValues(1) & "," & ParameterValues(2) & "," & ParameterValues(3) & ",'" & SqlText(ParameterValues(4)) & "'," & ParameterValues(5) & "," & ParameterValues(6) & ",'" & SqlText(ParameterValues(7)) & "')")
-        Return True
+        Return Not cmdFailed
 db_handler:
         Return False
     End Function

@@ -128,7 +128,7 @@ Partial Public Module modDatabase
         Replace(ParameterValues(7) & "", "'", "''") & "','" & _
         Replace(ParameterValues(8) & "", "'", "''") & "','" & _
         Replace(ParameterValues(9) & "", "'", "''") & "')")
-        Return True
+        Return Not cmdFailed
 
 ErrorHandler:
         Return False
@@ -151,7 +151,7 @@ ErrorHandler:
                        "[Country] = '" & Replace(ParameterValues(8) & "", "'", "''") & "', " & _
                        "[Details] = '" & Replace(ParameterValues(9) & "", "'", "''") & "' WHERE " & _
                        "(id = " & CLng(ParameterValues(0)) & ")")
-        Return True
+        Return Not cmdFailed
 
 ErrorHandler:
         Return False
@@ -161,7 +161,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         ExecuteCommand("DELETE FROM Donors_Addresses WHERE id = " & ID)
-        Return True
+        Return Not cmdFailed
 
 ErrorHandler:
         Return False

@@ -21,7 +21,7 @@ err_:
         On Error GoTo err_
 
         ExecuteCommand("DELETE FROM Donors_Communications WHERE id = " & ID)
-        Return True
+        Return Not cmdFailed
 
 err_:
         Return False
@@ -150,7 +150,7 @@ err_:
         On Error GoTo err_
 
         ExecuteCommand("DELETE FROM Donors_Occasions WHERE id = " & ID)
-        Return True
+        Return Not cmdFailed
 
 err_:
         Return False
@@ -279,7 +279,7 @@ err_:
 
         ' perform the insertion
         ExecuteCommand("INSERT INTO [Donors_Occasions_Types] ([name], [frequency], Active) VALUES ('" & SqlLiteral(ParameterValues(0)) & "'," & ParameterValues(1) & "," & ParameterValues(2) & ")")
-        Return True
+        Return Not cmdFailed
 
 err_:
         Return False ' error on INSERT
@@ -289,7 +289,7 @@ err_:
         On Error GoTo err_
 
         ExecuteCommand("UPDATE [Donors_Occasions_Types] SET [name] = '" & SqlLiteral(Name) & "', Active = " & Active & ", frequency = " & frequency & " WHERE (idOccasionTYpe = " & id & ")")
-        Return True
+        Return Not cmdFailed
 
 err_:
         Return False

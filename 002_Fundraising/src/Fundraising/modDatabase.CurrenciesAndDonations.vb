@@ -151,7 +151,7 @@ Partial Public Module modDatabase
         "(CurrencyName, Active) " & _
         "VALUES ('" & Replace(CStr(ParameterValues(0)), "'", "''") & "',1)" _
         )
-        Return True
+        Return Not cmdFailed
 bye:
         Return False
     End Function
@@ -162,7 +162,7 @@ bye:
         "CurrencyName = '" & Replace(Name, "'", "''") & "', " & _
         "Active = " & Active & _
         " WHERE (CurrencyID = " & CurrencyID & ")")
-        Return True
+        Return Not cmdFailed
 bye:
         Return False
     End Function

@@ -17,7 +17,7 @@ Partial Public Module modDatabase
                        "Member2, " & _
                        "DD) " & _
                        "VALUES (" & ParameterValues(0) & "," & ParameterValues(1) & "," & ParameterValues(2) & "," & ParameterValues(3) & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
@@ -30,14 +30,14 @@ Failed:
                        "Member2 = " & ParameterValues(2) & ", " & _
                        "DD = " & ParameterValues(3) & "" & _
                        " WHERE (idRelation = " & id & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
     Public Function DeleteFamilyRelation(ByVal ID As Short) As Boolean
         On Error GoTo Failed
         ExecuteCommand("DELETE FROM [Donors_Family_Relations] WHERE (idRelation = " & ID & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
@@ -230,14 +230,14 @@ Problem:
                        "HNickName = '" & SqlText(ParameterValues(27)) & "', " & _
                        "HBirthDate = '" & SqlText(ParameterValues(28)) & "'" & _
                        " WHERE (MemberID = " & MemberID & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
     Public Function DeleteFamilyMember(ByVal ID As Short) As Boolean
         On Error GoTo Failed
         ExecuteCommand("DELETE FROM [Donors_Family_Members] WHERE (MemberID = " & ID & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
@@ -330,7 +330,7 @@ Problem:
                        "([name], " & _
                        "Active) " & _
                        "VALUES ('" & Replace(CStr(ParameterValues(0)), "'", "''") & "'," & ParameterValues(1) & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function
@@ -341,7 +341,7 @@ Failed:
                        "[name] = '" & Replace(Name, "'", "''") & "', " & _
                        "Active = " & Active & "" & _
                        " WHERE (idRelationType = " & id & ")")
-        Return True
+        Return Not cmdFailed
 Failed:
         Return False
     End Function

@@ -15,13 +15,13 @@ Partial Public Module modDatabase
 			"Active = " & ParameterValues(6) & ", " & _
 			"JournalDetails = '" & EscapeSqlText(ParameterValues(7)) & "' " & _
 			"WHERE (JournalID = " & id & ")")
-		Return True
+		Return Not cmdFailed
 err_:
 	End Function
 	Public Function DeleteJournal(ByVal id As Short, ByVal Active As Short) As Boolean
 		On Error GoTo err_
 		ExecuteCommand("UPDATE [Journal] SET Active = " & Active & " WHERE (JournalID = " & id & ")")
-		Return True
+		Return Not cmdFailed
 err_:
 	End Function
 	Public Function GetJournalId() As Short
@@ -61,7 +61,7 @@ err_:
 			ParameterValues(1) & "," & _
 			ParameterValues(2) & "," & _
 			ParameterValues(3) & ")")
-		Return True
+		Return Not cmdFailed
 	End Function
 	Public Function JournalDeleteDonor(ByVal JDID As Short) As Boolean
 		On Error GoTo err_
@@ -70,7 +70,7 @@ err_:
 			"WHERE JournalID = (SELECT idJournal FROM Journal_Donors WHERE JDID = " & JDID & ")")
 		ExecuteCommand("UPDATE Pledges SET Status = 4 WHERE PledgeID = (SELECT idPledge FROM Journal_Donors WHERE JDID = " & JDID & ")")
 		ExecuteCommand("DELETE FROM Journal_Donors WHERE JDID = " & JDID)
-		Return True
+		Return Not cmdFailed
 err_:
 	End Function
 	Public Function GetJournalDonorId(ByVal JDID As Short) As Short
@@ -139,14 +139,14 @@ err_:
             & EscapeSqlText(ParameterValues(0)) & "','" _
             & EscapeSqlText(ParameterValues(1)) & "'," _
             & ParameterValues(2) & ")")
-        Return True
+        Return Not cmdFailed
 err_:
     End Function
 	Public Function DeleteJournalHonoree(ByVal idHonoree As Short) As Boolean
 		On Error GoTo err_
 
 		ExecuteCommand("DELETE FROM Journal_Honorees WHERE idHonoree = " & idHonoree)
-		Return True
+		Return Not cmdFailed
 err_:
 	End Function
 End Module

@@ -236,7 +236,7 @@ Partial Public Module modDatabase
             Replace(CStr(ParameterValues(2)), "'", "''") & "','" & Replace(CStr(ParameterValues(3)), "'", "''") & "')"
         ' Any failure jumps to the handler, so the caller sees False and gets no error detail.
         ExecuteCommand(strSQL)
-        Return True
+        Return Not cmdFailed
 l_hell:
         Return False
     End Function
@@ -249,7 +249,7 @@ l_hell:
         ExecuteCommand("UPDATE [Letters] SET [Name] = '" & Replace(Name, "'", "''") & "', [Type] = " & Type & _
                     ", Description = '" & Replace(Description, "'", "''") & "', LetterText = '" & Replace(Letter, "'", "''") & "' WHERE (LetterID = " & _
                     LetterID & ")")
-        Return True
+        Return Not cmdFailed
 l_Hell:
         Return False
     End Function
@@ -257,7 +257,7 @@ l_Hell:
     Function DeleteLetter(ByVal LetterID As Short) As Boolean
         On Error GoTo l_hell
         ExecuteCommand("DELETE FROM Letters WHERE LetterID = " & LetterID)
-        Return True
+        Return Not cmdFailed
 l_hell:
         Return False
     End Function

@@ -249,7 +249,7 @@ ErrHandler:
             "', cOrgID = '" & EscapeSqlText(ParameterValues(11)) & _
             "', Active = " & ParameterValues(12) & _
             " WHERE (OrgID = " & OrgID & ")")
-        Return True
+        Return Not cmdFailed
 
 ErrHandler:
         Return False
@@ -384,7 +384,7 @@ ErrHandler:
                             EscapeSqlText(ParameterValues(0)) & _
                             "'," & ParameterValues(1) & _
                             ")")
-        Return True
+        Return Not cmdFailed
 
 ErrHandler:
         Return False
@@ -408,7 +408,7 @@ ErrHandler:
             "SET [AccTypeName] = '" & EscapeSqlText(Name) & _
             "', AccTypeActive = " & Active & _
             " WHERE (AccTypeID = " & id & ")")
-        Return True
+        Return Not cmdFailed
 
 ErrHandler:
         Return False

@@ -13,7 +13,7 @@ Partial Public Module modDatabase
                 ParameterValues(11) & "," & ParameterValues(12) & "," & ParameterValues(13) & "," & ParameterValues(14) & "," & ParameterValues(15) & "," & ParameterValues(16) & "," & _
                 ParameterValues(17) & "," & ParameterValues(18) & ")"
         ExecuteCommand(sql)
-        Return True
+        Return Not cmdFailed
         Exit Function
 hell:
         Return False
@@ -36,7 +36,7 @@ hell:
                 ", idJournal = " & ParameterValues(18) & _
             " WHERE (PledgeID = " & PledgesID & ")"
         ExecuteCommand(sql)
-        Return True
+        Return Not cmdFailed
         Exit Function
 hell:
         Return False
@@ -225,7 +225,7 @@ hell:
         Dim sql As String
         sql = "INSERT INTO [Tickets] ([Type], aDate, [aTo], [aFrom], [Subject], [Body]) VALUES (" & ParameterValues(0) & ",'" & SqlText(ParameterValues(1)) & "'," & ParameterValues(2) & "," & ParameterValues(3) & ",'" & SqlText(ParameterValues(4)) & "','" & SqlText(ParameterValues(5)) & "')"
         ExecuteCommand(sql)
-        Return True
+        Return Not cmdFailed
         Exit Function
 hell:
         Return False
@@ -239,7 +239,7 @@ hell:
             ", [aFrom] = " & ParameterValues(3) & ", [Subject] ='" & SqlText(ParameterValues(4)) & _
             "', [Body] = '" & SqlText(ParameterValues(5)) & "' WHERE (TicketID = " & TicketID & ")"
         ExecuteCommand(sql)
-        Return True
+        Return Not cmdFailed
         Exit Function
 hell:
         Return False
@@ -255,7 +255,7 @@ hell:
         Dim sql As String
         sql = "DELETE FROM Tickets WHERE TicketID = " & TicketID
         ExecuteCommand(sql)
-        Return True
+        Return Not cmdFailed
         Exit Function
 hell:
         Return False

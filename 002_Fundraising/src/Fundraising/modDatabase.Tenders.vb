@@ -71,7 +71,7 @@ Partial Public Module modDatabase
                 SqlText(ParameterValues(6)) & "'," & _
                 SqlNumber(ParameterValues(7)) & ")"
         ExecuteCommand(SQL)
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -91,7 +91,7 @@ Err_:
                     "Active = " & SqlNumber(ParameterValues(7)) & " " & _
                 "WHERE (id = " & SqlNumber(ParameterValues(0)) & ")"
         ExecuteCommand(SQL)
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -102,7 +102,7 @@ Err_:
         ExecuteCommand("UPDATE [Tenders_CC] SET " & _
                 "Active = " & Active & " " & _
             "WHERE (id = " & ID & ")")
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -267,7 +267,7 @@ Err_:
                 SqlText(ParameterValues(7)) & "'," & _
                 SqlNumber(ParameterValues(8)) & ")"
         ExecuteCommand(SQL)
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -288,7 +288,7 @@ Err_:
                     "Active = " & SqlNumber(ParameterValues(8)) & " " & _
                 "WHERE (id = " & SqlNumber(ParameterValues(0)) & ")"
         ExecuteCommand(SQL)
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -299,7 +299,7 @@ Err_:
         ExecuteCommand("UPDATE [Tenders_Checks] SET " & _
                 "Active = " & Active & " " & _
             "WHERE (id = " & ID & ")")
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -310,7 +310,7 @@ Err_:
         ExecuteCommand("UPDATE [Tenders_Checks] SET " & _
                 "Used = 1 " & _
             "WHERE (id = " & ID & ")")
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False
@@ -432,7 +432,7 @@ Err_:
                 SqlNumber(ParameterValues(7)) & ",'" & _
                 SqlText(ParameterValues(8)) & "')"
         ExecuteCommand(SQL)
-        Return True
+        Return Not cmdFailed
 
 Err_:
         Return False

@@ -98,7 +98,7 @@ Err:    Return False
         On Error GoTo Err
         ' The id is a Short, so only ids from -32768 to 32767 can be updated here.
         ExecuteCommand("UPDATE [Donors_Title] SET [TitleName] = '" & Replace(Name, "'", "''") & "', Active = " & Active & " WHERE (idTitle = " & id & ")")
-        Return True
+        Return Not cmdFailed
 Err:    Return False
     End Function
 
@@ -232,7 +232,7 @@ Err:    Return False
     Public Function UpdateDonorGroup(ByVal id As Short, ByVal Name As String, ByVal Details As String, ByVal Active As Short) As Boolean
         On Error GoTo Err
         ExecuteCommand("UPDATE [Donors_Groups] SET [GroupName] = '" & Replace(Name, "'", "''") & "', GroupDetails = '" & Replace(Details, "'", "''") & "', Active = " & Active & " WHERE (idGroup = " & id & ")")
-        Return True
+        Return Not cmdFailed
 Err:    Return False
     End Function
 
@@ -303,7 +303,7 @@ Err:    Return False
     Public Function DeleteDonorGroupMembership(ByVal idMembership As Short) As Boolean
         On Error GoTo Err
         ExecuteCommand("DELETE FROM [Donors_Groups_Memberships] WHERE idMembership = " & idMembership)
-        Return True
+        Return Not cmdFailed
 Err:    Return False
     End Function
 

@@ -7,6 +7,7 @@ Imports Finisar.SQLite
 Namespace fundraising
 Partial Public Module modDatabase
     Private cnnSQLite As New SQLiteConnection ' only one instance allowed
+    Private cmdFailed As Boolean
 
     Private Function ConnexString() As String
     If optUseLocalDatabase Then
@@ -17,7 +18,7 @@ Partial Public Module modDatabase
       dbSqLiteFileName &= "db1.db"
       Return "Data Source=" & dbSqLiteFileName & ";New=False;Version=3"
     Else
-        Return "data source=" & optDBServer & ";Integrated Security=SSPI;uid=" & optDBuid & ";password=" & optDBpwd & ";Initial Catalog=" & optDBdatabase
+        Return "data source=" & optDBServer & IIf(optDBuid = "", ";Integrated Security=SSPI", ";uid=" & optDBuid & ";password=" & optDBpwd) & ";Initial Catalog=" & optDBdatabase
     End If
     End Function
     Private Sub SetConnection()
@@ -26,7 +27,9 @@ Partial Public Module modDatabase
         'the sub sleeps 5s just to let LastStatementInterface.Dispose() finish; then disposes the connection (which in turn disposes the statement)
         Try
     System.Threading.Thread.Sleep(5000)
+    SyncLock cnnSQLite
     cnnSQLite.Dispose()
+    End SyncLock
     Catch ex As Exception
         End Try
     End Sub
@@ -36,6 +39,7 @@ Partial Public Module modDatabase
             Dim cnnSQLiteLocal As SQLiteConnection
             Dim dtaSQLite As SQLiteDataAdapter = Nothing
             Dim dtsSQLite As DataSet = Nothing
+            SyncLock cnnSQLite
             Try
                 If cnnSQLite.State = ConnectionState.Open Then
                     'and reuse it
@@ -57,7 +61,13 @@ Partial Public Module modDatabase
                  "   connection: " & ConnexString() & vbNewLine & vbNewLine & _
                  "            query: " & sqlString & vbNewLine & vbNewLine & _
                  vbNewLine & ex.ToString)
+            Finally
+                If dtaSQLite IsNot Nothing Then
+                    If dtaSQLite.SelectCommand IsNot Nothing Then dtaSQLite.SelectCommand.Dispose()
+                    dtaSQLite.Dispose()
+                End If
             End Try
+            End SyncLock
         Else
             Dim c As New SqlClient.SqlConnection
             Dim cs As String = ConnexString()
@@ -87,6 +97,7 @@ Partial Public Module modDatabase
         If optUseLocalDatabase Then
             Dim cnnSQLiteLocal As SQLiteConnection
             Dim dtaSQLite As SQLiteDataAdapter = Nothing
+            SyncLock cnnSQLite
             Try
                 If cnnSQLite.State = ConnectionState.Open Then
                     'and reuse it
@@ -106,7 +117,13 @@ Partial Public Module modDatabase
                  "   connection: " & ConnexString() & vbNewLine & vbNewLine & _
                  "            query: " & sqlString & vbNewLine & vbNewLine & _
                  vbNewLine & ex.ToString)
+            Finally
+                If dtaSQLite IsNot Nothing Then
+                    If dtaSQLite.SelectCommand IsNot Nothing Then dtaSQLite.SelectCommand.Dispose()
+                    dtaSQLite.Dispose()
+                End If
             End Try
+            End SyncLock
         Else
             Dim c As New SqlClient.SqlConnection
             Dim cs As String = ConnexString()
@@ -129,8 +146,10 @@ Partial Public Module modDatabase
     End Sub
     Private Sub ExecuteCommand(ByVal sqlString As String)
         'uses sqlite DbCommand.ExecuteQuery to run a sql statement (typically update or insert)
+        cmdFailed = False
         If optUseLocalDatabase Then
             Dim cs As String = ConnexString()
+            SyncLock cnnSQLite
             Try
                 Dim cnnSQLiteLocal As SQLiteConnection
                 If cnnSQLite.State = ConnectionState.Open Then
@@ -142,16 +161,19 @@ Partial Public Module modDatabase
                     cnnSQLite.Open()
                     cnnSQLiteLocal = cnnSQLite
                 End If
-                Dim dbcSQLite As New SQLiteCommand
+                Using dbcSQLite As New SQLiteCommand
                 dbcSQLite.Connection = cnnSQLiteLocal
                 dbcSQLite.CommandText = sqlString
                 dbcSQLite.ExecuteNonQuery()
+                End Using
             Catch ex As Exception
+                cmdFailed = True
                 MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                  "   connection: " & cs & vbNewLine & vbNewLine & _
                  "            query: " & sqlString & vbNewLine & vbNewLine & _
                  vbNewLine & ex.ToString)
             End Try
+            End SyncLock
         Else
             Dim cs As String = ConnexString()
             Dim cnnSqlServer As SqlConnection = Nothing
@@ -164,6 +186,7 @@ Partial Public Module modDatabase
                 sqlComm.ExecuteNonQuery()
                 cnnSqlServer.Close()
             Catch ex As Exception
+                cmdFailed = True
                 MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                                 "   connection: " & cs & vbNewLine & vbNewLine & _
                                 "            query: " & sqlString & vbNewLine & vbNewLine & _
@@ -246,14 +269,14 @@ Partial Public Module modDatabase
     Public Function InsertUser(ByVal UserName As String, ByVal Password As String, ByVal Details As String, ByVal UserType As Short, ByVal UserRights As String, ByVal Active As Boolean) As Boolean
         On Error GoTo err_InsertUser
         ExecuteCommand("INSERT INTO [Users] (UserName, [Password], Details, UserType, UserRights, [Active]) VALUES ('" & Replace(UserName, "'", "''") & "','" & Replace(Password, "'", "''") & "','" & Replace(Details, "'", "''") & "'," & UserType & ",'" & Replace(UserRights, "'", "''") & "'," & Active * -1 & ")")
-        Return True
+        Return Not cmdFailed
 err_InsertUser:
         Return False
     End Function
     Public Function UpdateUser(ByVal UserID As Short, ByVal UserName As String, ByVal Password As String, ByVal Details As String, ByVal UserType As Short, ByVal UserRights As String, ByVal Active As Boolean) As Boolean
         On Error GoTo err_UpdateUser
         ExecuteCommand("UPDATE [Users] SET UserName = '" & Replace(UserName, "'", "''") & "', [Password]= '" & Replace(Password, "'", "''") & "', Details = '" & Replace(Details, "'", "''") & "', UserType = " & UserType & ", UserRights = '" & Replace(UserRights, "'", "''") & "', [Active] = " & Active * -1 & " WHERE (UserID = " & UserID & ")")
-        Return True
+        Return Not cmdFailed
 err_UpdateUser:
         Return False
     End Function
