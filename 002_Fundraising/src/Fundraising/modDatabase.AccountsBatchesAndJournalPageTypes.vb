@@ -33,6 +33,7 @@ db_handler:
 #Region "Batch"
 
     Public Sub GetListOfBatches(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Int16, Optional ByVal SelectID As Int16 = -1)
+        lv.BeginUpdate()
         Try
             Dim dsBatches As New System.Data.DataSet
             Dim item As System.Windows.Forms.ListViewItem
@@ -40,7 +41,6 @@ db_handler:
             Dim act As String = ""
             dsBatches = QuerryDatabase(strSQL, "dt")
             lv.Items.Clear()
-            lv.BeginUpdate()
             Dim c As Int16
             For c = 0 To dsBatches.Tables("dt").Rows.Count - 1
                 If dsBatches.Tables("dt").Rows(c).Item("BatchOpen") = 1 Then
@@ -55,6 +55,7 @@ db_handler:
             dsBatches.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -128,13 +129,13 @@ db_handler:
 #Region "Journal"
 
     Public Sub GetListOfJournalPageTypes(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Int16, Optional ByVal SelectID As Int16 = -1)
+        lv.BeginUpdate()
         Try
             Dim dsJournalPageTypes As New System.Data.DataSet
             Dim item As System.Windows.Forms.ListViewItem
             Dim strSQL As String = "SELECT * FROM [Journal_PageTypes] WHERE" & " PageTypeActive = " & ShowDeleted
             dsJournalPageTypes = QuerryDatabase(strSQL, "dt")
             lv.Items.Clear()
-            lv.BeginUpdate()
             Dim x As Int16
             For x = 0 To dsJournalPageTypes.Tables("dt").Rows.Count - 1
                 item = lv.Items.Add(dsJournalPageTypes.Tables("dt").Rows(x).Item("PageTypeName"))
@@ -152,17 +153,18 @@ db_handler:
             dsJournalPageTypes.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
 
     Public Sub GetListOfJournalPageTypesDrop(ByRef cb As System.Windows.Forms.ComboBox, ByRef iJournalPageTypes() As Int16, Optional ByVal SelectedID As Int16 = -1)
         Dim strSQL As String = "SELECT * FROM [Journal_PageTypes] WHERE" & " PageTypeActive = 1"
+        cb.BeginUpdate()
         Try
             Dim dsJournalPageTypes As New System.Data.DataSet
             dsJournalPageTypes = QuerryDatabase(strSQL, "dt")
             cb.Items.Clear()
-            cb.BeginUpdate()
             Dim x As Int16
             For x = 0 To dsJournalPageTypes.Tables("dt").Rows.Count - 1
                 cb.Items.Add(dsJournalPageTypes.Tables("dt").Rows(x).Item("PageTypeName"))
@@ -173,6 +175,7 @@ db_handler:
             dsJournalPageTypes.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
              "   connection: " & ConnexString() & ControlChars.NewLine & ControlChars.NewLine & _
              "            query: " & strSQL & ControlChars.NewLine & ControlChars.NewLine & _
@@ -224,12 +227,12 @@ db_handler:
     End Function
 
     Public Sub GetListOfJournals(ByRef lv As System.Windows.Forms.ListView, ByVal strSQL As String)
+        lv.BeginUpdate()
         Try
             Dim dsJournals As New System.Data.DataSet
             Dim item As System.Windows.Forms.ListViewItem
             dsJournals = QuerryDatabase(strSQL, "Journal")
             lv.Items.Clear()
-            lv.BeginUpdate()
             Dim c As Int16
             For c = 0 To dsJournals.Tables("Journal").Rows.Count - 1
                 item = lv.Items.Add(dsJournals.Tables("Journal").Rows(c).Item("CmpName"))
@@ -243,6 +246,7 @@ db_handler:
             dsJournals.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub

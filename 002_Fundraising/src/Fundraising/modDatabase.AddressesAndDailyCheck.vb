@@ -16,6 +16,7 @@ Partial Public Module modDatabase
     ''' </summary>
     Public Sub GetListOfAddresses(ByRef lv As System.Windows.Forms.ListView, ByVal DonorID As Short, Optional ByVal SelectID As Short = -1)
 
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim lvi As ListViewItem
@@ -26,7 +27,6 @@ Partial Public Module modDatabase
 
             ds = QuerryDatabase(SQL, "DA")
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             For i = 0 To ds.Tables("DA").Rows.Count - 1
 
@@ -103,6 +103,7 @@ Partial Public Module modDatabase
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             Call dbError()
             Exit Sub
         End Try

@@ -61,6 +61,7 @@ err_:
 #Region "Occasions"
 
     Public Sub GetListOfOccasions(ByRef lv As System.Windows.Forms.ListView, ByVal DonorID As Short, Optional ByVal SelectID As Short = -1)
+        lv.BeginUpdate()
         Try
 
             Dim ds As New System.Data.DataSet
@@ -74,7 +75,6 @@ err_:
 
             ' fill the ListView with the donor's occasions
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             For i = 0 To ds.Tables("DO").Rows.Count - 1
                 l = lv.Items.Add(Format(CDate(ds.Tables("DO").Rows(i).Item("aDate")), modOptions.DateFormat))
@@ -203,6 +203,7 @@ err_:
     End Function
 
     Public Sub GetListOfOccasionsTypes(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Short, Optional ByVal SelectID As Short = -1)
+        lv.BeginUpdate()
         Try
             Dim ds As New System.Data.DataSet
             Dim SQL As String
@@ -215,7 +216,6 @@ err_:
 
             ' fill the ListView with the occasion types
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             For i = 0 To ds.Tables("DOT").Rows.Count - 1
                 l = lv.Items.Add(ds.Tables("DOT").Rows(i).Item("name"))
@@ -233,6 +233,7 @@ err_:
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -242,13 +243,13 @@ err_:
 
         SQL = "SELECT * FROM [Donors_Occasions_Types] WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New System.Data.DataSet
             ds = QuerryDatabase(SQL, "DOT")
 
             cb.Items.Clear()
 
-            cb.BeginUpdate()
 
             Dim i As Short
 
@@ -267,6 +268,7 @@ err_:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                    "   connection: " & ConnexString() & vbCrLf & vbCrLf & _
                    "            query: " & SQL & vbCrLf & vbCrLf & vbCrLf & ex.ToString())

@@ -67,12 +67,12 @@ Partial Public Module modDatabase
             "FROM [Currency] " & _
             "WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             ds = QuerryDatabase(strSQL, "Cur")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
             Dim i As Short
             ' Here iCurrency(i) lines up with combo item i, since no extra item is added first.
             For i = 0 To ds.Tables("Cur").Rows.Count - 1
@@ -90,6 +90,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             cb.EndUpdate()
         Catch myError As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
             "   connection: " & ConnexString() & _
             vbCrLf & vbCrLf & "            query: " & strSQL & _
@@ -109,6 +110,7 @@ Partial Public Module modDatabase
             "FROM [Currency] " & _
             "WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             ds = QuerryDatabase(strSQL, "Cur")
@@ -117,7 +119,6 @@ Partial Public Module modDatabase
             ' Item 0 is the "-" placeholder with ID 0, so iCurrency(k) is the ID for combo item k.
             ' The array needs one more slot than there are active currencies.
             cb.Items.Clear()
-            cb.BeginUpdate()
             cb.Items.Add("-")
             iCurrency(0) = 0
             Dim i As Short
@@ -135,6 +136,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             cb.EndUpdate()
         Catch myError As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
             "   connection: " & ConnexString() & _
             vbCrLf & vbCrLf & "            query: " & strSQL & _
@@ -196,12 +198,12 @@ bye:
     ''' </summary>
     Public Sub GetListOfDonations(ByRef lv As ListView, ByVal strSQL As String, Optional ByVal SelectID As Short = -1)
 
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             ds = QuerryDatabase(strSQL, "Payment")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             Dim i As Short, item As ListViewItem
             For i = 0 To ds.Tables("Payment").Rows.Count - 1
                 item = lv.Items.Add(ds.Tables("Payment").Rows(i)("FirstName") & " " & ds.Tables("Payment").Rows(i)("LastName"))
@@ -219,6 +221,7 @@ bye:
             ds.Dispose()
             lv.EndUpdate()
         Catch myError As Exception
+            lv.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
             "   connection: " & ConnexString() & _
             vbCrLf & vbCrLf & "            query: " & strSQL & _

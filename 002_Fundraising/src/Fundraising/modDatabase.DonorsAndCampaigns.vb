@@ -156,6 +156,7 @@ Problem:
 #Region "Cmp"
     Sub GetListOfCmp(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Int16, Optional ByVal SelectID As Int16 = -1)
 
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As ListViewItem
@@ -165,7 +166,6 @@ Problem:
             sSql = "SELECT * FROM [Cmp] WHERE Active = " & ShowDeleted
             ds = QuerryDatabase(sSql, "Cmp")
             lv.Items.Clear()
-            lv.BeginUpdate()
             For j = 0 To ds.Tables("Cmp").Rows.Count - 1
                 i = lv.Items.Add(ds.Tables("Cmp").Rows(j)("CmpName"))
                 If Not IsDBNull(ds.Tables("Cmp").Rows(j)("cCmpID")) Then
@@ -182,6 +182,7 @@ Problem:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -190,9 +191,9 @@ Problem:
         Dim ds As New DataSet
         Dim i As Short
         Dim sql As String = "SELECT CmpID, CmpName FROM [Cmp] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             cb.Items.Clear()
-            cb.BeginUpdate()
             ds = QuerryDatabase(sql, "Cmp")
             If AddAll = True Then
                 cb.Items.Add("All")
@@ -215,6 +216,7 @@ Problem:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & "   connection: " & ConnexString & vbCrLf & vbCrLf & "            query: " & sql & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
             dbError()
         End Try
@@ -224,9 +226,9 @@ Problem:
         Dim ds As New DataSet
         Dim i As Int16
         Dim sql As String = "SELECT CmpID, CmpName FROM [Cmp] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             cb.Items.Clear()
-            cb.BeginUpdate()
             ds = QuerryDatabase(sql, "Cmp")
             For i = 0 To ds.Tables("Cmp").Rows.Count - 1
                 cb.Items.Add(ds.Tables("Cmp").Rows(i).Item("CmpName"))
@@ -242,6 +244,7 @@ Problem:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & "   connection: " & ConnexString & vbCrLf & vbCrLf & "            query: " & sql & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
             dbError()
         End Try
@@ -251,9 +254,9 @@ Problem:
         Dim ds As New DataSet
         Dim i As Int16
         Dim sql As String = "SELECT CmpID, CmpName FROM [Cmp] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             cb.Items.Clear()
-            cb.BeginUpdate()
             ds = QuerryDatabase(sql, "Cmp")
             cb.Items.Add("-")
             iCmp(0) = 0
@@ -271,6 +274,7 @@ Problem:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & "   connection: " & ConnexString & vbCrLf & vbCrLf & "            query: " & sql & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
             dbError()
         End Try
@@ -339,6 +343,7 @@ Problem:
 #Region "Curency"
     Sub GetListOfCurrency(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Int16, Optional ByVal SelectID As Int16 = -1)
 
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As ListViewItem
@@ -348,7 +353,6 @@ Problem:
             sSql = "SELECT CurrencyID, CurrencyName FROM [Currency] WHERE Active = " & ShowDeleted
             ds = QuerryDatabase(sSql, "Cur")
             lv.Items.Clear()
-            lv.BeginUpdate()
             For j = 0 To ds.Tables("Cur").Rows.Count - 1
                 i = lv.Items.Add(ds.Tables("Cur").Rows(j)("CurrencyName"))
                 i.Tag = ds.Tables("Cur").Rows(j)("CurrencyID")
@@ -358,6 +362,7 @@ Problem:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub

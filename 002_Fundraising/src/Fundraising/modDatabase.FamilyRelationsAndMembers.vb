@@ -274,6 +274,7 @@ Problem:
 
 
     Public Sub GetListOfFamilyRelationTypes(ByRef lv As ListView, ByVal ShowDeleted As Short, Optional ByVal SelectID As Short = -1)
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim lvItem As ListViewItem
@@ -282,7 +283,6 @@ Problem:
             ds = QuerryDatabase(sql, "DFRT")
             'empty the listview
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i As Short = 0 To ds.Tables("DFRT").Rows.Count - 1
                 'Showing all Entries
                 lvItem = lv.Items.Add(ds.Tables("DFRT").Rows(i).Item("name"))
@@ -293,6 +293,7 @@ Problem:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -301,12 +302,12 @@ Problem:
         Dim sql As String
         ' select all the active relation types
         sql = "SELECT * FROM [Donors_Family_Relations_Types] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             ds = QuerryDatabase(sql, "DFRT")
             'empty the combobox
             cb.Items.Clear()
-            cb.BeginUpdate()
             For i As Short = 0 To ds.Tables("DFRT").Rows.Count - 1
                 cb.Items.Add(ds.Tables("DFRT").Rows(i).Item("name"))
                 iRelationTypes(i) = ds.Tables("DFRT").Rows(i).Item("idRelationType")
@@ -316,6 +317,7 @@ Problem:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString() & vbNewLine & vbNewLine & _
                             "            query: " & sql & vbNewLine & vbNewLine & vbNewLine & _

@@ -114,13 +114,13 @@ err_:
 		End Try
 	End Sub
 	Public Sub GetListOfJournalHonorees(ByRef lv As ListView, ByVal idJournal As Short)
+		lv.BeginUpdate()
 		Try
 			Dim ds As New DataSet
 			Dim sql As String = "SELECT * FROM [Journal_Honorees] WHERE idJournal = " & idJournal
 			ds = QuerryDatabase(sql, "dt")
 			Dim i As Short
 			lv.Items.Clear()
-			lv.BeginUpdate()
 			Dim lvi As ListViewItem
 			For i = 0 To ds.Tables("dt").Rows.Count - 1
 				lvi = lv.Items.Add(ds.Tables("dt").Rows(i).Item("FirstName"))
@@ -130,6 +130,7 @@ err_:
 			ds.Dispose()
 			lv.EndUpdate()
 		Catch Err As Exception
+			lv.EndUpdate()
 			dbError()
 		End Try
 	End Sub

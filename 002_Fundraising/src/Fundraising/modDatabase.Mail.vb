@@ -217,6 +217,7 @@ ErrHand:
 
         strSQL = "SELECT * FROM Mail"
 
+        lv.BeginUpdate()
         Try
             ds = New DataSet
 
@@ -232,7 +233,6 @@ ErrHand:
             lv.Items.Clear()
             ' Clearing happens before BeginUpdate, and the rows are added while redraw is
             ' suspended.
-            lv.BeginUpdate()
 
             ' The counter is a Short, so more than 32767 rows overflows and lands in the Catch
             ' below.
@@ -260,6 +260,7 @@ ErrHand:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             ' The message includes the connection string and the failing query so the cause can be
             ' traced.
             MessageBox.Show("Problem with DB access-" & ControlChars.Lf & ControlChars.Lf & "   connection: " & ConnexString() & ControlChars.NewLine & ControlChars.NewLine & "            query: " & strSQL & ControlChars.NewLine & ControlChars.NewLine & ControlChars.NewLine & ex.ToString)

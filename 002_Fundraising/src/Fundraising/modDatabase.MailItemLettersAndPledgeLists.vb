@@ -137,13 +137,13 @@ Partial Public Module modDatabase
         Dim lvItem As ListViewItem
         Dim ctr As Short
 
+        lv.BeginUpdate()
         Try
             ds = New DataSet
 
             ds = QuerryDatabase(strSQL, "Letter")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             For ctr = 0 To ds.Tables("Letter").Rows.Count - 1
                 lvItem = lv.Items.Add(ds.Tables("Letter").Rows(ctr).Item("Name"))
@@ -162,6 +162,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             lv.EndUpdate()
         Catch meo As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -194,11 +195,11 @@ Partial Public Module modDatabase
         Dim strQuerry As String = "SELECT LetterID, Name FROM [Letters] WHERE [Type] = " & Type
         Dim ctr As Short
 
+        cb.BeginUpdate()
         Try
             ds = QuerryDatabase(strQuerry, "Letter")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
 
             cb.Items.Add("-")
             cb.Text = "-"
@@ -220,6 +221,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             cb.EndUpdate()
         Catch meo As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & "   connection: " & ConnexString() & vbCrLf & vbCrLf & _
                 "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & meo.ToString)
             dbError()
@@ -342,13 +344,13 @@ l_hell:
         Dim lvItem As ListViewItem
         Dim ctr As Short
 
+        lv.BeginUpdate()
         Try
             ds = New DataSet
 
             ds = QuerryDatabase(strSQL, "Pledge")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
 
             For ctr = 0 To ds.Tables("Pledge").Rows.Count - 1
                 ' The query passed in must return FirstName, LastName, CmpName, Value,
@@ -384,6 +386,7 @@ l_hell:
             ds.Dispose()
             lv.EndUpdate()
         Catch meo As Exception
+            lv.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & "   connection: " & ConnexString() & vbCrLf & vbCrLf & _
                "            query: " & strSQL & vbCrLf & vbCrLf & vbCrLf & meo.ToString)
             dbError()
@@ -415,6 +418,7 @@ l_hell:
         Dim bSelect As Boolean = False
 
 
+        cb.BeginUpdate()
         Try
             ds = New DataSet
 
@@ -425,7 +429,6 @@ l_hell:
 
             ds = QuerryDatabase(strSQL, "Pledge")
             cb.Items.Clear()
-            cb.BeginUpdate()
 
             cb.Items.Add("-")
             cb.Text = "-"
@@ -457,6 +460,7 @@ l_hell:
             ds.Dispose()
             cb.EndUpdate()
         Catch meo As Exception
+            cb.EndUpdate()
             dbError()
         End Try
 

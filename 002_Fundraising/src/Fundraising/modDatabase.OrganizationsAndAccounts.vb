@@ -23,6 +23,7 @@ Partial Public Module modDatabase
         Dim lvRow As ListViewItem
         Dim strQuerry As String
 
+        lv.BeginUpdate()
         Try
 
             ds = New DataSet
@@ -35,7 +36,6 @@ Partial Public Module modDatabase
 
             With lv
                 .Items.Clear()
-                .BeginUpdate()
             End With
 
             For i = 0 To ds.Tables("Org").Rows.Count - 1
@@ -60,6 +60,7 @@ Partial Public Module modDatabase
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
 
@@ -84,11 +85,11 @@ Partial Public Module modDatabase
 
         strQuerry = "SELECT * FROM [Organizations] WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
 
             With cb
                 .Items.Clear()
-                .BeginUpdate()
             End With
 
             ds = QuerryDatabase(strQuerry, "Org")
@@ -116,6 +117,7 @@ Partial Public Module modDatabase
             cb.EndUpdate()
             'do nothing cos the above error occures if Array doesn't have enough elemsnts
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString & vbCrLf & vbCrLf & _
                             "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
@@ -143,11 +145,11 @@ Partial Public Module modDatabase
 
         strQuerry = "SELECT * FROM [Organizations] WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
 
             With cb
                 .Items.Clear()
-                .BeginUpdate()
                 .Items.Add("-")
             End With
             ' Slot 0 holds id 0 for the "-" entry, so a caller reading the id at SelectedIndex
@@ -176,6 +178,7 @@ Partial Public Module modDatabase
             cb.EndUpdate()
             'do nothing cos the above error cccures if Array doesnst have enough elemsnts
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString & vbCrLf & vbCrLf & _
                             "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
@@ -298,6 +301,7 @@ ErrHandler:
         Dim lvRow As ListViewItem
         Dim strQuerry As String
 
+        lv.BeginUpdate()
         Try
 
             ds = New DataSet
@@ -308,7 +312,6 @@ ErrHandler:
 
             With lv
                 .Items.Clear()
-                .BeginUpdate()
             End With
 
             For i = 0 To ds.Tables("dt").Rows.Count - 1
@@ -322,6 +325,7 @@ ErrHandler:
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
 
@@ -339,6 +343,7 @@ ErrHandler:
 
         strQuerry = "SELECT * FROM [AccountTypes] WHERE AccTypeActive = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As Short
@@ -346,7 +351,6 @@ ErrHandler:
             ds = QuerryDatabase(strQuerry, "dt")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
 
             For i = 0 To ds.Tables("dt").Rows.Count - 1
                 cb.Items.Add(ds.Tables("dt").Rows(i)("AccTypeName"))
@@ -360,6 +364,7 @@ ErrHandler:
             cb.EndUpdate()
 
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString & vbCrLf & vbCrLf & _
                             "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
@@ -457,6 +462,7 @@ ErrHandler:
         Dim lvRow As ListViewItem
         Dim strQuerry As String
 
+        lv.BeginUpdate()
         Try
 
             ds = New DataSet
@@ -471,7 +477,6 @@ ErrHandler:
 
             With lv
                 .Items.Clear()
-                .BeginUpdate()
             End With
 
             For i = 0 To ds.Tables("dt").Rows.Count - 1
@@ -486,6 +491,7 @@ ErrHandler:
             lv.EndUpdate()
 
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
 
@@ -507,6 +513,7 @@ ErrHandler:
 
         strQuerry = "SELECT * FROM Accounts JOIN AccountTypes ON AccType = AccTypeID WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As Short
@@ -514,7 +521,6 @@ ErrHandler:
             ds = QuerryDatabase(strQuerry, "dt")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
 
             For i = 0 To ds.Tables("dt").Rows.Count - 1
                 cb.Items.Add(ds.Tables("dt").Rows(i)("AccTypeName") & " " & ds.Tables("dt").Rows(i)("AccountName"))
@@ -528,6 +534,7 @@ ErrHandler:
             cb.EndUpdate()
 
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString & vbCrLf & vbCrLf & _
                             "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & ex.ToString)
@@ -553,6 +560,7 @@ ErrHandler:
 
         strQuerry = "SELECT * FROM Accounts JOIN AccountTypes ON AccType = AccTypeID WHERE Active = 1"
 
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As Short
@@ -560,7 +568,6 @@ ErrHandler:
             ds = QuerryDatabase(strQuerry, "dt")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
             cb.Items.Add("-")
             ' Slot 0 is id 0 for the "-" entry, so the real accounts start at slot 1.
             iAccTypes(0) = 0
@@ -579,6 +586,7 @@ ErrHandler:
             cb.EndUpdate()
 
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString & vbCrLf & vbCrLf & _
                             "            query: " & strQuerry & vbCrLf & vbCrLf & vbCrLf & ex.ToString)

@@ -190,12 +190,12 @@ hell:
     End Sub
 
     Public Sub GetListOfTickets(ByRef lv As ListView, ByVal strSQL As String)
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim lvItem As ListViewItem
             ds = QuerryDatabase(strSQL, "Tickets")
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i As Short = 0 To ds.Tables("Tickets").Rows.Count - 1
                 lvItem = lv.Items.Add(GetTicketType(ds.Tables("Tickets").Rows(i)("Type")))
                 lvItem.SubItems.Add(ds.Tables("Tickets").Rows(i)("Subject"))
@@ -207,6 +207,7 @@ hell:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -273,6 +274,7 @@ hell:
     End Function
 
     Public Sub GetListOfTendersCC(ByRef lv As ListView, ByVal DonorID As Short, ByVal Active As Short, Optional ByVal SelectID As Short = -1)
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim lvItem As ListViewItem
@@ -280,7 +282,6 @@ hell:
             sql = "SELECT * FROM [Tenders_CC] WHERE idDonor = " & DonorID & " AND Active = " & Active
             ds = QuerryDatabase(sql, "TCC")
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i As Short = 0 To ds.Tables("TCC").Rows.Count - 1
                 lvItem = lv.Items.Add(ds.Tables("TCC").Rows(i)("name"))
                 lvItem.SubItems.Add(ds.Tables("TCC").Rows(i)("no"))
@@ -294,6 +295,7 @@ hell:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub

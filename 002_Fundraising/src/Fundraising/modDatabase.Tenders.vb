@@ -23,12 +23,12 @@ Partial Public Module modDatabase
             "FROM [Tenders_CC] " & _
             "WHERE idDonor = " & DonorID & " AND Active = 1"
 
+        cb.BeginUpdate()
         Try
 
             ds = New DataSet()
             ds = QuerryDatabase(SQL, "TCC")
             cb.Items.Clear()
-            cb.BeginUpdate()
             cb.Items.Add("-")
             cb.Items.Add("New")
 
@@ -48,6 +48,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception 'If an error then
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                 "   connection: " & ConnexString() & vbNewLine & vbNewLine & _
                 "            query: " & SQL & vbNewLine & vbNewLine & vbNewLine & _
@@ -169,13 +170,13 @@ Err_:
         Dim li As ListViewItem
         Dim i As Short
 
+        lv.BeginUpdate()
         Try
             ds = New DataSet()
             SQL = "SELECT * FROM Tenders_Checks, Currency WHERE idCurrency = CurrencyID AND idDonor = " & DonorID & " AND Tenders_Checks.Active = " & Active
             ds = QuerryDatabase(SQL, "TChecks")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
 
 
             For i = 0 To ds.Tables("TChecks").Rows.Count - 1
@@ -199,6 +200,7 @@ Err_:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -212,12 +214,12 @@ Err_:
 
         SQL = "SELECT * FROM [Tenders_Checks] WHERE idDonor = " & DonorID & " AND Active = 1"
 
+        cb.BeginUpdate()
         Try
 
             ds = New DataSet()
             ds = QuerryDatabase(SQL, "TChecks")
             cb.Items.Clear()
-            cb.BeginUpdate()
             cb.Items.Add("-")
             cb.Items.Add("New")
 
@@ -243,6 +245,7 @@ Err_:
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                 "   connection: " & ConnexString() & vbNewLine & vbNewLine & _
                 "            query: " & SQL & vbNewLine & vbNewLine & vbNewLine & _
@@ -376,13 +379,13 @@ Err_:
         Dim li As ListViewItem
         Dim i As Short
 
+        lv.BeginUpdate()
         Try
             ds = New DataSet()
             SQL = "SELECT Donors_Communications.*, Users.Username, Cmp.CmpName FROM Donors_Communications, Users, Cmp WHERE idCampaign = CmpID AND  AddUser = UserID AND idDonor =" & DonorID
             ds = QuerryDatabase(SQL, "Comm")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
 
 
             For i = 0 To ds.Tables("Comm").Rows.Count - 1
@@ -399,6 +402,7 @@ Err_:
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub

@@ -15,6 +15,7 @@ Partial Public Module modDatabase
     Public Sub GetListOfDonorTitles(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Short, Optional ByVal SelectID As Short = -1)
         'ShowDeleted: 1 - only show active records
         '             0 - only show deleted records
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim strSQL As String
@@ -26,7 +27,6 @@ Partial Public Module modDatabase
             ds = QuerryDatabase(strSQL, "dt")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i = 0 To ds.Tables("dt").Rows.Count - 1
                 itmx = lv.Items.Add(ds.Tables("dt").Rows(i)("TitleName"))
                 itmx.Tag = ds.Tables("dt").Rows(i)("idTitle")
@@ -39,6 +39,7 @@ Partial Public Module modDatabase
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -125,6 +126,7 @@ Err:    Return False
     Public Sub GetListOfDonorGroups(ByRef lv As System.Windows.Forms.ListView, ByVal ShowDeleted As Short, Optional ByVal SelectID As Short = -1)
         'ShowDeleted: 1 - only show active records
         '             0 - only show deleted records
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim strSQL As String
@@ -134,7 +136,6 @@ Err:    Return False
             ds = QuerryDatabase(strSQL, "dg")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i = 0 To ds.Tables("dg").Rows.Count - 1
                 itmx = lv.Items.Add(ds.Tables("dg").Rows(i)("GroupName"))
                 itmx.Tag = ds.Tables("dg").Rows(i)("idGroup")
@@ -144,12 +145,14 @@ Err:    Return False
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
 
     'Donors of a Group
     Public Sub GetListOfGroupDonors(ByRef lv As System.Windows.Forms.ListView, ByVal GroupID As Short)
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim strSQL As String
@@ -164,7 +167,6 @@ Err:    Return False
             ds = QuerryDatabase(strSQL, "dg")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i = 0 To ds.Tables("dg").Rows.Count - 1
                 ' The first column is left blank, and the names go into the sub-item columns. Tag
                 ' holds idMembership rather than the donor id.
@@ -176,6 +178,7 @@ Err:    Return False
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
@@ -184,13 +187,13 @@ Err:    Return False
     Public Sub GetListOfDonorGroupsDrop(ByRef cb As System.Windows.Forms.ComboBox, ByRef iDonorGroups As Short(), Optional ByVal SelectedID As Short = -1)
         Dim strSql As String
         strSql = "SELECT * FROM [Donors_Groups] WHERE Active = 1"
+        cb.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim i As Short
             ds = QuerryDatabase(strSql, "dg")
 
             cb.Items.Clear()
-            cb.BeginUpdate()
             ' The "-" entry takes combo index 0, so combo index k+1 matches iDonorGroups(k).
             ' Callers must add one when mapping a selection back to an id.
             cb.Items.Add("-")
@@ -207,6 +210,7 @@ Err:    Return False
             ds.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             MessageBox.Show("Problem with DB access-" & vbLf & vbLf & _
                             "   connection: " & ConnexString() & vbCrLf & vbCrLf & _
                             "            query: " & strSql & vbCrLf & vbCrLf & vbCrLf & _
@@ -255,6 +259,7 @@ Err:    Return False
 
     'The Donor's Groups
     Public Sub GetListOfDonorGroupMemberships(ByRef lv As System.Windows.Forms.ListView, ByVal DonorID As Short, Optional ByVal SelectID As Short = -1)
+        lv.BeginUpdate()
         Try
             Dim ds As New DataSet
             Dim strSQL As String
@@ -266,7 +271,6 @@ Err:    Return False
             ds = QuerryDatabase(strSQL, "dgm")
 
             lv.Items.Clear()
-            lv.BeginUpdate()
             For i = 0 To ds.Tables("dgm").Rows.Count - 1
                 itmx = lv.Items.Add(ds.Tables("dgm").Rows(i)("GroupName"))
                 itmx.SubItems.Add(ds.Tables("dgm").Rows(i)("GroupDetails"))
@@ -278,6 +282,7 @@ Err:    Return False
             ds.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub

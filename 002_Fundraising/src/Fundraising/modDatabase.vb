@@ -281,6 +281,7 @@ err_UpdateUser:
         Return False
     End Function
     Public Sub GetListOfUsers(ByRef lv As ListView, ByVal Active As Boolean, Optional ByVal SelectId As Short = -1)
+        lv.BeginUpdate()
         Try
             Dim dsUsers As New DataSet
             Dim lvItem As ListViewItem
@@ -288,7 +289,6 @@ err_UpdateUser:
             sqlGrants = "SELECT UserName,UserID FROM [Users] WHERE Active = " & Active * -1
             dsUsers = QuerryDatabase(sqlGrants, "User")
             lv.Items.Clear()
-            lv.BeginUpdate()
             Dim i As Short
             For i = 0 To dsUsers.Tables("User").Rows.Count - 1
                 lvItem = lv.Items.Add(dsUsers.Tables("User").Rows(i).Item("UserName"))
@@ -299,16 +299,17 @@ err_UpdateUser:
             dsUsers.Dispose()
             lv.EndUpdate()
         Catch ex As Exception
+            lv.EndUpdate()
             dbError()
         End Try
     End Sub
     Public Sub GetListOfUsersDrop(ByRef cb As ComboBox, ByRef iUser() As Short)
+        cb.BeginUpdate()
         Try
             Dim dsUsers As New DataSet
             Dim sqlUsers As String = "SELECT UserID, Username FROM Users WHERE Active = 1"
             dsUsers = QuerryDatabase(sqlUsers, "Users")
             cb.Items.Clear()
-            cb.BeginUpdate()
             Dim i As Short
             For i = 0 To dsUsers.Tables("Users").Rows.Count - 1
                 cb.Items.Add(dsUsers.Tables("Users").Rows(i).Item("Username"))
@@ -317,6 +318,7 @@ err_UpdateUser:
             dsUsers.Dispose()
             cb.EndUpdate()
         Catch ex As Exception
+            cb.EndUpdate()
             dbError()
         End Try
     End Sub
