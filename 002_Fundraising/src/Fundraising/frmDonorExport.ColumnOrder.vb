@@ -290,6 +290,10 @@ Partial Public Class frmDonorExport
                             Else
                                 line += value & sep
                             End If
+                        Else
+                            ' A NULL value is written as an empty field, so the fields after it
+                            ' keep their columns.
+                            line += sep
                         End If
                     Next l
                     ' Removes the separator after the row's last field, then ends the row with
