@@ -244,6 +244,12 @@ Public Class DonorListTests
         ds.ReadXml(xml)
         Assert.Equal(New String() {"Active", "FirstName", "City"}, ds.Tables(0).Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray())
         Assert.Equal("Oslo, N", ds.Tables(0).Rows(1)("City"))
+
+        ' A NULL field keeps its place: the row still has as many fields as the header.
+        Db("UPDATE Donors SET City = NULL WHERE LastName = 'ExxBeta'")
+        export.RadioButton1.Checked = True
+        export.Button4.PerformClick()
+        Assert.Equal("True" & vbTab & "Eva" & vbTab & "Rome" & vbCrLf & "True" & vbTab & "Eli" & vbTab, export.txtPreview.Text)
     End Sub
 
     Private Shared Sub Map(ByVal import As frmDonorImport, ByVal column As Integer, ByVal field As String)
@@ -303,13 +309,17 @@ Public Class DonorListTests
         Dim list As frmDonorList = OpenList()
         list.Button5.PerformClick()
         Dim import As frmDonorImport = Child(Of frmDonorImport)()
-        GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(import, "first;last" & vbCrLf & "Ann;ImeA" & vbCrLf & "Bob;ImeB" & vbCrLf & "Cy;ImeC" & vbCrLf)
+        GetType(frmDonorImport).GetField("sFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(import, "first;last;born" & vbCrLf & "Ann;ImeA;1990/05/01" & vbCrLf & "Bob;ImeB;" & vbCrLf & "Cy;ImeC;1985/02/03" & vbCrLf)
         import.cmbSeparator.SelectedIndex = 1
         Map(import, 0, "FirstName")
         Map(import, 1, "LastName")
+        Map(import, 2, "BirthDate")
         Dim messages As List(Of String) = Answering(DialogResult.OK, Sub() import.Button2.PerformClick())
         Assert.Contains("3 donors added" & vbCrLf & "0 donors failed!", messages.Single())
         Assert.Equal(3, Rows("SELECT * FROM Donors WHERE LastName LIKE 'Ime%'").Count)
+        ' A row with no birth date gets today's, as a file with no BirthDate column does.
+        Assert.Equal(Format(#5/1/1990#, modOptions.DateFormat), Rows("SELECT BirthDate FROM Donors WHERE LastName = 'ImeA'")(0)(0))
+        Assert.Equal(Format(Date.Today, modOptions.DateFormat), Rows("SELECT BirthDate FROM Donors WHERE LastName = 'ImeB'")(0)(0))
     End Sub
 
     <Fact>

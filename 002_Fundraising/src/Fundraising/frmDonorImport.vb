@@ -537,8 +537,8 @@ Public Class frmDonorImport
                 fields(5) = 0
             End If
 
-            If get_column("BirthDate") <> -1 Then
-                ' With no BirthDate column, today's date is stored.
+            If get_column("BirthDate") <> -1 AndAlso IsDate(ds.Tables(0).Rows(i).Item(get_column("BirthDate"))) Then
+                ' With no BirthDate column, or no date in the row, today's date is stored.
                 fields(6) = Format(CType(ds.Tables(0).Rows(i).Item(get_column("BirthDate")), Date), modOptions.DateFormat)
             Else
                 fields(6) = Format(Now.Date, modOptions.DateFormat)
