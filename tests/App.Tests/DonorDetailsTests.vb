@@ -142,7 +142,7 @@ Public Class DonorDetailsTests
     Public Sub TotalsByCurrencyForPledgesDonationsAndBalance()
         InsertCurrency("DdxEuro")
         Dim frm As frmDonorDetails = Donor("Di", "DdxTotals")
-        For Each p As String() In {New String() {"USD", "500"}, New String() {"DdxEuro", "80"}}
+        For Each p As String() In {New String() {"USD", "40000.5"}, New String() {"DdxEuro", "80"}}
             frm.cmdAddPledge.PerformClick()
             Dim pledge As frmPledge = main.MdiChildren.OfType(Of frmPledge)().Last()
             Assert.Equal("Di DdxTotals", pledge.cmbDonor.Text)
@@ -154,20 +154,20 @@ Public Class DonorDetailsTests
         frm.cmdAddDonation.PerformClick()
         Dim donate As frmDonate = main.MdiChildren.OfType(Of frmDonate)().Last()
         Assert.Equal("Di DdxTotals", donate.cmbDonor.Text)
-        donate.txtValue.Text = "200"
+        donate.txtValue.Text = "200.25"
         donate.Button2.PerformClick()
         donate.Close()
         frm.Close()
 
         frm = Open(frm.DonorID)
         Assert.Equal(2, frm.lvPledges.Items.Count)
-        Assert.Equal({"200"}, Texts(frm.lvDonation, 2))
+        Assert.Equal({"200.25"}, Texts(frm.lvDonation, 2))
         frm.cmbCurrencyPledge.Text = "USD"
         frm.cmbCurrencyDonation.Text = "USD"
         frm.cmbCurrencyBallance.Text = "USD"
-        Assert.Equal("500", frm.txtTotalCurrencyPledge.Text)
-        Assert.Equal("200", frm.txtTotalCurrencyDonation.Text)
-        Assert.Equal("300", frm.txtCurrencyBallance.Text)
+        Assert.Equal("40000.5", frm.txtTotalCurrencyPledge.Text)
+        Assert.Equal("200.25", frm.txtTotalCurrencyDonation.Text)
+        Assert.Equal("39800.25", frm.txtCurrencyBallance.Text)
         frm.cmbCurrencyPledge.Text = "DdxEuro"
         frm.cmbCurrencyDonation.Text = "DdxEuro"
         frm.cmbCurrencyBallance.Text = "DdxEuro"

@@ -423,17 +423,17 @@ bye:
     End Function
 
     ''' <summary>
-    ''' The sum is kept in a Short, so a total above 32767 raises an overflow and the function
-    ''' returns 0, the same result as a donor with no gifts in that currency.
+    ''' The sum is kept in a Decimal, so cents and large totals stay as they are. On a database
+    ''' error the function returns 0, the same result as a donor with no gifts in that currency.
     ''' </summary>
-    Public Function TotalDonationsByCurrency(ByVal idDonor As Short, ByVal idCurrency As Short) As Short
+    Public Function TotalDonationsByCurrency(ByVal idDonor As Short, ByVal idCurrency As Short) As Decimal
         On Error GoTo bye
         Dim ds As New DataSet
         Dim strSQL As String = "SELECT * FROM [Payments] " & _
             "WHERE DonorID = " & idDonor & _
             " AND CurrencyID = " & idCurrency
         ds = QuerryDatabase(strSQL, "Payment")
-        Dim total As Short = 0
+        Dim total As Decimal = 0
 
         For i As Short = 0 To ds.Tables("Payment").Rows.Count - 1
             total += ds.Tables("Payment").Rows(i)("value")

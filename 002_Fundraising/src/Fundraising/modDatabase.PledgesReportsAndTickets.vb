@@ -122,13 +122,13 @@ hell:
 hell:
     End Function
 
-    Public Function TotalPledgeByCurrency(ByVal idDonor As Short, ByVal idCurrency As Short) As Short
+    Public Function TotalPledgeByCurrency(ByVal idDonor As Short, ByVal idCurrency As Short) As Decimal
         On Error GoTo hell
         Dim ds As New DataSet
         Dim sql As String
         sql = "SELECT * FROM [Pledges] WHERE idDonor = " & idDonor & " AND idCurrency = " & idCurrency
         ds = QuerryDatabase(sql, "pledges")
-        Dim total As Short = 0
+        Dim total As Decimal = 0
         For i As Short = 0 To ds.Tables("pledges").Rows.Count - 1
             total += ds.Tables("pledges").Rows(i)("value")
         Next
