@@ -687,7 +687,7 @@ namespace Fundraising.BusinessLayer
             Database.ExecuteCommand("UPDATE DonorsTendersChecks SET DonorID = " + donorIdToRemain + " WHERE DonorID = " + donorIdToDelete);
             Database.ExecuteCommand("UPDATE Payments SET DonorID = " + donorIdToRemain + " WHERE DonorID = " + donorIdToDelete);
             Database.ExecuteCommand("UPDATE Pledges SET DonorID = " + donorIdToRemain + " WHERE DonorID = " + donorIdToDelete);
-            Database.ExecuteCommand("UPDATE PledgeRecurring SET DonorID = " + donorIdToRemain + " WHERE DonorID = " + donorIdToDelete);
+            Database.ExecuteCommand("UPDATE PledgesRecurring SET DonorID = " + donorIdToRemain + " WHERE DonorID = " + donorIdToDelete);
             if (DeleteDonorFromDatabase(donorIdToDelete))
             {
                 return true;
@@ -721,7 +721,7 @@ namespace Fundraising.BusinessLayer
             
                 foreach (DataRow dataRow in ds.Tables["Pledges"].Rows)
                 {
-                    Payments.DeletePaymentFromDatabase(int.Parse(dataRow["PledgeID"].ToString(), CultureInfo.CurrentCulture));
+                    Pledges.DeletePledgeFromDatabase(int.Parse(dataRow["PledgeID"].ToString(), CultureInfo.CurrentCulture));
                 }
             
             ds = Database.QueryDatabase("SELECT PledgeRecurringID FROM PledgesRecurring WHERE DonorID = " + donorId, "PledgesRecurring");
@@ -998,12 +998,12 @@ namespace Fundraising.BusinessLayer
 
             if (showActive == CheckState.Checked)
             {
-                sql += " WHERE Active = 0";
+                sql += " WHERE Active = 1";
             }
                 
             if (showActive == CheckState.Unchecked)
             {
-                sql += " WHERE Active = 1";
+                sql += " WHERE Active = 0";
             }
 
             DataSet ds = Database.QueryDatabase(sql, "DonorsGroups");
