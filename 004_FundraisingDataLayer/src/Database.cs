@@ -152,9 +152,10 @@ namespace Fundraising.DataLayer
             }
             catch (SqlException e)
             {
-                // Errors are written to the console and swallowed, so the caller cannot tell
-                // whether the command ran.
+                // Errors are written to the console and rethrown, as QueryDatabase does, so the
+                // caller does not go on as if the command ran.
                 Console.WriteLine(e.Message);
+                throw;
             }
             finally
             {
