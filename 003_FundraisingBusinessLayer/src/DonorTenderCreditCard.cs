@@ -12,7 +12,7 @@ namespace Fundraising.BusinessLayer
         private string cardNumber;
         private int expirationDateMonth;
         private int expirationDateYear;
-        private int cvv;
+        private string cvv;
         private string cardholderName;
         private string address;
         private string city;
@@ -42,7 +42,7 @@ namespace Fundraising.BusinessLayer
             this.cardNumber = dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["CardNumber"].ToString();
             this.expirationDateMonth = int.Parse(dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["ExpirationDateMonth"].ToString(), CultureInfo.CurrentCulture);
             this.expirationDateYear = int.Parse(dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["ExpirationDateYear"].ToString(), CultureInfo.CurrentCulture);
-            this.cvv = int.Parse(dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["CVV"].ToString(), CultureInfo.CurrentCulture);
+            this.cvv = dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["CVV"].ToString();
             this.cardholderName = dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["CardholderName"].ToString();
             if (dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["Address"] != System.DBNull.Value) { this.address = dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["Address"].ToString(); } else { this.address = ""; }
             if (dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["City"] != System.DBNull.Value) { this.city = dataSet.Tables["DonorsTendersCreditCards"].Rows[0]["City"].ToString(); } else { this.city = ""; }
@@ -95,7 +95,7 @@ namespace Fundraising.BusinessLayer
             this.cardNumber = cardNumber.ToString();
             this.expirationDateMonth = int.Parse(expirationDateMonth.ToString(), CultureInfo.CurrentCulture);
             this.expirationDateYear = int.Parse(expirationDateYear.ToString(), CultureInfo.CurrentCulture);
-            this.cvv = int.Parse(cvv.ToString(), CultureInfo.CurrentCulture);
+            this.cvv = cvv.ToString();
             this.cardholderName = cardholderName.ToString();
             if (address != System.DBNull.Value) { this.address = address.ToString(); } else { this.address = ""; }
             if (city != System.DBNull.Value) { this.city = city.ToString(); } else { this.city = ""; }
@@ -190,7 +190,7 @@ namespace Fundraising.BusinessLayer
             set { this.expirationDateYear = value; }
         }
 
-        public int Cvv
+        public string Cvv
         {
             get { return this.cvv; }
             set { this.cvv = value; }
