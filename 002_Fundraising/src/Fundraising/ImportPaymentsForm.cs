@@ -262,12 +262,12 @@ namespace Fundraising
 				// data.
 				if (!streamReader.EndOfStream && FirstRowCheckBox.Checked)
 					streamReader.ReadLine();
-				using (Cursor tempCursor = Cursors.WaitCursor)
+				Cursor.Current = Cursors.WaitCursor;
 				{
 					try
 					{
-						// Limit the total displayed rows for now...
-						while (index < 30000 && !streamReader.EndOfStream)
+						// Every line is read: Save imports the rows of this same table.
+						while (!streamReader.EndOfStream)
 						{
 							String line = streamReader.ReadLine();
 							var values = line.Split(selectedSeparator);
@@ -278,16 +278,17 @@ namespace Fundraising
 					catch (ArgumentException)
 					{
 						DetailsLabel.Text = "Table could not be created. Wrong file type or parse error...";
+						Cursor.Current = Cursors.Default;
 						return null;
 					}
-					// The reader is reopened only when the whole file was read. With the 30000
-					// cap, the reader is left partway through.
+					// The reader is reopened once the whole file was read.
 					if (streamReader.EndOfStream)
 					{
 						streamReader.Close();
 						streamReader = file.OpenText();
 					}
 				}
+				Cursor.Current = Cursors.Default;
 				return table;
 			}
 			DetailsLabel.Text = "File could not be processed! Please correct options and try again!";

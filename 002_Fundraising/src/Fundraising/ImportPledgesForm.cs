@@ -214,7 +214,7 @@ namespace Fundraising
         }
         /// <summary>
         /// Builds the preview table from the open reader, skipping the header line when the header
-        /// option is set; at most 30000 data rows are loaded per call.
+        /// option is set; every data row is loaded, as Save imports this same table.
         /// </summary>
         private DataTable CreateTable(DataColumn[] dataColumnsArray)
         {
@@ -231,11 +231,11 @@ namespace Fundraising
                     //Bypass added column names from original file
                     streamReader.ReadLine();
                 }
-                using (Cursor oldCursor = Cursors.WaitCursor)
+                Cursor.Current = Cursors.WaitCursor;
                 {
                     try
                     {
-                        while (temp < 30000 && streamReader.EndOfStream == false)
+                        while (streamReader.EndOfStream == false)
                         {
                             string temp3 = streamReader.ReadLine();
                             string[] rowValues = temp3.Split(selectedSeparator);
@@ -249,16 +249,17 @@ namespace Fundraising
                     catch (System.ArgumentException)
                     {
                         DetailsLabel.Text = "Table could not be created. Wrong file type or parse error...";
+                        Cursor.Current = Cursors.Default;
                         return null;
                     }
-                    // The reader is rewound only when the whole file was read; after the 30000 row
-                    // cap it stays mid file.
+                    // The reader is rewound once the whole file was read.
                     if (streamReader.EndOfStream == true)
                     {
                         streamReader.Close();
                         streamReader = file.OpenText();
                     }
                 }
+                Cursor.Current = Cursors.Default;
                 return newTable;
             }
             else
