@@ -192,7 +192,7 @@ namespace Fundraising
         {
           
             loading = true;
-            using (Cursor.Current = Cursors.WaitCursor)
+            Cursor.Current = Cursors.WaitCursor;
             {
                 lblDetails.Text = "";
                 lblID.Text = "Donor ID : N/A";
@@ -251,6 +251,7 @@ namespace Fundraising
 
 
             }
+            Cursor.Current = Cursors.Default;
             loading = false;
 
         }
@@ -264,7 +265,7 @@ namespace Fundraising
         {
            
             loading = true;
-            using (Cursor.Current = Cursors.WaitCursor)
+            Cursor.Current = Cursors.WaitCursor;
             {
                 lblDetails.Text = "";
                 lblID.Text = "Donor ID : " + donor.DonorId;
@@ -320,6 +321,7 @@ namespace Fundraising
                 lblModifiedUser.Text = Users.UserName(donor.ModifyUserId);
 
             }
+            Cursor.Current = Cursors.Default;
 
             loading = false;
           

@@ -107,22 +107,24 @@ namespace Fundraising
 		public void ClearAll()
 		{
 			loading = true;
-			using (Cursors.WaitCursor)
+			Cursor.Current = Cursors.WaitCursor;
 			{
 				DetailsLabel.Text = "";
 				listIdComboBox.SelectedIndex = 0;
 			}
+			Cursor.Current = Cursors.Default;
 			loading = false;
 		}
 
 		public void FillAll()
 		{
 			loading = true;
-			using (Cursors.WaitCursor)
+			Cursor.Current = Cursors.WaitCursor;
 			{
                 DetailsLabel.Text = "";
                 listIdComboBox.Text = donorListId.ListId;
 			}
+			Cursor.Current = Cursors.Default;
 			loading = false;
 		}
 

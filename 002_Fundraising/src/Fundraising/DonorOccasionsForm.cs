@@ -129,7 +129,7 @@ namespace Fundraising
             // The fields are set in code here, so the change handlers must ignore them. Otherwise
             // clearing the form would count as a user edit and cause a save prompt on close.
             this.loading = true;
-            using (Cursors.WaitCursor)
+            Cursor.Current = Cursors.WaitCursor;
             {
                 this.DetailsLabel.Text = "";
                 this.NameTextBox.Text = "";
@@ -137,6 +137,7 @@ namespace Fundraising
                 this.TypeCombBox.Text = "";
                 this.DescriptionTextBox.Text = "";
             }
+            Cursor.Current = Cursors.Default;
             this.loading = false;
         }
 
@@ -145,7 +146,7 @@ namespace Fundraising
             // This works the same way as ClearAll: loading the stored values must not set
             // changesMade.
             this.loading = true;
-            using (Cursors.WaitCursor)
+            Cursor.Current = Cursors.WaitCursor;
             {
                 this.DetailsLabel.Text = "";
                 this.NameTextBox.Text = this.donorOccasion.Name;
@@ -153,6 +154,7 @@ namespace Fundraising
                 this.TypeCombBox.Text = this.donorOccasion.Type;
                 this.DescriptionTextBox.Text = this.donorOccasion.Description;
             }
+            Cursor.Current = Cursors.Default;
             this.loading = false;
         }
 
