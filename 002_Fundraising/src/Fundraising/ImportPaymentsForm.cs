@@ -257,7 +257,6 @@ namespace Fundraising
 				var table = new DataTable();
 				table.Locale = CultureInfo.CurrentCulture;
 				table.Columns.AddRange(dataColumnsArray);
-				var index = 0;
 				// The header line was already turned into column names, so it is not added as
 				// data.
 				if (!streamReader.EndOfStream && FirstRowCheckBox.Checked)
@@ -272,7 +271,6 @@ namespace Fundraising
 							String line = streamReader.ReadLine();
 							var values = line.Split(selectedSeparator);
 							table.Rows.Add(values);
-							index += 1;
 						}
 					}
 					catch (ArgumentException)

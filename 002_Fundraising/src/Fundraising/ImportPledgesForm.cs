@@ -223,7 +223,6 @@ namespace Fundraising
                 DataTable newTable = new DataTable();
                 newTable.Locale = CultureInfo.CurrentCulture;
                 newTable.Columns.AddRange(dataColumnsArray);
-                int temp = 0;
                 // The header line is consumed here because ParseTextFile rewound the reader to the
                 // start.
                 if(!streamReader.EndOfStream && FirstRowCheckBox.Checked == true)
@@ -243,7 +242,6 @@ namespace Fundraising
                             // the table has columns; shorter lines leave the trailing columns
                             // empty.
                             newTable.Rows.Add(rowValues);
-                            temp++;
                         }
                     }
                     catch (System.ArgumentException)
